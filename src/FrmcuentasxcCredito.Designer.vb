@@ -1,0 +1,51 @@
+Partial Class FrmcuentasxcCredito
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label31 As Label
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents TextBox9 As TextBox
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents DateTimePicker2 As DateTimePicker
+    Friend WithEvents txtTCambioColoc As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents TextBox8 As TextBox
+    Friend WithEvents TextBox7 As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents ComboBox11 As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents ComboBox12 As ComboBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents ComboBox13 As ComboBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents ComboBox9 As ComboBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents ComboBox10 As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents ComboBox8 As ComboBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents ComboBox7 As ComboBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents ComboBox6 As ComboBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents ComboBox5 As ComboBox
+    Friend WithEvents DateTimePicker1 As DateTimePicker
+    Friend WithEvents Label13 As Label
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents ComboBox4 As ComboBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents ComboBox3 As ComboBox
+    Friend WithEvents TextBox5 As TextBox
+    Friend WithEvents TextBox4 As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label8 As Label
+End Class
