@@ -94,7 +94,7 @@ Public Class Frmacceso
 
             If TextBox4.Text = Desencriptar(s(1)) Then
 
-                Dim cnxadmin As New MySqlConnection("datasource=admin.example;database=welrotixo_admin;port=3306;username=dbuser;password=CHANGE_ME")
+                Dim cnxadmin As New MySqlConnection("datasource=" & My.Settings.AdminServer & ";database=welrotixo_admin;port=3306;username=dbuser;password=CHANGE_ME")
                 Dim slqstm As String
                 Dim comando As MySqlCommand
                 Dim datos As MySqlDataReader
@@ -140,7 +140,7 @@ Public Class Frmacceso
     End Sub
 
     Private Sub TextBox3_Leave(sender As System.Object, e As System.EventArgs) Handles TextBox3.Leave
-        Dim cnxadmin As New MySqlConnection("datasource=admin.example;database=welrotixo_admin;port=3306;username=dbuser;password=CHANGE_ME")
+        Dim cnxadmin As New MySqlConnection("datasource=" & My.Settings.AdminServer & ";database=welrotixo_admin;port=3306;username=dbuser;password=CHANGE_ME")
 
         'Funcion para crear o buscar archivo
         Try

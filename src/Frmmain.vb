@@ -1,0 +1,15 @@
+''' <summary>
+''' Main menu, shown once a branch is chosen in frmselesucur. txtfrmDesde (hidden) tells
+''' Frmcuentasxc who opened it: 1 Frmcomprobante (a loan line of the voucher), 2 Frmcuentasxcob
+''' (edit the chosen placement).
+''' </summary>
+Public Class Frmmain
+
+    Private Sub Frmmain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Label1.Text = Frmacceso.nombreuser.Text & " - " & frmselesucur.ListBox1.Text
+    End Sub
+
+    Private Sub Frmmain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Frmacceso.Close()
+    End Sub
+End Class

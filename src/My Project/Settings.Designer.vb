@@ -1,0 +1,34 @@
+Namespace My
+
+    ' The program's settings (App.config). AdminServer is the host of the registration's admin
+    ' database (welrotixo_admin) that Frmacceso reads.
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>
+        Public ReadOnly Property AdminServer() As String
+            Get
+                Return CType(Me("AdminServer"), String)
+            End Get
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.WELROTIX.My.MySettings
+            Get
+                Return Global.WELROTIX.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

@@ -1,0 +1,74 @@
+''' <summary>Login, branch choice, the branch forms and the day's rate.</summary>
+<Collection("UI")>
+Public Class StartTests
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
+    <Fact>
+    Public Sub LoginWithRightPasswordShowsBranchesAndChoosingOneShowsMainMenu()
+        Ui.Run(Sub()
+                   Login()
+                   Assert.False(F.Frmacceso.Visible)
+                   Assert.True(F.frmselesucur.Visible)
+                   Assert.Equal(1, F.frmselesucur.ListBox1.Items.Count)
+                   ChooseBranch()
+                   Assert.True(F.Frmmain.Visible)
+                   Assert.False(F.frmselesucur.Visible)
+                   Assert.Equal("0", F.Frmmain.txtfrmDesde.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoginWithWrongPasswordIsRefused()
+        Ui.Run(Sub()
+                   Login("admin", "otra")
+                   Assert.True(F.Frmacceso.Visible)
+               End Sub)
+        Assert.Contains("No se encontró el usuario o contraseña", Ui.Messages)
+    End Sub
+End Class
+
+''' <summary>The day's rate and the registration file.</summary>
+<Collection("UI")>
+Public Class RateAndRegistrationTests
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
+    <Fact>
+    Public Sub RateRecordedInFrmtcThenBranchPicker()
+        Ui.Run(Sub()
+                   Login()
+                   F.frmselesucur.Hide()
+                   F.frmtc.Show()
+                   F.frmtc.TextBox1.Text = "36.62"
+                   Click(F.frmtc.Button1)
+                   Assert.True(F.frmselesucur.Visible)
+               End Sub)
+        Assert.Equal(36.62D, CDec(Db.Scalar("SELECT cambiodolar FROM tblcambio WHERE fecha=CURDATE()")))
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationFileIsReadBackByTheNextStart()
+        Db.Exec("INSERT INTO welrotixo_admin.tblempresa (idref, server, bdato, pwd, iduser) VALUES ('EMP01', '127.0.0.1', 'welrotix_contabasic', 'CHANGE_ME', 'root')")
+        Try
+            Ui.Run(Sub()
+                       F.Frmacceso.Show()
+                       F.Frmacceso.TextBox3.Text = "EMP01"
+                       Try
+                           Raise(F.Frmacceso.TextBox3, "OnLeave")
+                       Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is Net.Sockets.SocketException
+                           ' The ping of an outside host has no answer on this machine.
+                       End Try
+                       Assert.True(IO.File.Exists("c:\winsc\regsct.txt"))
+                       F.Frmacceso = Nothing
+                       F.Frmacceso.Show()
+                       Assert.Equal("EMP01", F.Frmacceso.TextBox3.Text)
+                       Assert.Equal("127.0.0.1", F.Frmacceso.server.Text)
+                   End Sub)
+        Finally
+            IO.File.Delete("c:\winsc\regsct.txt")
+        End Try
+    End Sub
+End Class
