@@ -83,6 +83,8 @@ End Module
 ''' <summary>The test database: the schema of db/ loaded afresh, and plain SQL for the tests' own rows.</summary>
 Public Module Db
     Public ReadOnly Root As String = FindRoot()
+    ''' <summary>The program's database, or another one named by WELROTIX_DB so that test runs may share a server.</summary>
+    Public ReadOnly Name As String = If(Environment.GetEnvironmentVariable("WELROTIX_DB"), "welrotix_contabasic")
 
     Private Function FindRoot() As String
         Dim d = AppDomain.CurrentDomain.BaseDirectory
@@ -92,20 +94,18 @@ Public Module Db
         Return d
     End Function
 
-    Public Function Open(Optional database As String = "welrotix_contabasic") As MySqlConnection
-        Dim c As New MySqlConnection("datasource=localhost;port=3306;username=root;password=CHANGE_ME;database=" & database & ";AllowUserVariables=true")
+    Public Function Open(Optional database As String = Nothing) As MySqlConnection
+        Dim c As New MySqlConnection("datasource=localhost;port=3306;username=root;password=CHANGE_ME;database=" & If(database, Name) & ";AllowUserVariables=true")
         c.Open()
         Return c
     End Function
 
     Public Sub Load()
         Using c = Open("mysql")
-            Exec(c, "DROP DATABASE IF EXISTS welrotix_contabasic")
-            Exec(c, "DROP DATABASE IF EXISTS welrotixo_admin")
-            For Each file In {"schema.sql", "admin.sql"}
-                Dim script As New MySqlScript(c, IO.File.ReadAllText(IO.Path.Combine(Root, "db", file)))
-                script.Execute()
-            Next
+            Exec(c, "DROP DATABASE IF EXISTS " & Name)
+            Dim schema = IO.File.ReadAllText(IO.Path.Combine(Root, "db", "schema.sql")).Replace("welrotix_contabasic", Name)
+            Call New MySqlScript(c, schema).Execute()
+            Call New MySqlScript(c, IO.File.ReadAllText(IO.Path.Combine(Root, "db", "admin.sql"))).Execute()
         End Using
     End Sub
 
@@ -147,6 +147,7 @@ Friend Module Session
 
     Public Sub Login(Optional user As String = "admin", Optional password As String = "admin")
         F.Frmacceso.Show()
+        F.Frmacceso.bdato.Text = Db.Name
         F.Frmacceso.TextBox1.Text = user
         F.Frmacceso.TextBox2.Text = password
         Click(F.Frmacceso.Button1)

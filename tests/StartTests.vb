@@ -69,6 +69,7 @@ Public Class RateAndRegistrationTests
                    End Sub)
         Finally
             IO.File.Delete("c:\winsc\regsct.txt")
+            Db.Exec("DELETE FROM welrotixo_admin.tblempresa WHERE idref='EMP01'")
         End Try
     End Sub
 End Class
