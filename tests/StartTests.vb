@@ -56,11 +56,7 @@ Public Class RateAndRegistrationTests
             Ui.Run(Sub()
                        F.Frmacceso.Show()
                        F.Frmacceso.TextBox3.Text = "EMP01"
-                       Try
-                           Raise(F.Frmacceso.TextBox3, "OnLeave")
-                       Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is Net.Sockets.SocketException
-                           ' The ping of an outside host has no answer on this machine.
-                       End Try
+                       Raise(F.Frmacceso.TextBox3, "OnLeave")
                        Assert.True(IO.File.Exists("c:\winsc\regsct.txt"))
                        F.Frmacceso = Nothing
                        F.Frmacceso.Show()
