@@ -19,6 +19,8 @@ Partial Class Frmmain
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtfrmDesde = New System.Windows.Forms.TextBox()
+        Me.btnInventarios = New System.Windows.Forms.Button()
+        Me.btnPersonal = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -37,11 +39,31 @@ Partial Class Frmmain
         Me.txtfrmDesde.Text = "0"
         Me.txtfrmDesde.Visible = False
         '
+        'btnInventarios
+        '
+        Me.btnInventarios.Location = New System.Drawing.Point(12, 80)
+        Me.btnInventarios.Name = "btnInventarios"
+        Me.btnInventarios.Size = New System.Drawing.Size(110, 30)
+        Me.btnInventarios.TabIndex = 2
+        Me.btnInventarios.Text = "Inventarios"
+        Me.btnInventarios.UseVisualStyleBackColor = True
+        '
+        'btnPersonal
+        '
+        Me.btnPersonal.Location = New System.Drawing.Point(130, 80)
+        Me.btnPersonal.Name = "btnPersonal"
+        Me.btnPersonal.Size = New System.Drawing.Size(110, 30)
+        Me.btnPersonal.TabIndex = 3
+        Me.btnPersonal.Text = "Personal"
+        Me.btnPersonal.UseVisualStyleBackColor = True
+        '
         'Frmmain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(484, 261)
+        Me.Controls.Add(Me.btnPersonal)
+        Me.Controls.Add(Me.btnInventarios)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -54,4 +76,6 @@ Partial Class Frmmain
 
     Friend WithEvents Label1 As Label
     Friend WithEvents txtfrmDesde As TextBox
+    Friend WithEvents btnInventarios As Button
+    Friend WithEvents btnPersonal As Button
 End Class

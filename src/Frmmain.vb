@@ -12,4 +12,12 @@ Public Class Frmmain
     Private Sub Frmmain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Frmacceso.Close()
     End Sub
+
+    Private Sub btnInventarios_Click(sender As Object, e As EventArgs) Handles btnInventarios.Click
+        frminventarios.Show()
+    End Sub
+
+    Private Sub btnPersonal_Click(sender As Object, e As EventArgs) Handles btnPersonal.Click
+        frmrrhh.Show()
+    End Sub
 End Class

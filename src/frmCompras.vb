@@ -391,7 +391,7 @@ Public Class frmCompras
         ElseIf ComboBox2.Text.Length = 0 Then
             MsgBox("No ha seleccionado una bodega")
             ComboBox2.Focus()
-        ElseIf TextBox8.Text.Length = 0 Then
+        ElseIf txtIdProd.Text.Length = 0 Then
             MsgBox("No ha seleccionado un Producto")
             TextBox8.Focus()
         ElseIf TextBox2.Text.Length = 0 Then
@@ -740,8 +740,7 @@ Public Class frmCompras
     End Sub
 
     ''' <summary>
-    ''' Restores the placeholder when the box is left empty. Button9 checks only that TextBox8 is
-    ''' not empty, so the placeholder text counts as filled in.
+    ''' Restores the placeholder when the box is left empty.
     ''' </summary>
     Private Sub TextBox8_Leave(sender As Object, e As EventArgs) Handles TextBox8.Leave
         If (TextBox8.Text = "") Then
