@@ -46,7 +46,6 @@ Public Class frmBodegas
         Me.DataGridView1.DataSource = dt
         ''Ocultamos las columnas indeseadas
 
-        DataGridView1.Columns(0).Width = 0
         ' The id column stays in the table but is hidden, so only the warehouse name, 300 pixels
         ' wide in a 320-pixel grid, is shown.
         DataGridView1.Columns(0).HeaderText = "id"
@@ -79,7 +78,6 @@ Public Class frmBodegas
         Me.DataGridView1.DataSource = dt
         ''Ocultamos las columnas indeseadas
 
-        DataGridView1.Columns(0).Width = 0
         DataGridView1.Columns(0).HeaderText = "id"
         DataGridView1.Columns(1).HeaderText = "Bodega"
         DataGridView1.Columns(0).Visible = False

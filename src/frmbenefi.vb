@@ -139,7 +139,7 @@ Public Class Frmbenefi
                 frmrrhh.DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
 
 
-                frmrrhh.DataGridView1.Columns(0).Width = 2
+                frmrrhh.DataGridView1.Columns(0).Width = 5
                 frmrrhh.DataGridView1.Columns(1).Width = 100
                 frmrrhh.DataGridView1.Columns(2).Width = 300
                 conectarh.Close()
@@ -194,7 +194,7 @@ Public Class Frmbenefi
                 frmrrhh.DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
 
 
-                frmrrhh.DataGridView1.Columns(0).Width = 2
+                frmrrhh.DataGridView1.Columns(0).Width = 5
                 frmrrhh.DataGridView1.Columns(1).Width = 100
                 frmrrhh.DataGridView1.Columns(2).Width = 300
                 conectarh.Close()
@@ -228,7 +228,7 @@ Public Class Frmbenefi
             frmrrhh.DataGridView1.Columns(1).HeaderText = "Código"
             frmrrhh.DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
 
-            frmrrhh.DataGridView1.Columns(0).Width = 2
+            frmrrhh.DataGridView1.Columns(0).Width = 5
             frmrrhh.DataGridView1.Columns(1).Width = 100
             frmrrhh.DataGridView1.Columns(2).Width = 300
             conectarh.Close()

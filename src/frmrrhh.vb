@@ -14,7 +14,7 @@ Public Class frmrrhh
         DataGridView1.Columns(0).HeaderText = "id"
         DataGridView1.Columns(1).HeaderText = "Código"
         DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
-        DataGridView1.Columns(0).Width = 2
+        DataGridView1.Columns(0).Width = 5
         DataGridView1.Columns(1).Width = 100
         DataGridView1.Columns(2).Width = 300
         adaptador.Dispose()

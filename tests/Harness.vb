@@ -12,6 +12,8 @@ Public Module Ui
     Private ReadOnly thread As Thread = StartThread()
     ''' <summary>Texts of the message boxes shown since the last Reset.</summary>
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The button that answers the message boxes (None: they are only closed).</summary>
+    Public Answer As DialogResult = DialogResult.None
 
     Private Function StartThread() As Thread
         Dim t As New Thread(Sub()
@@ -53,7 +55,7 @@ Public Module Ui
             If frm.GetType().Name = "MessageBoxForm" Then
                 Dim field = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(CStr(field.GetValue(frm)))
-                frm.Close()
+                If Answer = DialogResult.None Then frm.Close() Else frm.DialogResult = Answer
             End If
         Next
     End Sub
@@ -75,6 +77,7 @@ Public Module Ui
                     p.SetValue(forms, Nothing)
                 Next
                 Messages.Clear()
+                Answer = DialogResult.None
             End Sub)
         Db.Load()
     End Sub
