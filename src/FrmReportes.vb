@@ -1,0 +1,3 @@
+Imports MySql.Data.MySqlClient
+Public Class FrmReportes
+End Class
