@@ -19,6 +19,8 @@ Partial Class Frmmain
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtfrmDesde = New System.Windows.Forms.TextBox()
+        Me.btnContabilidad = New System.Windows.Forms.Button()
+        Me.btnElementos = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -37,11 +39,31 @@ Partial Class Frmmain
         Me.txtfrmDesde.Text = "0"
         Me.txtfrmDesde.Visible = False
         '
+        'btnContabilidad
+        '
+        Me.btnContabilidad.Location = New System.Drawing.Point(12, 40)
+        Me.btnContabilidad.Name = "btnContabilidad"
+        Me.btnContabilidad.Size = New System.Drawing.Size(110, 30)
+        Me.btnContabilidad.TabIndex = 2
+        Me.btnContabilidad.Text = "Contabilidad"
+        Me.btnContabilidad.UseVisualStyleBackColor = True
+        '
+        'btnElementos
+        '
+        Me.btnElementos.Location = New System.Drawing.Point(130, 40)
+        Me.btnElementos.Name = "btnElementos"
+        Me.btnElementos.Size = New System.Drawing.Size(110, 30)
+        Me.btnElementos.TabIndex = 3
+        Me.btnElementos.Text = "Elementos"
+        Me.btnElementos.UseVisualStyleBackColor = True
+        '
         'Frmmain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(484, 261)
+        Me.Controls.Add(Me.btnElementos)
+        Me.Controls.Add(Me.btnContabilidad)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -54,4 +76,6 @@ Partial Class Frmmain
 
     Friend WithEvents Label1 As Label
     Friend WithEvents txtfrmDesde As TextBox
+    Friend WithEvents btnContabilidad As Button
+    Friend WithEvents btnElementos As Button
 End Class

@@ -12,4 +12,12 @@ Public Class Frmmain
     Private Sub Frmmain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Frmacceso.Close()
     End Sub
+
+    Private Sub btnContabilidad_Click(sender As Object, e As EventArgs) Handles btnContabilidad.Click
+        Frmcontab.Show()
+    End Sub
+
+    Private Sub btnElementos_Click(sender As Object, e As EventArgs) Handles btnElementos.Click
+        frmelementos.Show()
+    End Sub
 End Class

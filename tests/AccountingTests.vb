@@ -1,0 +1,216 @@
+''' <summary>The accounting module: vouchers, journal, reports and the chart of accounts.</summary>
+<Collection("UI")>
+Public Class AccountingTests
+    Private ReadOnly tipodoc, caja, ingresos, gastos, pasivo, capital As Long
+
+    Public Sub New()
+        Ui.Reset()
+        tipodoc = Db.Exec("INSERT INTO tbltipodoc (codigo, consec, nombre, clasedoc, idempresa) VALUES ('CD', 41, 'Comprobante de Diario', 1, 1)")
+        Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) VALUES (CURDATE(), 36.5)")
+        caja = Cuenta("1101", "Caja General", 1, 1)
+        pasivo = Cuenta("2101", "Préstamos por Pagar", 2, 12)
+        capital = Cuenta("3101", "Capital Social", 3, 20)
+        ingresos = Cuenta("4101", "Intereses Ganados", 4, 13)
+        gastos = Cuenta("5101", "Sueldos", 5, 20)
+    End Sub
+
+    ''' <summary>A detail account of branch 1 under an element of the given balance group.</summary>
+    Private Function Cuenta(codigo As String, nombre As String, grupo As Integer, categoria As Integer) As Long
+        Dim elem = Db.Exec("INSERT INTO tblelementos (codigo, elemento, naturaleza, grupo, tipoelem, idempresa) VALUES (@p0, @p1, '', '', @p2, 1)", codigo.Substring(0, 1), "Elemento " & codigo, grupo)
+        Return Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, tipo, categoria, idempresa) VALUES (@p0, @p1, 0, @p2, @p3, 1)", codigo, nombre, elem, categoria)
+    End Function
+
+    ''' <summary>A voucher of branch 1 with lines (account, debe, haber), written as the forms write them.</summary>
+    Private Function Voucher(estado As Integer, fecha As Date, ParamArray lineas()() As Object) As Long
+        Dim id = Db.Exec("INSERT INTO tblcomprobante (idsucursal, codigo, fecha, concepto, tipodoc, tcd, estado) VALUES (1, '0000000007', @p0, 'Pago', @p1, 36.5, @p2)", fecha, tipodoc, estado)
+        For Each l In lineas
+            Db.Exec("INSERT INTO tblmovimientos (idcd, idcta, debe, haber) VALUES (@p0, @p1, @p2, @p3)", id, l(0), l(1), l(2))
+        Next
+        Return id
+    End Function
+
+    Private Sub OpenContab()
+        Login()
+        ChooseBranch()
+        Click(F.Frmmain.btnContabilidad)
+        F.Frmcontab.ComboBox1.SelectedValue = CInt(tipodoc)
+    End Sub
+
+    ''' <summary>Types the account's code in the voucher, picks the first match and posts the line.</summary>
+    Private Sub Linea(codigo As String, debe As String, haber As String)
+        Dim form = F.Frmcomprobante
+        form.TextBox4.Text = codigo
+        Raise(form.DataGridView1, "OnDoubleClick")
+        form.TextBox5.Text = debe
+        form.TextBox6.Text = haber
+        Click(form.Button1)
+    End Sub
+
+    <Fact>
+    Public Sub NewVoucherBalancedIsSentListedAndPrinted()
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button3)
+                   Dim form = F.Frmcomprobante
+                   form.ComboBox1.SelectedValue = CInt(tipodoc)
+                   Assert.Equal(Today, form.DateTimePicker1.Value.Date)
+                   Assert.Equal(36.5, CDbl(form.TextBox2.Text))
+                   form.TextBox3.Text = "Cobro de intereses"
+                   Linea("1101", "1000", "0.00")
+                   Assert.Equal("0000000042", form.TextBox1.Text)
+                   Assert.Equal("CD", form.TextBox12.Text)
+                   Assert.Equal("Hay una diferencia de 1,000.00", form.Label18.Text)
+                   Click(form.Button2)
+                   Assert.Contains("El comprobante no está balanceado, no se puede enviar", Ui.Messages)
+                   Linea("4101", "0.00", "1000")
+                   Assert.Equal(2, form.ListView1.Items.Count)
+                   Assert.Equal("", form.Label18.Text)
+                   Assert.Equal("1,000.00", form.Label16.Text)
+                   Assert.Equal("1,000.00", form.Label17.Text)
+                   Assert.Equal("Intereses Ganados -  -  - ", form.ListView1.Items(1).SubItems(2).Text & " - ")
+                   Click(form.Button2)
+                   Dim id = CLng(form.TextBox9.Text)
+                   Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblcomprobante"))
+                   Assert.Equal(4, CInt(Db.Scalar("SELECT estado FROM tblcomprobante WHERE id=@p0", id)))
+                   Assert.Equal("0000000042", Db.Scalar("SELECT codigo FROM tblcomprobante WHERE id=@p0", id))
+                   Assert.Equal(42, CInt(Db.Scalar("SELECT consec FROM tbltipodoc WHERE id=@p0", tipodoc)))
+                   Assert.Equal("CD0000000042", Db.Scalar("SELECT max(docrelac) FROM tblmovimientos WHERE idcd=@p0", id))
+                   Assert.Equal(27.4D, CDec(Db.Scalar("SELECT debed FROM tblmovimientos WHERE idcta=@p0", caja)))
+                   Dim fila = F.Frmcontab.ListView1.Items(0)
+                   Assert.Equal("Enviado", fila.SubItems(4).Text)
+                   Assert.Equal("0", fila.SubItems(5).Text.Replace(".00", ""))
+
+                   Click(form.Button4)
+                   Assert.Equal(id.ToString, F.Frmcontab.idcdsel.Text)
+                   Assert.Equal(2, F.rptcomprobante.ReportViewer1.Grid.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExistingVoucherOpensFromTheListAndIsAnnulled()
+        Dim id = Voucher(0, Today, {caja, 500, 0}, {ingresos, 0, 500})
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button9)
+                   Assert.Equal(Drawing.Color.Yellow, F.Frmcontab.ListView1.Items(0).BackColor)
+                   F.Frmcontab.ListView1.Items(0).Selected = True
+                   Raise(F.Frmcontab.ListView1, "OnDoubleClick")
+                   Dim form = F.Frmcomprobante
+                   Assert.Equal(id.ToString, form.TextBox9.Text)
+                   Assert.Equal("Pago", form.TextBox3.Text)
+                   Assert.Equal("0000000007", form.TextBox1.Text)
+                   Assert.Equal(2, form.ListView1.Items.Count)
+                   form.TextBox10.Text = "Duplicado"
+                   Click(form.Button3)
+                   Assert.Equal(5, CInt(Db.Scalar("SELECT estado FROM tblcomprobante WHERE id=@p0", id)))
+                   Assert.Equal("Anulado", F.Frmcontab.ListView1.Items(0).SubItems(4).Text)
+                   Assert.Contains("Comp.Anulado: Duplicado", F.Frmcontab.ListView1.Items(0).SubItems(3).Text)
+
+                   ' The same open form, shown again for a new voucher, is emptied.
+                   Click(F.Frmcontab.Button3)
+                   Assert.Equal(0, form.ListView1.Items.Count)
+                   Assert.Equal("", form.TextBox9.Text)
+                   Assert.Equal("", form.TextBox3.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LineRulesAccountSearchAndDollarConversion()
+        Dim otra = Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, idempresa) VALUES ('1102', 'Caja Chica', 0, 2)")
+        Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, idempresa) VALUES ('11', 'Caja y Bancos', 1, 1)")
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button3)
+                   Dim form = F.Frmcomprobante
+                   form.TextBox4.Text = "Caja"
+                   Assert.True(form.DataGridView1.Visible)
+                   Assert.Equal(1, form.DataGridView1.Rows.Count)
+                   Raise(form.DataGridView1, "OnDoubleClick")
+                   Assert.Equal("1101 Caja General", form.TextBox4.Text)
+                   Assert.Equal(caja.ToString, form.TextBox7.Text)
+                   Assert.Equal("1", form.TextBox8.Text)
+                   Click(form.Button1)
+                   Assert.Contains("No ha escrito un concepto para este comprobante", Ui.Messages)
+                   form.TextBox3.Text = "Depósito"
+                   form.TextBox7.Text = ""
+                   Click(form.Button1)
+                   Assert.Contains("No ha seleccionado una cuenta contable", Ui.Messages)
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblcomprobante"))
+
+                   form.ComboBox2.SelectedValue = 1
+                   Linea("1101", "100", "0")
+                   Linea("2101", "0", "100")
+                   Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblcomprobante"))
+                   Assert.Equal(3650D, CDec(Db.Scalar("SELECT debe FROM tblmovimientos WHERE idcta=@p0", caja)))
+                   Assert.Equal(100D, CDec(Db.Scalar("SELECT debed FROM tblmovimientos WHERE idcta=@p0", caja)))
+                   Assert.Equal(3650D, CDec(Db.Scalar("SELECT haber FROM tblmovimientos WHERE idcta=@p0", pasivo)))
+                   Assert.Equal("3,650.00", form.Label17.Text)
+
+                   ' A date without a rate leaves the rate empty and no line can be added.
+                   Click(F.Frmcontab.Button3)
+                   form.DateTimePicker1.Value = Today.AddDays(-3)
+                   Assert.Equal("", form.TextBox2.Text)
+                   form.TextBox3.Text = "Otro"
+                   Linea("1101", "5", "0")
+                   Assert.Contains("No hay una tasa de cambio para esta fecha", Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub JournalAndReportsAddUpTheVouchersInTheBooks()
+        Dim ayer = Today.AddDays(-1)
+        Voucher(4, ayer, {caja, 1000, 0}, {capital, 0, 1000})
+        Voucher(4, Today, {caja, 300, 0}, {ingresos, 0, 300})
+        Voucher(4, Today, {gastos, 120, 0}, {caja, 0, 120})
+        Voucher(4, Today, {caja, 200, 0}, {pasivo, 0, 200})
+        Voucher(0, Today, {caja, 77, 0}, {ingresos, 0, 77})
+        Voucher(5, Today, {caja, 88, 0}, {ingresos, 0, 88})
+        Db.Exec("UPDATE tblcomprobante SET idsucursal=2 WHERE id=(SELECT max(id) FROM (SELECT id FROM tblcomprobante) c)")
+        Voucher(4, Today.AddDays(5), {caja, 99, 0}, {ingresos, 0, 99})
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button4)
+                   Dim diario = F.frmLibroDiario
+                   diario.DateTimePicker1.Value = ayer
+                   Click(diario.Button1)
+                   Assert.Equal(8, diario.DataGridView1.Rows.Count)
+                   Assert.Equal("CD0000000007", diario.DataGridView1.Rows(0).Cells("Número").Value)
+                   Assert.Equal("Totales:  Debe 1,620.00   Haber 1,620.00", diario.Label3.Text)
+                   diario.DateTimePicker1.Value = Today
+                   Click(diario.Button1)
+                   Assert.Equal(6, diario.DataGridView1.Rows.Count)
+
+                   Click(F.Frmcontab.Button6)
+                   Dim rep = F.FrmReportes
+                   Assert.Equal("Balanza de Comprobación", rep.Text)
+                   Assert.Equal(5, rep.DataGridView1.Rows.Count)
+                   Dim filacaja = rep.DataGridView1.Rows(0)
+                   Assert.Equal(1500D, CDec(filacaja.Cells("Debe").Value))
+                   Assert.Equal(120D, CDec(filacaja.Cells("Haber").Value))
+                   Assert.Equal(1380D, CDec(filacaja.Cells("Saldo").Value))
+                   Assert.Equal("Debe: 1,620.00   Haber: 1,620.00   ", rep.Label2.Text)
+                   rep.DateTimePicker1.Value = ayer
+                   Click(rep.Button1)
+                   Assert.Equal(2, rep.DataGridView1.Rows.Count)
+
+                   rep.DateTimePicker1.Value = Today
+                   Click(F.Frmcontab.Button7)
+                   Assert.Equal("Estado de Resultado", rep.Text)
+                   Assert.Equal("Ingresos: 300.00   Gastos: 120.00   Resultado: 180.00", rep.Label2.Text)
+                   Click(F.Frmcontab.Button8)
+                   Assert.Equal("Balance General", rep.Text)
+                   Assert.Equal("Activo: 1,380.00   Pasivo: 200.00   Capital: 1,000.00   ", rep.Label2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigPagesGetTheBranchId()
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button10)
+                   Assert.Equal("localhost/WelrotixBasic/configfactura.php?idempresa=1", F.frmconfig.TextBox1.Text)
+                   Click(F.Frmcontab.Button11)
+                   Assert.Equal("localhost/WelrotixBasic/tblcambio/import2.php?idempresa=1", F.frmconfig.TextBox1.Text)
+               End Sub)
+    End Sub
+End Class
