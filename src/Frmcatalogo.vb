@@ -49,7 +49,7 @@ Public Class Frmcatalogo
     End Sub
 
     ''' <summary>
-    ''' Resets the hidden boxes for a top-level account: no parent, level 0 and id 0. The value test
+    ''' Resets the hidden boxes for a top-level (group) account: no parent, level 0 and id 0. The value test
     ''' 1 is used by the add buttons, and 2 by double-click.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -57,6 +57,7 @@ Public Class Frmcatalogo
         idog.Text = 0
         nivel.Text = 0
         padre.Text = 0
+        det.Text = 1
         test.Text = 1
         Frmcatalogoins.Show()
     End Sub

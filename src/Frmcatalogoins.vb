@@ -85,8 +85,8 @@ Public Class Frmcatalogoins
             TextBox1.Text = Frmcatalogo.code.Text
             TextBox2.Text = Frmcatalogo.descri.Text
             ComboBox3.Text = Frmcatalogo.natur.Text
-            ComboBox1.SelectedValue = Frmcatalogo.idelem.Text
-            ComboBox2.SelectedValue = Frmcatalogo.categ.Text
+            ComboBox1.SelectedValue = CInt(Frmcatalogo.idelem.Text)
+            ComboBox2.SelectedValue = CInt(Frmcatalogo.categ.Text)
         End If
 
         conectarh.Close()

@@ -16,7 +16,7 @@ Public Class AccountingTests
 
     ''' <summary>A detail account of branch 1 under an element of the given balance group.</summary>
     Private Function Cuenta(codigo As String, nombre As String, grupo As Integer, categoria As Integer) As Long
-        Dim elem = Db.Exec("INSERT INTO tblelementos (codigo, elemento, naturaleza, grupo, tipoelem, idempresa) VALUES (@p0, @p1, '', '', @p2, 1)", codigo.Substring(0, 1), "Elemento " & codigo, grupo)
+        Dim elem = Db.Exec("INSERT INTO tblelementos (codigo, elemento, naturaleza, grupo, tipoelem, idempresa) VALUES (@p0, @p1, 'Deudora', '', @p2, 1)", codigo.Substring(0, 1), "Elemento " & codigo, grupo)
         Return Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, tipo, categoria, idempresa) VALUES (@p0, @p1, 0, @p2, @p3, 1)", codigo, nombre, elem, categoria)
     End Function
 
@@ -211,6 +211,151 @@ Public Class AccountingTests
                    Assert.Equal("localhost/WelrotixBasic/configfactura.php?idempresa=1", F.frmconfig.TextBox1.Text)
                    Click(F.Frmcontab.Button11)
                    Assert.Equal("localhost/WelrotixBasic/tblcambio/import2.php?idempresa=1", F.frmconfig.TextBox1.Text)
+               End Sub)
+    End Sub
+
+    ''' <summary>Runs a step whose "Está seguro" question is answered Yes, from a thread that watches for it (the harness would close it).</summary>
+    Private Sub AnswerYes(paso As Action)
+        Dim fin As Boolean = False
+        Dim texto = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim vigia As New Threading.Thread(Sub()
+                                              While Not fin
+                                                  Try
+                                                      For Each box In Application.OpenForms.Cast(Of Form).ToArray()
+                                                          If box.GetType().Name = "MessageBoxForm" AndAlso CStr(box.GetType().GetField("msgbox_text", texto).GetValue(box)).StartsWith("Está seguro") Then box.DialogResult = DialogResult.Yes
+                                                      Next
+                                                  Catch ex As InvalidOperationException
+                                                  End Try
+                                              End While
+                                          End Sub)
+        vigia.Start()
+        paso()
+        fin = True
+        vigia.Join()
+    End Sub
+
+    ''' <summary>Enters the grid's row whose column 1 holds the code, as a click on it does.</summary>
+    Private Sub EnterRow(grid As DataGridView, codigo As String)
+        Dim fila = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = codigo)
+        grid.CurrentCell = fila.Cells(1)
+        fila.Selected = True
+    End Sub
+
+    Private Sub SaveAccount(codigo As String, nombre As String)
+        Dim ins = F.Frmcatalogoins
+        ins.TextBox1.Text = codigo
+        ins.TextBox2.Text = nombre
+        Click(ins.Button1)
+    End Sub
+
+    Private Function Campos(codigo As String) As String
+        Return CStr(Db.Scalar("SELECT concat(det,' ',nivel,' ',idpadre,' ',mayor) FROM tblobjetodegastos WHERE codigo=@p0", codigo))
+    End Function
+
+    <Fact>
+    Public Sub ChartAddsGroupAndDetailAccountsEditsDeletesAndTheNewAccountServesTheNextVoucher()
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button1)
+                   Dim cat = F.Frmcatalogo
+                   Assert.Equal(5, cat.DataGridView1.Rows.Count)
+                   Click(cat.Button2)
+                   SaveAccount("6", "Activos Diversos")
+                   Dim mayor = CStr(Db.Scalar("SELECT idobjgast FROM tblobjetodegastos WHERE codigo='6'"))
+                   EnterRow(cat.DataGridView1, "6")
+                   Click(cat.btngrupo)
+                   SaveAccount("61", "Depósitos en Garantía")
+                   Dim grupo = CStr(Db.Scalar("SELECT idobjgast FROM tblobjetodegastos WHERE codigo='61'"))
+                   Assert.Equal("1 2 " & mayor & " " & mayor, Campos("61"))
+                   EnterRow(cat.DataGridView1, "61")
+                   Click(cat.btnAdDetalle)
+                   SaveAccount("6101", "Depósito de Local")
+                   Assert.Equal("0 3 " & grupo & " " & mayor, Campos("6101"))
+                   Assert.Equal(8, cat.DataGridView1.Rows.Count)
+
+                   ' A detail account takes no children; a duplicate code is refused.
+                   EnterRow(cat.DataGridView1, "6101")
+                   Click(cat.btnAdDetalle)
+                   Assert.Contains("No se pueden agregar cuentas hijas de una cuenta de detalle", Ui.Messages)
+                   EnterRow(cat.DataGridView1, "61")
+                   Click(cat.btnAdDetalle)
+                   SaveAccount("6101", "Otra")
+                   Assert.Contains("Este código ya existe, favor revisar", Ui.Messages)
+
+                   EnterRow(cat.DataGridView1, "6101")
+                   Raise(cat.DataGridView1, "OnDoubleClick")
+                   Assert.Equal("Depósito de Local", F.Frmcatalogoins.TextBox2.Text)
+                   SaveAccount("6101", "Depósito del Local")
+                   Assert.Equal("Depósito del Local", Db.Scalar("SELECT descripcion FROM tblobjetodegastos WHERE codigo='6101'"))
+
+                   EnterRow(cat.DataGridView1, "61")
+                   AnswerYes(Sub() Click(cat.Button1))
+                   Assert.Contains("No se puede eliminar por que hay cuentas relacionadas utilizando este elemento", Ui.Messages)
+                   EnterRow(cat.DataGridView1, "5101")
+                   AnswerYes(Sub() Click(cat.Button1))
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblobjetodegastos WHERE codigo='5101'"))
+                   Click(cat.Button3)
+                   Assert.True(F.rptcatalogo.Visible)
+
+                   Click(F.Frmcontab.Button3)
+                   F.Frmcomprobante.TextBox4.Text = "Local"
+                   Assert.Equal(1, F.Frmcomprobante.DataGridView1.Rows.Count)
+                   Raise(F.Frmcomprobante.DataGridView1, "OnDoubleClick")
+                   Assert.Equal("6101 Depósito del Local", F.Frmcomprobante.TextBox4.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BalanceElementsAreAddedEditedAndDeletedUnlessAnAccountUsesThem()
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button2)
+                   Dim el = F.Frmelementosbalance
+                   Click(el.Button3)
+                   el.TextBox2.Text = "7"
+                   el.TextBox1.Text = "Cuentas de Orden"
+                   el.ComboBox1.SelectedValue = 1
+                   el.ComboBox2.Text = "Deudora"
+                   Click(el.Button2)
+                   Dim id = CLng(Db.Scalar("SELECT id FROM tblelementos WHERE codigo='7'"))
+                   Assert.Equal("Activo 1 Deudora 1", Db.Scalar("SELECT concat(grupo,' ',tipoelem,' ',naturaleza,' ',idempresa) FROM tblelementos WHERE id=@p0", id))
+                   EnterRow(el.DataGridView1, "7")
+                   Raise(el.DataGridView1, "OnDoubleClick")
+                   el.TextBox1.Text = "Cuentas de Orden Deudoras"
+                   el.ComboBox1.SelectedValue = 2
+                   Click(el.Button2)
+                   Assert.Equal("Cuentas de Orden Deudoras 2", Db.Scalar("SELECT concat(elemento,' ',tipoelem) FROM tblelementos WHERE id=@p0", id))
+
+                   EnterRow(el.DataGridView1, "1")
+                   AnswerYes(Sub() Click(el.Button1))
+                   Assert.Contains("No se puede eliminar por que hay cuentas contables utilizando este elemento", Ui.Messages)
+                   EnterRow(el.DataGridView1, "7")
+                   AnswerYes(Sub() Click(el.Button1))
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblelementos WHERE id=@p0", id))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerSearchTakesDetailAccountsAndTreeShowsTheChart()
+        Dim grupo = Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, categoria, idempresa) VALUES ('11', 'Caja y Bancos', 1, 1, 1)")
+        Db.Exec("UPDATE tblobjetodegastos SET idpadre=@p0 WHERE codigo='1101'", grupo)
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button5)
+                   Dim lm = F.FrmLibroMayor
+                   lm.TextBox4.Text = "Caj"
+                   Assert.Equal(2, lm.DataGridView1.Rows.Count)
+                   lm.DataGridView1.CurrentCell = lm.DataGridView1.Rows(0).Cells(1)
+                   Raise(lm.DataGridView1, "OnDoubleClick")
+                   Assert.Contains("No se puede seleccionar cuentas de grupo", Ui.Messages)
+                   lm.DataGridView1.CurrentCell = lm.DataGridView1.Rows(1).Cells(2)
+                   Raise(lm.DataGridView1, "OnDoubleClick")
+                   Assert.Equal(caja.ToString, lm.TextBox7.Text)
+                   Assert.Equal("1101 Caja General", lm.TextBox4.Text)
+
+                   Click(F.Frmmain.btnElementos)
+                   Dim raiz = F.frmelementos.TreeView1.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "11 Caja y Bancos")
+                   Assert.Equal("1101 Caja General", raiz.Nodes(0).Text)
                End Sub)
     End Sub
 End Class
