@@ -174,7 +174,6 @@ Public Class Frmcomprobante
         ElseIf TextBox7.Text.Length = 0 Then
             MsgBox("No ha seleccionado una cuenta contable")
         Else
-            txtDesde.Text = 0
             Insertamov()
             TextBox4.Text = ""
             TextBox7.Text = ""
