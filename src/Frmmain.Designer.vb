@@ -21,6 +21,8 @@ Partial Class Frmmain
         Me.txtfrmDesde = New System.Windows.Forms.TextBox()
         Me.btnInventarios = New System.Windows.Forms.Button()
         Me.btnPersonal = New System.Windows.Forms.Button()
+        Me.btnContabilidad = New System.Windows.Forms.Button()
+        Me.btnElementos = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -44,7 +46,7 @@ Partial Class Frmmain
         Me.btnInventarios.Location = New System.Drawing.Point(12, 80)
         Me.btnInventarios.Name = "btnInventarios"
         Me.btnInventarios.Size = New System.Drawing.Size(110, 30)
-        Me.btnInventarios.TabIndex = 2
+        Me.btnInventarios.TabIndex = 4
         Me.btnInventarios.Text = "Inventarios"
         Me.btnInventarios.UseVisualStyleBackColor = True
         '
@@ -53,9 +55,27 @@ Partial Class Frmmain
         Me.btnPersonal.Location = New System.Drawing.Point(130, 80)
         Me.btnPersonal.Name = "btnPersonal"
         Me.btnPersonal.Size = New System.Drawing.Size(110, 30)
-        Me.btnPersonal.TabIndex = 3
+        Me.btnPersonal.TabIndex = 5
         Me.btnPersonal.Text = "Personal"
         Me.btnPersonal.UseVisualStyleBackColor = True
+        '
+        'btnContabilidad
+        '
+        Me.btnContabilidad.Location = New System.Drawing.Point(12, 40)
+        Me.btnContabilidad.Name = "btnContabilidad"
+        Me.btnContabilidad.Size = New System.Drawing.Size(110, 30)
+        Me.btnContabilidad.TabIndex = 2
+        Me.btnContabilidad.Text = "Contabilidad"
+        Me.btnContabilidad.UseVisualStyleBackColor = True
+        '
+        'btnElementos
+        '
+        Me.btnElementos.Location = New System.Drawing.Point(130, 40)
+        Me.btnElementos.Name = "btnElementos"
+        Me.btnElementos.Size = New System.Drawing.Size(110, 30)
+        Me.btnElementos.TabIndex = 3
+        Me.btnElementos.Text = "Elementos"
+        Me.btnElementos.UseVisualStyleBackColor = True
         '
         'Frmmain
         '
@@ -64,6 +84,8 @@ Partial Class Frmmain
         Me.ClientSize = New System.Drawing.Size(484, 261)
         Me.Controls.Add(Me.btnPersonal)
         Me.Controls.Add(Me.btnInventarios)
+        Me.Controls.Add(Me.btnElementos)
+        Me.Controls.Add(Me.btnContabilidad)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -78,4 +100,6 @@ Partial Class Frmmain
     Friend WithEvents txtfrmDesde As TextBox
     Friend WithEvents btnInventarios As Button
     Friend WithEvents btnPersonal As Button
+    Friend WithEvents btnContabilidad As Button
+    Friend WithEvents btnElementos As Button
 End Class

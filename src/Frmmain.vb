@@ -20,4 +20,12 @@ Public Class Frmmain
     Private Sub btnPersonal_Click(sender As Object, e As EventArgs) Handles btnPersonal.Click
         frmrrhh.Show()
     End Sub
+
+    Private Sub btnContabilidad_Click(sender As Object, e As EventArgs) Handles btnContabilidad.Click
+        Frmcontab.Show()
+    End Sub
+
+    Private Sub btnElementos_Click(sender As Object, e As EventArgs) Handles btnElementos.Click
+        frmelementos.Show()
+    End Sub
 End Class
