@@ -410,7 +410,7 @@ Partial Public Class FrmcuentasxcCredito
 
     End Sub
 
-    Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel1.Paint
 
     End Sub
 
@@ -422,11 +422,11 @@ Partial Public Class FrmcuentasxcCredito
 
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
 
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
 
     End Sub
 
@@ -438,7 +438,7 @@ Partial Public Class FrmcuentasxcCredito
 
     End Sub
 
-    Private Sub ComboBox12_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox12_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox12.SelectedIndexChanged
 
     End Sub
 
@@ -446,11 +446,11 @@ Partial Public Class FrmcuentasxcCredito
 
     End Sub
 
-    Private Sub ComboBox11_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox11_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox11.SelectedIndexChanged
 
     End Sub
 
-    Private Sub ComboBox13_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox13_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox13.SelectedIndexChanged
 
     End Sub
 
@@ -460,7 +460,7 @@ Partial Public Class FrmcuentasxcCredito
     ''' show the grid, so "An" keeps it hidden and "Ana" shows it. This handler only toggles
     ''' visibility; the rows come from Cargarbenef.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         If Me.TextBox1.Text.Length = 0 Then
             Me.DataGridView1.Visible = False
             Me.Label12.Text = ""
@@ -470,6 +470,7 @@ Partial Public Class FrmcuentasxcCredito
         ElseIf Me.TextBox1.Text.Length > 2 Then
             Me.Label24.Text = ""
             Me.DataGridView1.Visible = True
+            Cargarbenef()
         End If
     End Sub
 
@@ -515,13 +516,13 @@ Partial Public Class FrmcuentasxcCredito
     ''' Enter moves focus from the search box to the results grid, so a match can be picked with the
     ''' keyboard.
     ''' </summary>
-    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.DataGridView1.Focus()
         End If
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
     End Sub
 
     Private Sub Label1_Click(sender As Object, e As EventArgs)
@@ -539,11 +540,125 @@ Partial Public Class FrmcuentasxcCredito
         MsgBox("fechai " & CStr(Me.DateTimePicker1.Value) & "  el vencimiento es " & CStr(Me.DateTimePicker1.Value.AddMonths(3)))
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox4.SelectedIndexChanged
 
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox6.SelectedIndexChanged
+
+    End Sub
+
+    ''' <summary>
+    ''' Saves the new credit: its voucher, the two movements and the instalment calendar, with the
+    ''' interest method chosen in ComboBox4.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Insertamovcxc(ComboBox4.SelectedIndex)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the payables of this credit. The reference that ties them to it is made once, from
+    ''' the milliseconds since 1970, and kept in idrefertemp.
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If idrefertemp.Text.Length = 0 Then
+            Dim t As TimeSpan = DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0)
+            idrefertemp.Text = t.TotalMilliseconds
+        End If
+        frmAplicaCxPagar.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The highlighted client's id goes into TextBox8, the benefi that the credit is saved with.
+    ''' </summary>
+    Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
+        Me.TextBox8.Text = Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value
+    End Sub
+
+    ''' <summary>
+    ''' Enter or a double-click accepts the highlighted client: its text goes into the search box
+    ''' (which reloads the grid) and then the grid is hidden.
+    ''' </summary>
+    Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            DataGridView1_DoubleClick(sender, e)
+        End If
+    End Sub
+
+    Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView1.DoubleClick
+        Me.TextBox1.Text = Me.DataGridView1.SelectedCells.Item(0).Value
+        Me.DataGridView1.Visible = False
+    End Sub
+
+    Private Sub ComboBox5_Enter(sender As Object, e As EventArgs) Handles ComboBox5.Enter
+
+    End Sub
+
+    Private Sub ComboBox6_Enter(sender As Object, e As EventArgs) Handles ComboBox6.Enter
+
+    End Sub
+
+    Private Sub ComboBox7_Enter(sender As Object, e As EventArgs) Handles ComboBox7.Enter
+
+    End Sub
+
+    Private Sub ComboBox8_Enter(sender As Object, e As EventArgs) Handles ComboBox8.Enter
+
+    End Sub
+
+    Private Sub ComboBox9_Enter(sender As Object, e As EventArgs) Handles ComboBox9.Enter
+
+    End Sub
+
+    Private Sub ComboBox10_Enter(sender As Object, e As EventArgs) Handles ComboBox10.Enter
+
+    End Sub
+
+    Private Sub ComboBox11_Enter(sender As Object, e As EventArgs) Handles ComboBox11.Enter
+
+    End Sub
+
+    Private Sub ComboBox12_Enter(sender As Object, e As EventArgs) Handles ComboBox12.Enter
+
+    End Sub
+
+    Private Sub ComboBox13_Enter(sender As Object, e As EventArgs) Handles ComboBox13.Enter
+
+    End Sub
+
+    Private Sub ComboBox5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox5.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub ComboBox7_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox7.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub ComboBox8_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox8.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub ComboBox9_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox9.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub ComboBox10_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox10.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub DateTimePicker2_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker2.ValueChanged
+
+    End Sub
+
+    Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs) Handles TextBox5.TextChanged
+
+    End Sub
+
+    Private Sub TextBox6_TextChanged(sender As Object, e As EventArgs) Handles TextBox6.TextChanged
+
+    End Sub
+
+    Private Sub txtTCambioColoc_TextChanged(sender As Object, e As EventArgs) Handles txtTCambioColoc.TextChanged
 
     End Sub
 End Class
