@@ -173,6 +173,14 @@ Public Class Frmcomprobante
             MsgBox("No hay una tasa de cambio para esta fecha")
         ElseIf TextBox7.Text.Length = 0 Then
             MsgBox("No ha seleccionado una cuenta contable")
+        ElseIf {"4", "5", "25", "32"}.Contains(TextBox8.Text) Then
+            ' A loan account: the placement (debit) or the repayment (credit) posts the line.
+            If CDbl(TextBox5.Text) > 0 Then
+                Frmmain.txtfrmDesde.Text = "1"
+                Frmcuentasxc.Show()
+            Else
+                FrmAbonosClientes.Show()
+            End If
         Else
             txtDesde.Text = 0
             Insertamov()

@@ -16,10 +16,18 @@ Public Class Frmcuentasxc
 
     ''' <summary>
     ''' In mode 1 it copies the account caption, amount and exchange rate from Frmcomprobante. In
-    ''' mode 2 it fills the fields from the stored placement. Either way, it then sets the default
+    ''' mode 2 it fills the fields from the stored placement. Before either, it sets the default
     ''' list selections.
     ''' </summary>
     Private Sub Frmcuentasxc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' These run before both mode branches, so that mode 2's loaded values stay.
+        ComboBox1.SelectedIndex = 0
+        ' Index 9 is "Semestral". Setting it raises ComboBox2_SelectedIndexChanged, which moves
+        ' DateTimePicker2 only for index 3, so nothing on screen changes here.
+        ComboBox2.SelectedIndex = 9
+        ComboBox3.SelectedIndex = 0
+        ComboBox4.SelectedIndex = 0
+        ComboBox5.SelectedIndex = 0
         ' The text is compared with a number, so VB converts it to a number first; text that is
         ' not numeric throws here.
         If Frmmain.txtfrmDesde.Text = 1 Then
@@ -29,6 +37,13 @@ Public Class Frmcuentasxc
             TextBox2.Text = Frmcomprobante.TextBox5.Text
             txtTCambioColoc.Text = Frmcomprobante.TextBox2.Text
         ElseIf Frmmain.txtfrmDesde.Text = 2 Then
+            ' The lookups get their lists first, so that the loaded values can be selected.
+            ComboBox6_Enter(Nothing, Nothing)
+            ComboBox7_Enter(Nothing, Nothing)
+            ComboBox8_Enter(Nothing, Nothing)
+            ComboBox9_Enter(Nothing, Nothing)
+            ComboBox12_Enter(Nothing, Nothing)
+            ComboBox13_Enter(Nothing, Nothing)
             conectarh.Open()
             ' LEFT JOIN on tblcambio keeps the movement even when no exchange rate exists for its
             ' date. The filters keep only vouchers of the selected branch in state 4, with an
@@ -69,7 +84,7 @@ Public Class Frmcuentasxc
                 ComboBox7.SelectedValue = reader.GetString("actividad")
                 ComboBox8.SelectedValue = reader.GetString("destino")
                 ComboBox9.SelectedValue = reader.GetString("rubro")
-                DateTimePicker1.Value = reader.GetString("vence")
+                DateTimePicker2.Value = reader.GetString("vence")
                 TextBox3.Text = reader.GetString("plazo")
                 TextBox3.Text = reader.GetString("frecuencia")
                 DateTimePicker1.Value = reader.GetString("fechaop")
@@ -81,14 +96,6 @@ Public Class Frmcuentasxc
             conectarh.Close()
         End If
 
-        ' These run after both mode branches.
-        ComboBox1.SelectedIndex = 0
-        ' Index 9 is "Semestral". Setting it raises ComboBox2_SelectedIndexChanged, which moves
-        ' DateTimePicker2 only for index 3, so nothing on screen changes here.
-        ComboBox2.SelectedIndex = 9
-        ComboBox3.SelectedIndex = 0
-        ComboBox4.SelectedIndex = 0
-        ComboBox5.SelectedIndex = 0
     End Sub
 
     Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel1.Paint
@@ -383,7 +390,7 @@ Public Class Frmcuentasxc
                         where id=@id"
             Dim comando As New MySqlCommand(updfechaop, conectarh)
             comando.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-            comando.Parameters.AddWithValue("@vence", CStr(checkdate))
+            comando.Parameters.AddWithValue("@vence", checkdate.ToString("yyyy-MM-dd"))
             ' fpago is stored as the list index, the same form Frmcuentasxc_Load reads back.
             comando.Parameters.AddWithValue("@fpago", CStr(ComboBox2.SelectedIndex))
             comando.Parameters.AddWithValue("@tasa", TextBox4.Text)
@@ -788,7 +795,7 @@ Public Class Frmcuentasxc
         Else
 
             Dim TCambiocolociones As Double
-            TCambiocolociones = CDbl(TextBox2.Text)
+            TCambiocolociones = CDbl(Frmcomprobante.TextBox2.Text)
             Dim debeori As Double
             Dim haberori As Double
             Dim debeorid As Double
