@@ -330,10 +330,10 @@ Partial Public Class FrmcuentasxcCredito
                 mantval = dtr.GetString("mantval")
                 id = dtr.GetString("ahtipo")
                 Me.TextBox6.Text = dtr.GetString("otros")
-                Me.ComboBox6.SelectedValue = dtr.GetString("fondo")
-                Me.ComboBox7.SelectedValue = dtr.GetString("actividad")
-                Me.ComboBox8.SelectedValue = dtr.GetString("destino")
-                Me.ComboBox9.SelectedValue = dtr.GetString("rubro")
+                Me.ComboBox6.SelectedValue = dtr.GetInt32("fondo")
+                Me.ComboBox7.SelectedValue = dtr.GetInt32("actividad")
+                Me.ComboBox8.SelectedValue = dtr.GetInt32("destino")
+                Me.ComboBox9.SelectedValue = dtr.GetInt32("rubro")
                 ' DateTimePicker1 receives vence and then fechaop two lines later, so it ends on
                 ' the operation date. TextBox3 is likewise written with plazo, frecuencia and
                 ' finally periori, which is the value that stays visible.
@@ -342,17 +342,17 @@ Partial Public Class FrmcuentasxcCredito
                 Me.TextBox3.Text = dtr.GetString("frecuencia")
                 Me.DateTimePicker1.Value = dtr.GetString("fechaop")
                 responsable = dtr.GetString("tipocartera")
-                Me.ComboBox11.SelectedValue = dtr.GetString("garantia")
-                Me.ComboBox12.SelectedValue = dtr.GetString("situacion")
-                Me.ComboBox13.SelectedValue = dtr.GetString("plazos")
-                Me.ComboBox10.SelectedValue = dtr.GetString("promotor")
+                Me.ComboBox11.SelectedValue = dtr.GetInt32("garantia")
+                Me.ComboBox12.SelectedValue = dtr.GetInt32("situacion")
+                Me.ComboBox13.SelectedValue = dtr.GetInt32("plazos")
+                Me.ComboBox10.SelectedValue = dtr.GetInt32("promotor")
                 Me.TextBox3.Text = dtr.GetString("periori")
                 Me.TextBox7.Text = dtr.GetString("concepto")
-                Me.ComboBox14.SelectedValue = dtr.GetString("idcta")
-                Me.ComboBox15.SelectedValue = dtr.GetString("idctacctacred")
-                Me.ComboBox16.SelectedValue = dtr.GetString("idcctaintereses")
-                Me.ComboBox17.SelectedValue = dtr.GetString("idcctamv")
-                Me.ComboBox18.SelectedValue = dtr.GetString("idcctaimora")
+                Me.ComboBox14.SelectedValue = dtr.GetInt32("idcta")
+                Me.ComboBox15.SelectedValue = dtr.GetInt32("idctacctacred")
+                Me.ComboBox16.SelectedValue = dtr.GetInt32("idcctaintereses")
+                Me.ComboBox17.SelectedValue = dtr.GetInt32("idcctamv")
+                Me.ComboBox18.SelectedValue = dtr.GetInt32("idcctaimora")
                 Me.ComboBox2.SelectedIndex = plazo
                 Me.ComboBox3.SelectedIndex = mantval
                 Me.ComboBox5.SelectedIndex = responsable
@@ -461,6 +461,8 @@ Partial Public Class FrmcuentasxcCredito
     ''' visibility; the rows come from Cargarbenef.
     ''' </summary>
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
+        ' Only a new credit searches its client, as Frmcuentasxc does only for a new placement.
+        If Frmcuentasxcob.txtModo.Text <> 0 Then Exit Sub
         If Me.TextBox1.Text.Length = 0 Then
             Me.DataGridView1.Visible = False
             Me.Label12.Text = ""

@@ -569,7 +569,7 @@ Partial Public Class FrmcuentasxcCredito
 
         ' The computed maturity fv is written back to DateTimePicker2 because the debit row reads
         ' vence, and the credit row reads fechaop, from that control below.
-        DateTimePicker2.Value = fv.ToString("dd-MM-yyyy")
+        DateTimePicker2.Value = fv
         'Actualiza consecutivo del documento
         conectarh.Open()
 

@@ -417,9 +417,7 @@ Partial Public Class FrmcuentasxcCredito
         ' fechafinal is compared against the default Date, which holds only when no branch set it.
         ' In this code that is only the single-payment case with equal pickers.
         If fechafinal <> Nothing Then
-            ' The string is converted back to a Date on assignment, so the picker takes the date
-            ' through the current culture's parsing.
-            DateTimePicker2.Value = fechafinal.ToString("dd-MM-yyyy")
+            DateTimePicker2.Value = fechafinal
         End If
     End Sub
 
