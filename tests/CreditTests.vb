@@ -135,7 +135,7 @@ Public Class CreditTests
         Ui.Run(Sub()
                    Login()
                    ChooseBranch()
-                   F.Frmcontab.Show()
+                   Click(F.Frmmain.btnContabilidad)
                    Click(F.Frmcontab.Button3)
                    Dim v = F.Frmcomprobante
                    v.TextBox3.Text = "Desembolso a Ana"
