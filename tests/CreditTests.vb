@@ -148,13 +148,14 @@ Public Class CreditTests
                    x.DataGridView1.CurrentCell = x.DataGridView1.Rows(0).Cells(2)
                    Raise(x.DataGridView1, "OnDoubleClick")
                    x.ComboBox2.SelectedIndex = 1
+                   x.ComboBox5.SelectedIndex = 1
                    x.TextBox3.Text = "10"
                    x.TextBox4.Text = "12"
                    Click(x.Button1)
                    Assert.Equal(2, v.ListView1.Items.Count)
                    Assert.Equal("", v.Label18.Text)
                    Dim ahcta = "CD0000000001"
-                   Assert.Equal("3650.00 100.00 1 10 70", Db.Scalar("SELECT concat_ws(' ', Debe, DebeD, fpago, periori, plazo) FROM tblmovimientos WHERE ahcta=@p0 AND idcta=@p1", ahcta, loanCta))
+                   Assert.Equal("3650.00 100.00 1 10 70 1", Db.Scalar("SELECT concat_ws(' ', Debe, DebeD, fpago, periori, plazo, tipocartera) FROM tblmovimientos WHERE ahcta=@p0 AND idcta=@p1", ahcta, loanCta))
                    Click(v.Button2)
 
                    Click(F.Frmcontab.Button3)
