@@ -16,10 +16,18 @@ Public Class Frmcuentasxc
 
     ''' <summary>
     ''' In mode 1 it copies the account caption, amount and exchange rate from Frmcomprobante. In
-    ''' mode 2 it fills the fields from the stored placement. Either way, it then sets the default
+    ''' mode 2 it fills the fields from the stored placement. Before either, it sets the default
     ''' list selections.
     ''' </summary>
     Private Sub Frmcuentasxc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' These run before both mode branches, so that mode 2's loaded values stay.
+        ComboBox1.SelectedIndex = 0
+        ' Index 9 is "Semestral". Setting it raises ComboBox2_SelectedIndexChanged, which moves
+        ' DateTimePicker2 only for index 3, so nothing on screen changes here.
+        ComboBox2.SelectedIndex = 9
+        ComboBox3.SelectedIndex = 0
+        ComboBox4.SelectedIndex = 0
+        ComboBox5.SelectedIndex = 0
         ' The text is compared with a number, so VB converts it to a number first; text that is
         ' not numeric throws here.
         If Frmmain.txtfrmDesde.Text = 1 Then
@@ -29,6 +37,13 @@ Public Class Frmcuentasxc
             TextBox2.Text = Frmcomprobante.TextBox5.Text
             txtTCambioColoc.Text = Frmcomprobante.TextBox2.Text
         ElseIf Frmmain.txtfrmDesde.Text = 2 Then
+            ' The lookups get their lists first, so that the loaded values can be selected.
+            ComboBox6_Enter(Nothing, Nothing)
+            ComboBox7_Enter(Nothing, Nothing)
+            ComboBox8_Enter(Nothing, Nothing)
+            ComboBox9_Enter(Nothing, Nothing)
+            ComboBox12_Enter(Nothing, Nothing)
+            ComboBox13_Enter(Nothing, Nothing)
             conectarh.Open()
             ' LEFT JOIN on tblcambio keeps the movement even when no exchange rate exists for its
             ' date. The filters keep only vouchers of the selected branch in state 4, with an
@@ -65,30 +80,22 @@ Public Class Frmcuentasxc
                 ' mantval is ComboBox3's index: 0 for "No", 1 for "Sí".
                 ComboBox3.SelectedIndex = reader.GetString("mantval")
                 TextBox6.Text = reader.GetString("otros")
-                ComboBox6.SelectedValue = reader.GetString("fondo")
-                ComboBox7.SelectedValue = reader.GetString("actividad")
-                ComboBox8.SelectedValue = reader.GetString("destino")
-                ComboBox9.SelectedValue = reader.GetString("rubro")
-                DateTimePicker1.Value = reader.GetString("vence")
+                ComboBox6.SelectedValue = reader.GetInt32("fondo")
+                ComboBox7.SelectedValue = reader.GetInt32("actividad")
+                ComboBox8.SelectedValue = reader.GetInt32("destino")
+                ComboBox9.SelectedValue = reader.GetInt32("rubro")
+                DateTimePicker2.Value = reader.GetString("vence")
                 TextBox3.Text = reader.GetString("plazo")
                 TextBox3.Text = reader.GetString("frecuencia")
                 DateTimePicker1.Value = reader.GetString("fechaop")
                 ComboBox5.SelectedIndex = reader.GetString("tipocartera")
-                ComboBox12.SelectedValue = reader.GetString("situacion")
-                ComboBox13.SelectedValue = reader.GetString("plazos")
+                ComboBox12.SelectedValue = reader.GetInt32("situacion")
+                ComboBox13.SelectedValue = reader.GetInt32("plazos")
                 TextBox3.Text = reader.GetString("periori")
             End If
             conectarh.Close()
         End If
 
-        ' These run after both mode branches.
-        ComboBox1.SelectedIndex = 0
-        ' Index 9 is "Semestral". Setting it raises ComboBox2_SelectedIndexChanged, which moves
-        ' DateTimePicker2 only for index 3, so nothing on screen changes here.
-        ComboBox2.SelectedIndex = 9
-        ComboBox3.SelectedIndex = 0
-        ComboBox4.SelectedIndex = 0
-        ComboBox5.SelectedIndex = 0
     End Sub
 
     Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel1.Paint
@@ -383,7 +390,7 @@ Public Class Frmcuentasxc
                         where id=@id"
             Dim comando As New MySqlCommand(updfechaop, conectarh)
             comando.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-            comando.Parameters.AddWithValue("@vence", CStr(checkdate))
+            comando.Parameters.AddWithValue("@vence", checkdate.ToString("yyyy-MM-dd"))
             ' fpago is stored as the list index, the same form Frmcuentasxc_Load reads back.
             comando.Parameters.AddWithValue("@fpago", CStr(ComboBox2.SelectedIndex))
             comando.Parameters.AddWithValue("@tasa", TextBox4.Text)
@@ -779,7 +786,7 @@ Public Class Frmcuentasxc
             cmovi.Parameters.AddWithValue("@frecuencia", TextBox3.Text)
             cmovi.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
             cmovi.Parameters.AddWithValue("@promotor", Convert.ToString(ComboBox8.SelectedValue))
-            cmovi.Parameters.AddWithValue("@tipocartera", Convert.ToString(ComboBox5.SelectedValue))
+            cmovi.Parameters.AddWithValue("@tipocartera", CStr(ComboBox5.SelectedIndex))
             cmovi.Parameters.AddWithValue("@situacion", Convert.ToString(ComboBox12.SelectedValue))
             cmovi.Parameters.AddWithValue("@plazos", Convert.ToString(ComboBox13.SelectedValue))
             cmovi.Parameters.AddWithValue("@periori", TextBox3.Text)
@@ -788,7 +795,7 @@ Public Class Frmcuentasxc
         Else
 
             Dim TCambiocolociones As Double
-            TCambiocolociones = CDbl(TextBox2.Text)
+            TCambiocolociones = CDbl(Frmcomprobante.TextBox2.Text)
             Dim debeori As Double
             Dim haberori As Double
             Dim debeorid As Double
@@ -843,7 +850,7 @@ Public Class Frmcuentasxc
             cmovim.Parameters.AddWithValue("@frecuencia", TextBox3.Text)
             cmovim.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
             cmovim.Parameters.AddWithValue("@promotor", Convert.ToString(ComboBox8.SelectedValue))
-            cmovim.Parameters.AddWithValue("@tipocartera", Convert.ToString(ComboBox5.SelectedValue))
+            cmovim.Parameters.AddWithValue("@tipocartera", CStr(ComboBox5.SelectedIndex))
             cmovim.Parameters.AddWithValue("@situacion", Convert.ToString(ComboBox12.SelectedValue))
             cmovim.Parameters.AddWithValue("@plazos", Convert.ToString(ComboBox13.SelectedValue))
             cmovim.Parameters.AddWithValue("@periori", TextBox3.Text)

@@ -23,6 +23,7 @@ Partial Class Frmmain
         Me.btnPersonal = New System.Windows.Forms.Button()
         Me.btnContabilidad = New System.Windows.Forms.Button()
         Me.btnElementos = New System.Windows.Forms.Button()
+        Me.btnCreditos = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -77,6 +78,15 @@ Partial Class Frmmain
         Me.btnElementos.Text = "Elementos"
         Me.btnElementos.UseVisualStyleBackColor = True
         '
+        'btnCreditos
+        '
+        Me.btnCreditos.Location = New System.Drawing.Point(12, 120)
+        Me.btnCreditos.Name = "btnCreditos"
+        Me.btnCreditos.Size = New System.Drawing.Size(110, 30)
+        Me.btnCreditos.TabIndex = 4
+        Me.btnCreditos.Text = "Créditos"
+        Me.btnCreditos.UseVisualStyleBackColor = True
+        '
         'Frmmain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -86,6 +96,7 @@ Partial Class Frmmain
         Me.Controls.Add(Me.btnInventarios)
         Me.Controls.Add(Me.btnElementos)
         Me.Controls.Add(Me.btnContabilidad)
+        Me.Controls.Add(Me.btnCreditos)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -102,4 +113,5 @@ Partial Class Frmmain
     Friend WithEvents btnPersonal As Button
     Friend WithEvents btnContabilidad As Button
     Friend WithEvents btnElementos As Button
+    Friend WithEvents btnCreditos As Button
 End Class
