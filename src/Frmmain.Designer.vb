@@ -19,6 +19,7 @@ Partial Class Frmmain
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtfrmDesde = New System.Windows.Forms.TextBox()
+        Me.btnTesoreria = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -37,11 +38,21 @@ Partial Class Frmmain
         Me.txtfrmDesde.Text = "0"
         Me.txtfrmDesde.Visible = False
         '
+        'btnTesoreria
+        '
+        Me.btnTesoreria.Location = New System.Drawing.Point(130, 120)
+        Me.btnTesoreria.Name = "btnTesoreria"
+        Me.btnTesoreria.Size = New System.Drawing.Size(110, 30)
+        Me.btnTesoreria.TabIndex = 2
+        Me.btnTesoreria.Text = "Tesorería"
+        Me.btnTesoreria.UseVisualStyleBackColor = True
+        '
         'Frmmain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(484, 261)
+        Me.Controls.Add(Me.btnTesoreria)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -54,4 +65,5 @@ Partial Class Frmmain
 
     Friend WithEvents Label1 As Label
     Friend WithEvents txtfrmDesde As TextBox
+    Friend WithEvents btnTesoreria As Button
 End Class

@@ -9,6 +9,10 @@ Public Class Frmmain
         Label1.Text = Frmacceso.nombreuser.Text & " - " & frmselesucur.ListBox1.Text
     End Sub
 
+    Private Sub btnTesoreria_Click(sender As Object, e As EventArgs) Handles btnTesoreria.Click
+        frmTurno.Show()
+    End Sub
+
     Private Sub Frmmain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Frmacceso.Close()
     End Sub

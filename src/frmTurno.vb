@@ -148,7 +148,7 @@ Public Class frmTurno
         conectarh.Close()
         ' Preselects the logged-in user as cashier. If that id is not among the branch employees,
         ' the combo shows no selection.
-        ComboBox1.SelectedValue = Frmacceso.Iduser.Text
+        ComboBox1.SelectedValue = CInt(Frmacceso.Iduser.Text)
 
         DateTimePicker1.Format = DateTimePickerFormat.Custom
         ' hh is a 12-hour clock with no AM/PM marker, so 14:30 displays as 02:30:00.
