@@ -211,9 +211,9 @@ Public Class FrmAbonosClientesEnTesor
             ' All day counts below run up to the turn date, not up to today's clock date.
             Dim fechaf As Date = frmTurno.DateTimePicker1.Value
 
-            ' After the loop this box holds the beneficiary of the last grid row. reservo and
-            ' Insertamov send this box as the beneficiary, while sumaselec writes the selected
-            ' row's beneficiary to txtIdBeneSel.
+            ' After the loop this box holds the beneficiary of the last grid row. Insertamov
+            ' sends this box as the beneficiary; reservo takes the selected row's, which
+            ' sumaselec writes to txtIdBeneSel.
             txtbenefi.Text = row.cells(11).value
 
             Dim princi As Double
@@ -1169,14 +1169,14 @@ Public Class FrmAbonosClientesEnTesor
     Private Sub reservo()
         conectarh.Open()
 
-        ' idptamo gets the credit number and idsocio gets txtbenefi. The text values go to the
+        ' idptamo gets the credit number and idsocio gets txtIdBeneSel (the selected row's beneficiary). The text values go to the
         ' server as strings. The XPag columns keep the amounts sumaselec computed, next to the
         ' amounts the user may have edited.
         Dim queryinsert As String = "INSERT INTO tbltemprecup (idrefertemp, idptamo, idsocio,principal, interes, desliza, mora, intxcob, mvxcob,moraxcob,ctap, ctaingrcol,ctamvcol,ctamoracol) values (@idrefertemp,@idptamo,@idsocio,@principal,@interes,@desliza,@mora,@intxcob,@mvxcob,@moraxcob,@ctap,@ctaingrcol,@ctamvcol,@ctamoracol)"
         Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
         comandoinsert.Parameters.AddWithValue("@idrefertemp", txtidrefertemp.Text)
         comandoinsert.Parameters.AddWithValue("@idptamo", txtahcta.Text)
-        comandoinsert.Parameters.AddWithValue("@idsocio", txtbenefi.Text)
+        comandoinsert.Parameters.AddWithValue("@idsocio", txtIdBeneSel.Text)
         comandoinsert.Parameters.AddWithValue("@principal", txtPrincipal.Text)
         comandoinsert.Parameters.AddWithValue("@interes", txtInt.Text)
         comandoinsert.Parameters.AddWithValue("@desliza", txtMval.Text)

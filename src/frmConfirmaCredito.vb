@@ -93,10 +93,10 @@ Public Class frmConfirmaCredito
         Dim fechinversa As String
 
 
-        ' Monthly: m is TextBox3 converted to Integer. The due date is the turn date plus m
+        ' Monthly: m is TextBox1 (the term) converted to Integer. The due date is the turn date plus m
         ' months, and tercantd is the number of days between the two dates.
         If ComboBox2.SelectedIndex = 3 Then
-            m = TextBox3.Text
+            m = TextBox1.Text
             fechcred = frmTurno.DateTimePicker1.Value
             fechcred = fechcred.AddMonths(m)
 
@@ -109,17 +109,17 @@ Public Class frmConfirmaCredito
             ' Yearly: the due date is the turn date plus m years. This branch keeps the time of
             ' day and does not do the string round trip.
             If ComboBox2.SelectedIndex = 4 Then
-                m = TextBox3.Text
+                m = TextBox1.Text
                 fechcred = frmTurno.DateTimePicker1.Value
                 fechver = fechcred.AddYears(m)
                 tercantd = DateDiff(DateInterval.Day, frmTurno.DateTimePicker1.Value, fechver)
 
             Else
 
-                ' Other frequencies: the day count is TextBox3 times days per period. For example,
+                ' Other frequencies: the day count is TextBox1 (the term) times days per period. For example,
                 ' 2 with Semanal (7) gives 14, so the due date is 14 days after the turn date.
-                tercantd = TextBox3.Text * termi
-                m = TextBox3.Text
+                tercantd = TextBox1.Text * termi
+                m = TextBox1.Text
                 fechcred = frmTurno.DateTimePicker1.Value
                 fechcred = fechcred.AddDays(tercantd)
 
@@ -295,7 +295,7 @@ Public Class frmConfirmaCredito
         comanda1.Parameters.AddWithValue("@mantval", CStr(ComboBox3.SelectedIndex))
         comanda1.Parameters.AddWithValue("@vence", fechver.ToString("yyyy-MM-dd"))
         comanda1.Parameters.AddWithValue("@plazo", CStr(tercantd))
-        comanda1.Parameters.AddWithValue("@frecuencia", TextBox3.Text)
+        comanda1.Parameters.AddWithValue("@frecuencia", TextBox1.Text)
         comanda1.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
         comanda1.Parameters.AddWithValue("@promotor", Frmacceso.Iduser.Text)
         comanda1.Parameters.AddWithValue("@periori", CStr(m))
