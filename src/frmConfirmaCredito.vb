@@ -102,9 +102,9 @@ Public Class frmConfirmaCredito
 
             fechinversa = fechcred.ToString("yyyy-MM-dd")
             ' Formatting to yyyy-MM-dd and converting back to Date drops the time of day from
-            ' fechver.
+            ' fechver, so the day count starts from the turn date without its time too.
             fechver = fechinversa
-            tercantd = DateDiff(DateInterval.Day, frmTurno.DateTimePicker1.Value, fechver)
+            tercantd = DateDiff(DateInterval.Day, frmTurno.DateTimePicker1.Value.Date, fechver)
         Else
             ' Yearly: the due date is the turn date plus m years. This branch keeps the time of
             ' day and does not do the string round trip.

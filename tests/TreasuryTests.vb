@@ -1,21 +1,166 @@
-''' <summary>The treasury: shift, pending invoices, cash and credit sales, loan repayments.</summary>
+''' <summary>The treasury: shift, pending invoices, cash and credit sales, loan repayments at the till.</summary>
 <Collection("UI")>
 Public Class TreasuryTests
+    Private cliente, otro, tdCredito, tdRecibo, facA, facB, ctaCaja, ctaClientes, ctaVentas, ctaCosto, ctaInvent, ctaPrest, ctaInt As Long
+
     Public Sub New()
         Ui.Reset()
+        Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) VALUES (CURDATE(), 36.5)")
+        tdCredito = Db.Exec("INSERT INTO tbltipodoc (codigo, consec, nombre, clasedoc, idempresa) VALUES ('FC', 0, 'Factura de Crédito', 7, 1)")
+        tdRecibo = Db.Exec("INSERT INTO tbltipodoc (codigo, consec, nombre, clasedoc, idempresa) VALUES ('RC', 4, 'Recibo de Caja', 25, 1)")
+        cliente = Db.Exec("INSERT INTO tblbeneficiarios (codigo, razonsocial) VALUES ('C1', 'Ana Pérez')")
+        otro = Db.Exec("INSERT INTO tblbeneficiarios (codigo, razonsocial) VALUES ('C2', 'Luis Mora')")
+        ctaCaja = Cuenta("1101", 1)
+        ctaClientes = Cuenta("1102", 5)
+        ctaPrest = Cuenta("1103", 4)
+        ctaInvent = Cuenta("1104", 0)
+        ctaVentas = Cuenta("4101", 0)
+        ctaInt = Cuenta("4201", 13)
+        ctaCosto = Cuenta("5101", 0)
+        Db.Exec("INSERT INTO tblvinculactasfac (idempresa, infinan, ingresoxdevaluacion, infinmora, clientes, ventas, costoventas, inventario) VALUES (1, @p0, @p0, @p0, @p1, @p2, @p3, @p4)", ctaInt, ctaClientes, ctaVentas, ctaCosto, ctaInvent)
+        facA = Factura(cliente, 400, 60, 0)
+        facB = Factura(otro, 100, 15, 0)
+        Factura(otro, 0, 15, 900) ' a purchase (frmCompras): not a sale to collect
+    End Sub
+
+    Private Function Cuenta(codigo As String, categoria As Integer) As Long
+        Return Db.Exec("INSERT INTO tblobjetodegastos (codigo, descripcion, det, categoria, idempresa) VALUES (@p0, @p0, 0, @p1, 1)", codigo, categoria)
+    End Function
+
+    Private Function Factura(cli As Long, salida As Decimal, iva As Decimal, entrada As Decimal) As Long
+        Dim id = Db.Exec("INSERT INTO tblfactura (nofactura, fecha, cliente, idempresa) VALUES ('F', CURDATE(), @p0, 1)", cli)
+        Db.Exec("INSERT INTO tbldetfactura (idfactura, subtotalsalida, iva, subtotalentrada) VALUES (@p0, @p1, @p2, @p3)", id, salida, iva, entrada)
+        Return id
+    End Function
+
+    ''' <summary>Main menu, Tesorería, a first shift with its series, as the cashier does.</summary>
+    Private Sub OpenShift()
+        Login()
+        ChooseBranch()
+        Click(F.Frmmain.btnTesoreria)
+        Dim turno = F.frmTurno
+        turno.ComboBox4.SelectedValue = CInt(tdCredito)
+        turno.ComboBox5.SelectedValue = CInt(tdRecibo)
+        Raise(turno.DateTimePicker1, "OnValidated")
+        Click(turno.Button1)
+    End Sub
+
+    Private Sub SelectInvoice(id As Long)
+        Dim grid = F.frmTesoreria.DataGridView1
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells(0).Value) = id).Cells(1)
+    End Sub
+
+    Private Function Pending() As List(Of Long)
+        Return F.frmTesoreria.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CLng(r.Cells(0).Value)).ToList()
+    End Function
+
+    ''' <summary>Opens frmpaga from frmIngresosTesoreria's button and receives the amounts.</summary>
+    Private Sub Pay(button As Button, mn As String, Optional dol As String = "0")
+        Click(F.frmTesoreria.btnIngresos)
+        Click(button)
+        F.frmpaga.txtMN.Text = mn
+        F.frmpaga.txtDol.Text = dol
+        Raise(F.frmpaga.txtDol, "OnValidated")
     End Sub
 
     <Fact>
-    Public Sub FirstShiftOpensAndShowsPendingInvoices()
+    Public Sub FirstShiftOpensAndListsPendingSales()
         Ui.Run(Sub()
-                   Login()
-                   ChooseBranch()
+                   OpenShift()
+                   Assert.True(F.frmTesoreria.Visible)
+                   Assert.Equal("36.5000", F.frmTurno.txtTCOfi.Text)
+                   Assert.Equal({facA, facB}, Pending())
+                   Assert.Equal("0", F.frmTesoreria.txtAPagar.Text)
+               End Sub)
+        Assert.Equal(CLng(tdCredito), CLng(Db.Scalar("SELECT misecfactcre FROM tblbeneficiarios WHERE id=1")))
+        Assert.Equal("Caja Principal", Db.Scalar("SELECT cajactual FROM tblbeneficiarios WHERE id=1"))
+        Ui.Run(Sub()
+                   ' a user whose shift is open goes straight to the treasury
+                   F.frmTesoreria.Close()
+                   F.frmTurno.Close()
                    Click(F.Frmmain.btnTesoreria)
-                   Dim turno = F.frmTurno
-                   Assert.True(turno.Visible)
-                   Click(turno.Button1)
                    Assert.True(F.frmTesoreria.Visible)
                End Sub)
-        Assert.Equal("Caja Principal", Db.Scalar("SELECT cajactual FROM tblbeneficiarios WHERE id=1"))
+    End Sub
+
+    <Fact>
+    Public Sub SelectingInvoicesFillsCustomerAndTotal()
+        Ui.Run(Sub()
+                   OpenShift()
+                   Dim t = F.frmTesoreria
+                   SelectInvoice(facB)
+                   t.DataGridView1.Rows(0).Selected = True
+                   Assert.Equal(575.0, CDbl(t.txtAPagar.Text))
+                   Assert.Equal(CStr(facB), t.txtIdFactura.Text)
+                   Assert.Equal(CStr(otro), t.txtIdBeneSel.Text)
+                   Assert.Equal("Luis Mora", t.txtBeneSel.Text)
+                   t.cargar()
+                   Assert.Equal("", t.txtIdFactura.Text)
+                   Assert.Equal("0", t.txtAPagar.Text)
+                   Assert.Equal(0, t.DataGridView1.SelectedRows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceCollectedInCashDropsOutOfTheList()
+        Ui.Run(Sub()
+                   OpenShift()
+                   SelectInvoice(facA)
+                   Pay(F.frmIngresosTesoreria.btnContado, "500")
+                   Assert.Equal("Ana Pérez", F.frmpaga.txtRecibiDe.Text)
+                   Assert.Equal("-40", F.frmpaga.txtCambio.Text)
+                   Click(F.frmpaga.Button1)
+                   Assert.Equal({facB}, Pending())
+               End Sub)
+        Assert.Equal(3, CInt(Db.Scalar("SELECT estado FROM tblfactura WHERE id=@p0", facA)))
+        Assert.Equal(0, CInt(Db.Scalar("SELECT estado FROM tblfactura WHERE id=@p0", facB)))
+    End Sub
+
+    <Fact>
+    Public Sub TooLittleReceivedIsRefusedAndDollarsCount()
+        Ui.Run(Sub()
+                   OpenShift()
+                   SelectInvoice(facA)
+                   F.frmTurno.txtCompraD.Text = "36.6"
+                   Pay(F.frmIngresosTesoreria.btnContado, "260", "5")
+                   Assert.Equal("443", F.frmpaga.txtTotalRec.Text)
+                   Assert.Equal("17", F.frmpaga.txtCambio.Text)
+                   Click(F.frmpaga.Button1)
+                   Assert.Contains("No ha recibido dinero suficiente para cancelar lo facturado", Ui.Messages)
+                   Assert.True(F.frmpaga.Visible)
+                   Assert.Equal({facA, facB}, Pending())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CreditSalePostsItsVoucherAndDropsOut()
+        Ui.Run(Sub()
+                   OpenShift()
+                   SelectInvoice(facA)
+                   Click(F.frmTesoreria.btnCredito)
+                   Dim c = F.frmConfirmaCredito
+                   Assert.Equal("36.5000", c.TextBox3.Text)
+                   Assert.Equal("30", c.TextBox1.Text)
+                   Click(c.Button1)
+                   Assert.Equal({facB}, Pending())
+               End Sub)
+        Dim cd = Db.Scalar("SELECT id FROM tblcomprobante WHERE tipodoc=@p0 AND estado=4 AND codigo='0000000001' AND tcd=36.5", tdCredito)
+        Assert.NotNull(cd)
+        Assert.Equal(3, CInt(Db.Scalar("SELECT estado FROM tblfactura WHERE id=@p0", facA)))
+        Assert.Equal("1102:460.00:0.00|5101:400.00:0.00|1104:0.00:400.00|4101:0.00:460.00", Db.Scalar("SELECT group_concat(concat(o.codigo,':',debe,':',haber) ORDER BY m.id SEPARATOR '|') FROM tblmovimientos m JOIN tblobjetodegastos o ON o.idobjgast=m.idcta WHERE idcd=@p0", cd))
+        Assert.Equal("30|30|30|5|" & CStr(cliente) & "|FC0000000001", Db.Scalar("SELECT concat_ws('|', DATEDIFF(vence, CURDATE()), plazo, frecuencia, fpago, benefi, ahcta) FROM tblmovimientos WHERE idcd=@p0 AND debe=460", cd))
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyCreditIsDueTermMonthsLater()
+        Ui.Run(Sub()
+                   OpenShift()
+                   SelectInvoice(facB)
+                   Click(F.frmTesoreria.btnCredito)
+                   F.frmConfirmaCredito.ComboBox2.SelectedIndex = 3
+                   F.frmConfirmaCredito.TextBox1.Text = "2"
+                   Click(F.frmConfirmaCredito.Button1)
+               End Sub)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblmovimientos WHERE idcta=@p0 AND vence=DATE_ADD(CURDATE(), INTERVAL 2 MONTH) AND plazo=DATEDIFF(vence, CURDATE()) AND periori=2", ctaClientes))
     End Sub
 End Class
