@@ -44,7 +44,7 @@ Public Class FrmAbonosClientesEnTesor
 
         ' Clearing the data source and all columns first stops a second search from appending
         ' another copy of the four computed columns, which would move columns 28 to 31.
-        DataGridView1.DataSource = ""
+        DataGridView1.DataSource = Nothing
         DataGridView1.Columns.Clear()
         Dim estilo As New DataGridViewCellStyle
         estilo.Font = New Font(DataGridView1.Font, FontStyle.Bold)
@@ -1194,7 +1194,7 @@ Public Class FrmAbonosClientesEnTesor
         conectarh.Close()
 
         ' Clearing the columns stops another Total column from being appended on each reservation.
-        DataGridView2.DataSource = ""
+        DataGridView2.DataSource = Nothing
         DataGridView2.Columns.Clear()
         Dim estilo As New DataGridViewCellStyle
         estilo.Font = New Font(DataGridView2.Font, FontStyle.Bold)

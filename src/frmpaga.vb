@@ -369,14 +369,13 @@ Public Class frmpaga
         Dim sqlmovcmd4 As MySqlCommand
         ' One credit line per tbltemprecup row of this reference that has a positive principal. It
         ' goes to that row's ctap, with the dollar column set to principal divided by the rate and
-        ' the row's idsocio and idptamo stored in benefi and ahcta. Here the date is passed
-        ' through CStr, so its text follows the current culture rather than the header's
-        ' yyyy-MM-dd.
+        ' the row's idsocio and idptamo stored in benefi and ahcta. The date is sent as
+        ' yyyy-MM-dd, as in the header.
         sqlmov2 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctap,'0',principal,'0',principal/@tc,idsocio,idptamo,@fechaop from tbltemprecup where idrefertemp=@ref And principal>0"
         sqlmovcmd4 = New MySqlCommand(sqlmov2, conectarh)
         sqlmovcmd4.Parameters.AddWithValue("@idcd", TextBox9.Text)
         sqlmovcmd4.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd4.Parameters.AddWithValue("@fechaop", CStr(frmTurno.DateTimePicker1.Value))
+        sqlmovcmd4.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
         sqlmovcmd4.Parameters.AddWithValue("@ref", reftemporal)
         sqlmovcmd4.ExecuteNonQuery()
         sqlmovcmd4.Dispose()
@@ -391,7 +390,7 @@ Public Class frmpaga
         sqlmovcmd3 = New MySqlCommand(sqlmov3, conectarh)
         sqlmovcmd3.Parameters.AddWithValue("@idcd", TextBox9.Text)
         sqlmovcmd3.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd3.Parameters.AddWithValue("@fechaop", CStr(frmTurno.DateTimePicker1.Value))
+        sqlmovcmd3.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
         sqlmovcmd3.Parameters.AddWithValue("@ref", reftemporal)
         sqlmovcmd3.ExecuteNonQuery()
         sqlmovcmd3.Dispose()
@@ -405,7 +404,7 @@ Public Class frmpaga
         sqlmovcmd5 = New MySqlCommand(sqlmov4, conectarh)
         sqlmovcmd5.Parameters.AddWithValue("@idcd", TextBox9.Text)
         sqlmovcmd5.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd5.Parameters.AddWithValue("@fechaop", CStr(frmTurno.DateTimePicker1.Value))
+        sqlmovcmd5.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
         sqlmovcmd5.Parameters.AddWithValue("@ref", reftemporal)
         sqlmovcmd5.ExecuteNonQuery()
         sqlmovcmd5.Dispose()
@@ -420,7 +419,7 @@ Public Class frmpaga
         sqlmovcmd6 = New MySqlCommand(sqlmov5, conectarh)
         sqlmovcmd6.Parameters.AddWithValue("@idcd", TextBox9.Text)
         sqlmovcmd6.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd6.Parameters.AddWithValue("@fechaop", CStr(frmTurno.DateTimePicker1.Value))
+        sqlmovcmd6.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
         sqlmovcmd6.Parameters.AddWithValue("@ref", reftemporal)
         sqlmovcmd6.ExecuteNonQuery()
         sqlmovcmd6.Dispose()

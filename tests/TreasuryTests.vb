@@ -163,4 +163,46 @@ Public Class TreasuryTests
                End Sub)
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblmovimientos WHERE idcta=@p0 AND vence=DATE_ADD(CURDATE(), INTERVAL 2 MONTH) AND plazo=DATEDIFF(vence, CURDATE()) AND periori=2", ctaClientes))
     End Sub
+
+    ''' <summary>A placed loan: its voucher (posted) and the debit line with the loan's terms.</summary>
+    Private Sub Prestamo(ahcta As String, benefi As Long)
+        Dim cd = Db.Exec("INSERT INTO tblcomprobante (idsucursal, fecha, estado) VALUES (1, CURDATE() - INTERVAL 30 DAY, 4)")
+        Db.Exec("INSERT INTO tblmovimientos (idcd, idcta, debe, benefi, ahcta, fechaop, vence, fpago, tasa, mora, plazo, frecuencia, idcctaintereses, idcctamv, idcctaimora) VALUES (@p0, @p1, 12000, @p2, @p3, CURDATE() - INTERVAL 30 DAY, CURDATE() + INTERVAL 330 DAY, 3, 12, 36, 360, 12, @p4, @p4, @p4)", cd, ctaPrest, benefi, ahcta, ctaInt)
+    End Sub
+
+    <Fact>
+    Public Sub LoanRepaymentReservedAndCompletedPostsItsVoucher()
+        Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) VALUES (CURDATE() - INTERVAL 30 DAY, 36)")
+        Prestamo("PR0001", cliente)
+        Prestamo("PR0002", otro)
+        Ui.Run(Sub()
+                   OpenShift()
+                   Click(F.frmTesoreria.btnIngresos)
+                   Click(F.frmIngresosTesoreria.btnAbonos)
+                   Dim a = F.FrmAbonosClientesEnTesor
+                   a.TextBox1.Text = "PR"
+                   Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                   Raise(a.TextBox1, "OnLeave")
+                   Assert.Equal(2, a.DataGridView1.Rows.Count)
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   ' cuota 12000/12; 30 days of 12% on 12000; 12000 at 36 revalued at 36.5; a day of 36% on the cuota
+                   Assert.Equal({"1000", "120", "166.67", "1"}, {a.txtPrincipal.Text, a.txtInt.Text, a.txtMval.Text, a.txtMora.Text})
+                   a.txtMval.Text = "0"
+                   Click(a.Button3)
+                   Assert.Equal("1,121.00", a.Label13.Text)
+                   Click(a.Button1)
+                   Assert.Equal("Ana Pérez", F.frmpaga.txtRecibiDe.Text)
+                   F.frmpaga.txtMN.Text = "1121"
+                   Raise(F.frmpaga.txtMN, "OnValidated")
+                   Assert.Equal("0", F.frmpaga.txtCambio.Text)
+                   Click(F.frmpaga.Button1)
+               End Sub)
+        Dim cd = Db.Scalar("SELECT id FROM tblcomprobante WHERE tipodoc=@p0 AND codigo='0000000005' AND fecha=CURDATE()", tdRecibo)
+        Assert.NotNull(cd)
+        Assert.Equal(5, CInt(Db.Scalar("SELECT consec FROM tbltipodoc WHERE id=@p0", tdRecibo)))
+        Assert.Equal("1121.00:0.00::0|0.00:1000.00:PR0001:" & cliente & "|0.00:120.00:PR0001:" & cliente & "|0.00:1.00:PR0001:" & cliente,
+                     Db.Scalar("SELECT group_concat(concat_ws(':', debe, haber, ahcta, benefi) ORDER BY id SEPARATOR '|') FROM tblmovimientos WHERE idcd=@p0", cd))
+        Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblmovimientos WHERE idcd=@p0 AND haber>0 AND fechaop<>CURDATE()", cd))
+        Assert.Equal(11000D, CDec(Db.Scalar("SELECT sum(debe-haber) FROM tblmovimientos WHERE ahcta='PR0001' AND idcta=@p0", ctaPrest)))
+    End Sub
 End Class
