@@ -19,6 +19,8 @@ Partial Class Frmmain
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtfrmDesde = New System.Windows.Forms.TextBox()
+        Me.btnContabilidad = New System.Windows.Forms.Button()
+        Me.btnElementos = New System.Windows.Forms.Button()
         Me.btnTesoreria = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -38,12 +40,30 @@ Partial Class Frmmain
         Me.txtfrmDesde.Text = "0"
         Me.txtfrmDesde.Visible = False
         '
+        'btnContabilidad
+        '
+        Me.btnContabilidad.Location = New System.Drawing.Point(12, 40)
+        Me.btnContabilidad.Name = "btnContabilidad"
+        Me.btnContabilidad.Size = New System.Drawing.Size(110, 30)
+        Me.btnContabilidad.TabIndex = 2
+        Me.btnContabilidad.Text = "Contabilidad"
+        Me.btnContabilidad.UseVisualStyleBackColor = True
+        '
+        'btnElementos
+        '
+        Me.btnElementos.Location = New System.Drawing.Point(130, 40)
+        Me.btnElementos.Name = "btnElementos"
+        Me.btnElementos.Size = New System.Drawing.Size(110, 30)
+        Me.btnElementos.TabIndex = 3
+        Me.btnElementos.Text = "Elementos"
+        Me.btnElementos.UseVisualStyleBackColor = True
+        '
         'btnTesoreria
         '
         Me.btnTesoreria.Location = New System.Drawing.Point(130, 120)
         Me.btnTesoreria.Name = "btnTesoreria"
         Me.btnTesoreria.Size = New System.Drawing.Size(110, 30)
-        Me.btnTesoreria.TabIndex = 2
+        Me.btnTesoreria.TabIndex = 4
         Me.btnTesoreria.Text = "Tesorería"
         Me.btnTesoreria.UseVisualStyleBackColor = True
         '
@@ -52,6 +72,8 @@ Partial Class Frmmain
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(484, 261)
+        Me.Controls.Add(Me.btnElementos)
+        Me.Controls.Add(Me.btnContabilidad)
         Me.Controls.Add(Me.btnTesoreria)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
@@ -65,5 +87,7 @@ Partial Class Frmmain
 
     Friend WithEvents Label1 As Label
     Friend WithEvents txtfrmDesde As TextBox
+    Friend WithEvents btnContabilidad As Button
+    Friend WithEvents btnElementos As Button
     Friend WithEvents btnTesoreria As Button
 End Class
