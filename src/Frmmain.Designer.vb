@@ -24,6 +24,7 @@ Partial Class Frmmain
         Me.btnContabilidad = New System.Windows.Forms.Button()
         Me.btnElementos = New System.Windows.Forms.Button()
         Me.btnCreditos = New System.Windows.Forms.Button()
+        Me.btnTesoreria = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -47,7 +48,7 @@ Partial Class Frmmain
         Me.btnInventarios.Location = New System.Drawing.Point(12, 80)
         Me.btnInventarios.Name = "btnInventarios"
         Me.btnInventarios.Size = New System.Drawing.Size(110, 30)
-        Me.btnInventarios.TabIndex = 4
+        Me.btnInventarios.TabIndex = 6
         Me.btnInventarios.Text = "Inventarios"
         Me.btnInventarios.UseVisualStyleBackColor = True
         '
@@ -56,7 +57,7 @@ Partial Class Frmmain
         Me.btnPersonal.Location = New System.Drawing.Point(130, 80)
         Me.btnPersonal.Name = "btnPersonal"
         Me.btnPersonal.Size = New System.Drawing.Size(110, 30)
-        Me.btnPersonal.TabIndex = 5
+        Me.btnPersonal.TabIndex = 7
         Me.btnPersonal.Text = "Personal"
         Me.btnPersonal.UseVisualStyleBackColor = True
         '
@@ -87,6 +88,15 @@ Partial Class Frmmain
         Me.btnCreditos.Text = "Créditos"
         Me.btnCreditos.UseVisualStyleBackColor = True
         '
+        'btnTesoreria
+        '
+        Me.btnTesoreria.Location = New System.Drawing.Point(130, 120)
+        Me.btnTesoreria.Name = "btnTesoreria"
+        Me.btnTesoreria.Size = New System.Drawing.Size(110, 30)
+        Me.btnTesoreria.TabIndex = 5
+        Me.btnTesoreria.Text = "Tesorería"
+        Me.btnTesoreria.UseVisualStyleBackColor = True
+        '
         'Frmmain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -97,6 +107,7 @@ Partial Class Frmmain
         Me.Controls.Add(Me.btnElementos)
         Me.Controls.Add(Me.btnContabilidad)
         Me.Controls.Add(Me.btnCreditos)
+        Me.Controls.Add(Me.btnTesoreria)
         Me.Controls.Add(Me.txtfrmDesde)
         Me.Controls.Add(Me.Label1)
         Me.Name = "Frmmain"
@@ -114,4 +125,5 @@ Partial Class Frmmain
     Friend WithEvents btnContabilidad As Button
     Friend WithEvents btnElementos As Button
     Friend WithEvents btnCreditos As Button
+    Friend WithEvents btnTesoreria As Button
 End Class

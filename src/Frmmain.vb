@@ -13,6 +13,10 @@ Public Class Frmmain
         Frmcuentasxcob.Show()
     End Sub
 
+    Private Sub btnTesoreria_Click(sender As Object, e As EventArgs) Handles btnTesoreria.Click
+        frmTurno.Show()
+    End Sub
+
     Private Sub Frmmain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Frmacceso.Close()
     End Sub
