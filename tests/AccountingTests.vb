@@ -214,26 +214,6 @@ Public Class AccountingTests
                End Sub)
     End Sub
 
-    ''' <summary>Runs a step whose "Está seguro" question is answered Yes, from a thread that watches for it (the harness would close it).</summary>
-    Private Sub AnswerYes(paso As Action)
-        Dim fin As Boolean = False
-        Dim texto = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim vigia As New Threading.Thread(Sub()
-                                              While Not fin
-                                                  Try
-                                                      For Each box In Application.OpenForms.Cast(Of Form).ToArray()
-                                                          If box.GetType().Name = "MessageBoxForm" AndAlso CStr(box.GetType().GetField("msgbox_text", texto).GetValue(box)).StartsWith("Está seguro") Then box.DialogResult = DialogResult.Yes
-                                                      Next
-                                                  Catch ex As InvalidOperationException
-                                                  End Try
-                                              End While
-                                          End Sub)
-        vigia.Start()
-        paso()
-        fin = True
-        vigia.Join()
-    End Sub
-
     ''' <summary>Enters the grid's row whose column 1 holds the code, as a click on it does.</summary>
     Private Sub EnterRow(grid As DataGridView, codigo As String)
         Dim fila = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = codigo)
@@ -289,10 +269,11 @@ Public Class AccountingTests
                    Assert.Equal("Depósito del Local", Db.Scalar("SELECT descripcion FROM tblobjetodegastos WHERE codigo='6101'"))
 
                    EnterRow(cat.DataGridView1, "61")
-                   AnswerYes(Sub() Click(cat.Button1))
+                   Ui.Answer = DialogResult.Yes
+                   Click(cat.Button1)
                    Assert.Contains("No se puede eliminar por que hay cuentas relacionadas utilizando este elemento", Ui.Messages)
                    EnterRow(cat.DataGridView1, "5101")
-                   AnswerYes(Sub() Click(cat.Button1))
+                   Click(cat.Button1)
                    Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblobjetodegastos WHERE codigo='5101'"))
                    Click(cat.Button3)
                    Assert.True(F.rptcatalogo.Visible)
@@ -327,10 +308,11 @@ Public Class AccountingTests
                    Assert.Equal("Cuentas de Orden Deudoras 2", Db.Scalar("SELECT concat(elemento,' ',tipoelem) FROM tblelementos WHERE id=@p0", id))
 
                    EnterRow(el.DataGridView1, "1")
-                   AnswerYes(Sub() Click(el.Button1))
+                   Ui.Answer = DialogResult.Yes
+                   Click(el.Button1)
                    Assert.Contains("No se puede eliminar por que hay cuentas contables utilizando este elemento", Ui.Messages)
                    EnterRow(el.DataGridView1, "7")
-                   AnswerYes(Sub() Click(el.Button1))
+                   Click(el.Button1)
                    Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblelementos WHERE id=@p0", id))
                End Sub)
     End Sub
