@@ -53,6 +53,16 @@ Public Class CreditTests
                    Click(p.Button1)
                    Assert.Equal("500.00", p.Label7.Text)
                    Assert.Equal("500.00", c.TextBox11.Text)
+                   p.txtCuenta.Text = CStr(cashCta)
+                   p.txtTercero.Text = CStr(client)
+                   p.TextBox3.Text = "200"
+                   Click(p.Button1)
+                   p.DataGridView1.ClearSelection()
+                   p.DataGridView1.Rows(1).Selected = True
+                   Ui.Answer = DialogResult.Yes
+                   Click(p.Button2)
+                   Ui.Answer = DialogResult.None
+                   Assert.Equal("500.00", CStr(Db.Scalar("SELECT sum(valorxp) FROM tbltempxpagar")))
                    p.Close()
                    Dim refer = c.idrefertemp.Text
 
