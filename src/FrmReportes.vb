@@ -42,7 +42,7 @@ Public Class FrmReportes
         For Each columna As DataGridViewColumn In DataGridView1.Columns
             columna.DefaultCellStyle.Format = "##,##0.00"
         Next
-        DataGridView1.Columns(1).Width = 250
+        DataGridView1.Columns(If(Frmcontab.txttipor.Text = "0", 1, 2)).Width = 250
 
         ' The totals line: the Balanza's debits and credits, or each group's balance.
         Dim totales As New Dictionary(Of String, Double)

@@ -11,6 +11,8 @@ Public Class Frmmain
 
     Private Sub btnCreditos_Click(sender As Object, e As EventArgs) Handles btnCreditos.Click
         Frmcuentasxcob.Show()
+        ' Shown again, the list takes the credits posted since (e.g. placements of a voucher).
+        Frmcuentasxcob.Cargar()
     End Sub
 
     Private Sub btnTesoreria_Click(sender As Object, e As EventArgs) Handles btnTesoreria.Click
