@@ -42,11 +42,7 @@ Public Class Frmcomprobante
     ''' </summary>
     Public Shadows Sub Show()
         MyBase.Show()
-        TextBox4.Text = ""
-        TextBox7.Text = ""
-        TextBox8.Text = ""
-        TextBox5.Text = "0.00"
-        TextBox6.Text = "0.00"
+        Limpiarlinea()
         TextBox10.Text = ""
         If Frmcontab.idcdsel.Text = "0" Then
             TextBox1.Text = ""
@@ -72,6 +68,15 @@ Public Class Frmcomprobante
             End If
         End If
         Cargarlineas()
+    End Sub
+
+    ''' <summary>Empties the line being entered: its account and its amounts.</summary>
+    Private Sub Limpiarlinea()
+        TextBox4.Text = ""
+        TextBox7.Text = ""
+        TextBox8.Text = ""
+        TextBox5.Text = "0.00"
+        TextBox6.Text = "0.00"
     End Sub
 
     ''' <summary>The dollar rate recorded in tblcambio for the voucher's date, or empty.</summary>
@@ -183,11 +188,7 @@ Public Class Frmcomprobante
             End If
         Else
             Insertamov()
-            TextBox4.Text = ""
-            TextBox7.Text = ""
-            TextBox8.Text = ""
-            TextBox5.Text = "0.00"
-            TextBox6.Text = "0.00"
+            Limpiarlinea()
             TextBox4.Focus()
             Frmcontab.Button9_Click(Nothing, Nothing)
         End If

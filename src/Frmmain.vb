@@ -10,9 +10,10 @@ Public Class Frmmain
     End Sub
 
     Private Sub btnCreditos_Click(sender As Object, e As EventArgs) Handles btnCreditos.Click
+        ' Shown again, the list takes the credits posted since (e.g. placements of a voucher); a
+        ' new one loads them itself.
+        If Frmcuentasxcob.Visible Then Frmcuentasxcob.Cargar()
         Frmcuentasxcob.Show()
-        ' Shown again, the list takes the credits posted since (e.g. placements of a voucher).
-        Frmcuentasxcob.Cargar()
     End Sub
 
     Private Sub btnTesoreria_Click(sender As Object, e As EventArgs) Handles btnTesoreria.Click
