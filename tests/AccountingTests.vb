@@ -30,9 +30,7 @@ Public Class AccountingTests
     End Function
 
     Private Sub OpenContab()
-        Login()
-        ChooseBranch()
-        Click(F.Frmmain.btnContabilidad)
+        OpenMenu(Function(m) m.btnContabilidad)
         F.Frmcontab.ComboBox1.SelectedValue = CInt(tipodoc)
     End Sub
 

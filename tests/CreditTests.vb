@@ -15,9 +15,7 @@ Public Class CreditTests
 
     ''' <summary>Créditos, new credit: the form as the user fills it, client picked from the search.</summary>
     Private Function NewCredit(tipo As Integer, frecuencia As Integer, cuotas As Integer, inicio As Date) As WELROTIX.FrmcuentasxcCredito
-        Login()
-        ChooseBranch()
-        Click(F.Frmmain.btnCreditos)
+        OpenMenu(Function(m) m.btnCreditos)
         Click(F.Frmcuentasxcob.Button1)
         Dim c = F.FrmcuentasxcCredito
         c.TextBox1.Text = "Ana"
@@ -143,9 +141,7 @@ Public Class CreditTests
     <Fact>
     Public Sub PlacementAndRepaymentAreLoanLinesOfTheVoucher()
         Ui.Run(Sub()
-                   Login()
-                   ChooseBranch()
-                   Click(F.Frmmain.btnContabilidad)
+                   OpenMenu(Function(m) m.btnContabilidad)
                    Click(F.Frmcontab.Button3)
                    Dim v = F.Frmcomprobante
                    v.TextBox3.Text = "Desembolso a Ana"
@@ -197,9 +193,7 @@ Public Class CreditTests
         Const terms = "SELECT concat_ws(' ', fechaop, vence, plazo, fpago, tasa, mora, mantval, fondo, actividad, destino, rubro, frecuencia, periori, tipocartera, situacion, plazos) FROM tblmovimientos WHERE id=@p0"
         Dim before = Db.Scalar(terms, idmov)
         Ui.Run(Sub()
-                   Login()
-                   ChooseBranch()
-                   Click(F.Frmmain.btnCreditos)
+                   OpenMenu(Function(m) m.btnCreditos)
                    Dim list = F.Frmcuentasxcob
                    list.DataGridView1.CurrentCell = list.DataGridView1.Rows(0).Cells(0)
                    Click(list.Button3)

@@ -120,22 +120,24 @@ Public Module Db
 
     ''' <summary>Runs a statement with @p0, @p1... taken from the values; returns the last insert id.</summary>
     Public Function Exec(sql As String, ParamArray values() As Object) As Long
-        Using c = Open(), cmd As New MySqlCommand(sql, c)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
+        Using c = Open(), cmd = Command(c, sql, values)
             cmd.ExecuteNonQuery()
             Return cmd.LastInsertedId
         End Using
     End Function
 
     Public Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Using c = Open(), cmd As New MySqlCommand(sql, c)
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
+        Using c = Open(), cmd = Command(c, sql, values)
             Return cmd.ExecuteScalar()
         End Using
+    End Function
+
+    Private Function Command(c As MySqlConnection, sql As String, values() As Object) As MySqlCommand
+        Dim cmd As New MySqlCommand(sql, c)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
     End Function
 End Module
 
@@ -159,5 +161,12 @@ Friend Module Session
     Public Sub ChooseBranch(Optional id As Integer = 1)
         F.frmselesucur.ListBox1.SelectedValue = id
         Click(F.frmselesucur.Button1)
+    End Sub
+
+    ''' <summary>Logs in, chooses branch 1 and clicks the main menu's button of a module.</summary>
+    Public Sub OpenMenu(button As Func(Of WELROTIX.Frmmain, Button))
+        Login()
+        ChooseBranch()
+        Click(button(F.Frmmain))
     End Sub
 End Module

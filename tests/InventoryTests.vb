@@ -11,9 +11,7 @@ Public Class InventoryTests
     End Sub
 
     Private Function OpenInventarios() As frminventarios
-        Login()
-        ChooseBranch()
-        Click(F.Frmmain.btnInventarios)
+        OpenMenu(Function(m) m.btnInventarios)
         Return F.frminventarios
     End Function
 

@@ -6,9 +6,7 @@ Public Class PeopleTests
     End Sub
 
     Private Function OpenPersonal() As frmrrhh
-        Login()
-        ChooseBranch()
-        Click(F.Frmmain.btnPersonal)
+        OpenMenu(Function(m) m.btnPersonal)
         Return F.frmrrhh
     End Function
 

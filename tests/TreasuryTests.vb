@@ -35,9 +35,7 @@ Public Class TreasuryTests
 
     ''' <summary>Main menu, Tesorería, a first shift with its series, as the cashier does.</summary>
     Private Sub OpenShift()
-        Login()
-        ChooseBranch()
-        Click(F.Frmmain.btnTesoreria)
+        OpenMenu(Function(m) m.btnTesoreria)
         Dim turno = F.frmTurno
         turno.ComboBox4.SelectedValue = CInt(tdCredito)
         turno.ComboBox5.SelectedValue = CInt(tdRecibo)
