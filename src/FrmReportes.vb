@@ -33,11 +33,20 @@ Public Class FrmReportes
         Dim da As New MySqlDataAdapter(consulta, conectarh)
         da.SelectCommand.Parameters.AddWithValue("@idsucursal", CStr(frmselesucur.ListBox1.SelectedValue))
         da.SelectCommand.Parameters.AddWithValue("@hasta", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        ' Groups 1 Activo, 2 Pasivo, 3 Capital make the Balance General; 4 Ingresos and 5 Gastos the result.
+        ' Groups 1 Activo, 2 Pasivo, 3 Capital make the Balance General, 4 Ingresos and 5 Gastos the result.
         da.SelectCommand.Parameters.AddWithValue("@grupode", If(Frmcontab.txttipor.Text = "1", 4, 1))
-        da.SelectCommand.Parameters.AddWithValue("@grupoa", If(Frmcontab.txttipor.Text = "1", 5, 3))
+        da.SelectCommand.Parameters.AddWithValue("@grupoa", 5)
         Dim dt As New DataTable
         da.Fill(dt)
+        If Frmcontab.txttipor.Text = "2" Then
+            ' The Balance General shows the period's result (Ingresos less Gastos) as one line.
+            Dim resultado As Double = 0
+            For Each fila As DataRow In dt.Select("Grupo IN ('Ingresos', 'Gastos')")
+                resultado += If(fila("Grupo") = "Ingresos", 1, -1) * CDbl(fila("Saldo"))
+                dt.Rows.Remove(fila)
+            Next
+            dt.Rows.Add("Resultado", "", "Resultado del período", resultado)
+        End If
         DataGridView1.DataSource = dt
         For Each columna As DataGridViewColumn In DataGridView1.Columns
             columna.DefaultCellStyle.Format = "##,##0.00"

@@ -57,12 +57,14 @@ Public Class Frmacceso
                 If datos2.HasRows = True Then
                     datos2.Read()
                     utcuser.Text = datos2.GetString("fecha")
+                    Fecha_Limite = datos2.GetDateTime("fecha")
                 End If
 
                 conecta.conn.Close()
                 datos2.Dispose()
 
                 fechafin = False
+                Fecha_Actual = Today
 
                 If Fecha_Actual.Date > Fecha_Limite.Date Then
                     frmtc.Show()

@@ -295,6 +295,7 @@ Public Class Frmcomprobante
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Frmcontab.idcdsel.Text = TextBox9.Text
+        rptcomprobante.Close()
         rptcomprobante.Show()
         Frmcontab.Button9_Click(Nothing, Nothing)
     End Sub

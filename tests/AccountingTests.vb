@@ -81,6 +81,19 @@ Public Class AccountingTests
                    Click(form.Button4)
                    Assert.Equal(id.ToString, F.Frmcontab.idcdsel.Text)
                    Assert.Equal(2, F.rptcomprobante.ReportViewer1.Grid.Rows.Count)
+
+                   ' A second voucher printed while the first one's viewer is open shows its own lines.
+                   Click(F.Frmcontab.Button3)
+                   form.ComboBox1.SelectedValue = CInt(tipodoc)
+                   form.TextBox3.Text = "Pago de sueldos"
+                   Linea("5101", "250", "0.00")
+                   Linea("1101", "0.00", "250")
+                   Click(form.Button2)
+                   Click(form.Button4)
+                   Dim visor = F.rptcomprobante.ReportViewer1.Grid
+                   Assert.Equal(2, visor.Rows.Count)
+                   Assert.Equal(form.TextBox9.Text, visor.Rows(0).Cells("id").Value.ToString)
+                   Assert.Equal("5101 Sueldos", visor.Rows(0).Cells("cuenta").Value)
                End Sub)
     End Sub
 
@@ -197,7 +210,8 @@ Public Class AccountingTests
                    Assert.Equal("Ingresos: 300.00   Gastos: 120.00   Resultado: 180.00", rep.Label2.Text)
                    Click(F.Frmcontab.Button8)
                    Assert.Equal("Balance General", rep.Text)
-                   Assert.Equal("Activo: 1,380.00   Pasivo: 200.00   Capital: 1,000.00   ", rep.Label2.Text)
+                   Assert.Equal("Activo: 1,380.00   Pasivo: 200.00   Capital: 1,000.00   Resultado: 180.00   ", rep.Label2.Text)
+                   Assert.Equal("Resultado del período", rep.DataGridView1.Rows(rep.DataGridView1.Rows.Count - 1).Cells("Elemento").Value)
                End Sub)
     End Sub
 

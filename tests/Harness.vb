@@ -150,7 +150,9 @@ Friend Module Session
         End Get
     End Property
 
-    Public Sub Login(Optional user As String = "admin", Optional password As String = "admin")
+    ''' <summary>Logs in; unless told not to, the day first gets a rate if it has none, so that the branch list follows.</summary>
+    Public Sub Login(Optional user As String = "admin", Optional password As String = "admin", Optional withRate As Boolean = True)
+        If withRate Then Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) SELECT CURDATE(), 36.5 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM tblcambio WHERE fecha=CURDATE())")
         F.Frmacceso.Show()
         F.Frmacceso.bdato.Text = Db.Name
         F.Frmacceso.TextBox1.Text = user

@@ -37,16 +37,26 @@ Public Class RateAndRegistrationTests
     End Sub
 
     <Fact>
-    Public Sub RateRecordedInFrmtcThenBranchPicker()
+    Public Sub LoginWithoutTodaysRateAsksForItThenShowsBranches()
         Ui.Run(Sub()
-                   Login()
-                   F.frmselesucur.Hide()
-                   F.frmtc.Show()
+                   Login(withRate:=False)
+                   Assert.True(F.frmtc.Visible)
+                   Assert.False(F.frmselesucur.Visible)
+                   Click(F.frmtc.Button1)
+                   Assert.Contains("Digite el tipo de cambio", Ui.Messages)
                    F.frmtc.TextBox1.Text = "36.62"
                    Click(F.frmtc.Button1)
                    Assert.True(F.frmselesucur.Visible)
+                   Assert.False(F.frmtc.Visible)
+                   Assert.Equal(36.62D, CDec(Db.Scalar("SELECT cambiodolar FROM tblcambio WHERE fecha=CURDATE()")))
+
+                   ' With today's rate there, the next login goes straight to the branch list.
+                   F.frmselesucur.Hide()
+                   Login(withRate:=False)
+                   Assert.True(F.frmselesucur.Visible)
+                   Assert.False(F.frmtc.Visible)
                End Sub)
-        Assert.Equal(36.62D, CDec(Db.Scalar("SELECT cambiodolar FROM tblcambio WHERE fecha=CURDATE()")))
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblcambio"))
     End Sub
 
     <Fact>
