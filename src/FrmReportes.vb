@@ -38,14 +38,14 @@ Public Class FrmReportes
         da.SelectCommand.Parameters.AddWithValue("@grupoa", 5)
         Dim dt As New DataTable
         da.Fill(dt)
-        If Frmcontab.txttipor.Text = "2" Then
-            ' The Balance General shows the period's result (Ingresos less Gastos) as one line.
-            Dim resultado As Double = 0
+        ' The period's result, Ingresos less Gastos; the Balance General shows it as one line in their place.
+        Dim resultado As Double = 0
+        If Frmcontab.txttipor.Text <> "0" Then
             For Each fila As DataRow In dt.Select("Grupo IN ('Ingresos', 'Gastos')")
                 resultado += If(fila("Grupo") = "Ingresos", 1, -1) * CDbl(fila("Saldo"))
-                dt.Rows.Remove(fila)
+                If Frmcontab.txttipor.Text = "2" Then dt.Rows.Remove(fila)
             Next
-            dt.Rows.Add("Resultado", "", "Resultado del período", resultado)
+            If Frmcontab.txttipor.Text = "2" Then dt.Rows.Add("Resultado", "", "Resultado del período", resultado)
         End If
         DataGridView1.DataSource = dt
         For Each columna As DataGridViewColumn In DataGridView1.Columns
@@ -68,7 +68,6 @@ Public Class FrmReportes
             Label2.Text &= total.Key & ": " & total.Value.ToString("##,##0.00") & "   "
         Next
         If Frmcontab.txttipor.Text = "1" Then
-            Dim resultado As Double = If(totales.ContainsKey("Ingresos"), totales("Ingresos"), 0) - If(totales.ContainsKey("Gastos"), totales("Gastos"), 0)
             Label2.Text &= "Resultado: " & resultado.ToString("##,##0.00")
         End If
     End Sub
