@@ -15,7 +15,8 @@ USE welrotix_contabasic;
 -- ---------------------------------------------------------------------------------------
 
 -- Beneficiaries: customers, suppliers, staff and the program's users (idroll > 1 may log in,
--- 5 is the administrator). Written by frmbenefi (codigo .. password, idroll) and frmTurno
+-- 5 is the administrator). Written by frmbenefi (codigo .. password, idroll; the password as
+-- Frmacceso.HashPassword's salted hash, "salt:hash") and frmTurno
 -- (cash desk fields). The login reads id, idempresa, pagina, idroll, razonsocial with GetString,
 -- so none of them may be NULL.
 CREATE TABLE IF NOT EXISTS tblbeneficiarios (
@@ -391,12 +392,12 @@ CREATE TABLE IF NOT EXISTS tbldetfactura (
 INSERT IGNORE INTO tblsucursal (id, descripcion, idempresa) VALUES
   (1, 'Casa Matriz', 1);
 
--- The administrator (idroll 5), who may log in with admin / admin; also a cashier (empl 1)
+-- The administrator (idroll 5), who may log in with admin / admin (the hash of "admin"); also a cashier (empl 1)
 -- of branch 1, so frmTurno can open a shift for them.
 INSERT IGNORE INTO tblbeneficiarios
   (id, codigo, razonsocial, cedula, telefonos, direccion, usuario, `password`, idroll,
    idempresa, pagina, idsucursal, empl) VALUES
-  (1, '0000000001', 'Administrador', '', '', '', 'admin', 'admin', 5, 1, 1, 1, 1);
+  (1, '0000000001', 'Administrador', '', '', '', 'admin', 'EF4hRKF6j5SAYcEgEtmbsQ==:8y+EAFVzeAL38xrnfN2kD3M6WEy4nMa/fagKEhj/IBU=', 5, 1, 1, 1, 1);
 
 -- The administrator may enter branch 1.
 INSERT IGNORE INTO tblaccesosucursal (id, idbeneficiario, idsucursal) VALUES

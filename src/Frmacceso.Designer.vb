@@ -159,9 +159,10 @@ Partial Class Frmacceso
         '
         Me.pwd.Location = New System.Drawing.Point(206, 220)
         Me.pwd.Name = "pwd"
+        Me.pwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.pwd.Size = New System.Drawing.Size(68, 20)
         Me.pwd.TabIndex = 17
-        Me.pwd.Text = "CHANGE_ME"
+        Me.pwd.Text = My.Settings.DbPassword
         '
         'bdato
         '
@@ -185,7 +186,7 @@ Partial Class Frmacceso
         Me.user.Name = "user"
         Me.user.Size = New System.Drawing.Size(68, 20)
         Me.user.TabIndex = 19
-        Me.user.Text = "root"
+        Me.user.Text = My.Settings.DbUser
         '
         'TextBox4
         '

@@ -27,13 +27,11 @@ Public Class Frmacceso
 
         Try
             conecta.Conectar()
-            slqstm = "SELECT * FROM tblbeneficiarios WHERE idroll>1 And usuario=@usuario and password=@password"
+            slqstm = "SELECT * FROM tblbeneficiarios WHERE idroll>1 And usuario=@usuario"
             comando = New MySqlCommand(slqstm, conecta.conn)
             comando.Parameters.AddWithValue("@usuario", TextBox1.Text)
-            comando.Parameters.AddWithValue("@password", TextBox2.Text)
             datos = comando.ExecuteReader
-            If datos.HasRows = True Then
-                datos.Read()
+            If datos.HasRows = True AndAlso datos.Read() AndAlso HashPassword(TextBox2.Text, datos.GetString("password")) = datos.GetString("password") Then
                 Iduser.Text = datos.GetString("id")
                 idempresa.Text = datos.GetString("idempresa")
                 pagina.Text = datos.GetString("pagina")
@@ -79,6 +77,8 @@ Public Class Frmacceso
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            conecta.conn?.Close()
+            Me.Show()
         End Try
     End Sub
 
@@ -100,27 +100,32 @@ Public Class Frmacceso
                 Dim slqstm As String
                 Dim comando As MySqlCommand
                 Dim datos As MySqlDataReader
-                cnxadmin.Open()
-                slqstm = "SELECT server, bdato, pwd, iduser from tblempresa where idref=@idref"
+                Try
+                    cnxadmin.Open()
+                    slqstm = "SELECT server, bdato, pwd, iduser from tblempresa where idref=@idref"
 
-                comando = New MySqlCommand(slqstm, cnxadmin)
-                comando.Parameters.AddWithValue("@idref", TextBox3.Text)
-                datos = comando.ExecuteReader
-                If datos.HasRows = True Then
-                    datos.Read()
-                    server.Text = datos.GetString("server")
-                    bdato.Text = datos.GetString("bdato")
-                    pwd.Text = datos.GetString("pwd")
-                    user.Text = datos.GetString("iduser")
+                    comando = New MySqlCommand(slqstm, cnxadmin)
+                    comando.Parameters.AddWithValue("@idref", TextBox3.Text)
+                    datos = comando.ExecuteReader
+                    If datos.HasRows = True Then
+                        datos.Read()
+                        server.Text = datos.GetString("server")
+                        bdato.Text = datos.GetString("bdato")
+                        pwd.Text = datos.GetString("pwd")
+                        user.Text = datos.GetString("iduser")
               
-                    datos.Dispose()
-                    cnxadmin.Close()
+                        datos.Dispose()
+                        cnxadmin.Close()
 
-                Else
-                    MsgBox("No se encontró la empresa")
-                    datos.Dispose()
+                    Else
+                        MsgBox("No se encontró la empresa")
+                        datos.Dispose()
+                        cnxadmin.Close()
+                    End If
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                     cnxadmin.Close()
-                End If
+                End Try
                 Label3.Parent = PictureBox3
                 Label3.BackColor = Color.Transparent
             Else
@@ -193,7 +198,10 @@ Public Class Frmacceso
                 End If
             Catch ex As Net.NetworkInformation.PingException
                 MsgBox("Servicio de Internet No Responde ")
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
+                cnxadmin.Close()
             End Try
         End If
     End Sub
@@ -263,6 +271,23 @@ Public Class Frmacceso
             e.Handled = True
         End If
     End Sub
+    ''' <summary>
+    ''' The password's salted PBKDF2 hash, "salt:hash" in Base64, as tblbeneficiarios keeps it. Given the
+    ''' stored value, its salt is used again, so that the same password gives the stored value back.
+    ''' </summary>
+    Public Shared Function HashPassword(ByVal password As String, Optional ByVal stored As String = "") As String
+        If password = "" Then Return ""
+        Dim salt As String = stored.Split(":"c)(0)
+        If salt.Length <> 24 Then
+            Dim bytes(15) As Byte
+            RandomNumberGenerator.Create().GetBytes(bytes)
+            salt = Convert.ToBase64String(bytes)
+        End If
+        Using kdf As New Rfc2898DeriveBytes(password, Encoding.UTF8.GetBytes(salt), 10000)
+            Return salt & ":" & Convert.ToBase64String(kdf.GetBytes(32))
+        End Using
+    End Function
+
     Public Function Encriptar(ByVal input As String) As String
         Dim TripleDes As New TripleDESCryptoServiceProvider
         Dim Key() As Byte = System.Text.Encoding.ASCII.GetBytes("IVPLACEH")

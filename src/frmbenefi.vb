@@ -25,39 +25,43 @@ Public Class Frmbenefi
 
 
             conectarh.Open()
-            Dim conhn As String = "SELECT id,codigo,razonsocial, cedula, telefonos, direccion, usuario, password, idroll  FROM tblbeneficiarios where id=@id"
-            Dim cmdsn As New MySqlCommand(conhn, conectarh)
-            cmdsn.Parameters.AddWithValue("@id", frmrrhh.TextBox3.Text)
-            Dim redha As MySqlDataReader = cmdsn.ExecuteReader
-            Dim existea = redha.HasRows
+            Try
+                Dim conhn As String = "SELECT id,codigo,razonsocial, cedula, telefonos, direccion, usuario, password, idroll  FROM tblbeneficiarios where id=@id"
+                Dim cmdsn As New MySqlCommand(conhn, conectarh)
+                cmdsn.Parameters.AddWithValue("@id", frmrrhh.TextBox3.Text)
+                Dim redha As MySqlDataReader = cmdsn.ExecuteReader
+                Dim existea = redha.HasRows
 
-            If existea Then
+                If existea Then
 
-                redha.Read()
-                TextBox1.Text = redha.GetString("codigo")
-                TextBox2.Text = redha.GetString("razonsocial")
-                TextBox3.Text = redha.GetString("cedula")
-                TextBox4.Text = redha.GetString("telefonos")
-                TextBox5.Text = redha.GetString("direccion")
-                TextBox6.Text = redha.GetString("usuario")
-                TextBox7.Text = redha.GetString("password")
-                NumericUpDown1.Value = redha.GetString("idroll")
+                    redha.Read()
+                    TextBox1.Text = redha.GetString("codigo")
+                    TextBox2.Text = redha.GetString("razonsocial")
+                    TextBox3.Text = redha.GetString("cedula")
+                    TextBox4.Text = redha.GetString("telefonos")
+                    TextBox5.Text = redha.GetString("direccion")
+                    TextBox6.Text = redha.GetString("usuario")
+                    TextBox7.Text = redha.GetString("password")
+                    TextBox7.Tag = TextBox7.Text
+                    NumericUpDown1.Value = redha.GetString("idroll")
 
-                If redha.GetString("idroll") > 1 Then
-                    TextBox6.Visible = True
-                    TextBox7.Visible = True
-                    Label8.Visible = True
-                    Label9.Visible = True
-                Else
-                    TextBox6.Visible = False
-                    TextBox7.Visible = False
-                    Label8.Visible = False
-                    Label9.Visible = False
+                    If redha.GetString("idroll") > 1 And Frmacceso.elroll.Text = 5 Then
+                        TextBox6.Visible = True
+                        TextBox7.Visible = True
+                        Label8.Visible = True
+                        Label9.Visible = True
+                    Else
+                        TextBox6.Visible = False
+                        TextBox7.Visible = False
+                        Label8.Visible = False
+                        Label9.Visible = False
+                    End If
                 End If
-            End If
-            redha.Dispose()
+                redha.Dispose()
 
-            conectarh.Close()
+            Finally
+                conectarh.Close()
+            End Try
         Else
 
         End If
@@ -118,31 +122,34 @@ Public Class Frmbenefi
             If frmrrhh.TextBox3.Text > 0 Then
                 Label10.Text = "Favor espere un momento, mientras se actualiza el registro"
                 conectarh.Open()
-                Dim instruccion As String = "update tblbeneficiarios set razonsocial=@razonsocial,cedula=@cedula,telefonos=@telefonos,direccion=@direccion,idroll=@idroll,usuario=@usuario,password=@password WHERE id=@id"
-                Dim comando As New MySqlCommand(instruccion, conectarh)
-                comando.Parameters.AddWithValue("@razonsocial", TextBox2.Text)
-                comando.Parameters.AddWithValue("@cedula", TextBox3.Text)
-                comando.Parameters.AddWithValue("@telefonos", TextBox4.Text)
-                comando.Parameters.AddWithValue("@direccion", TextBox5.Text)
-                comando.Parameters.AddWithValue("@idroll", CStr(NumericUpDown1.Value))
-                comando.Parameters.AddWithValue("@usuario", TextBox6.Text)
-                comando.Parameters.AddWithValue("@password", TextBox7.Text)
-                comando.Parameters.AddWithValue("@id", frmrrhh.TextBox3.Text)
-                comando.ExecuteNonQuery()
-                Dim consultacategorias As String = "SELECT id, codigo, razonsocial FROM tblbeneficiarios WHERE 1   Order by razonsocial"
-                Dim tablacategorias As System.Data.DataTable = New System.Data.DataTable
-                Dim da As MySqlDataAdapter = New MySqlDataAdapter(consultacategorias, conecta.conn)
-                da.Fill(tablacategorias)
-                frmrrhh.DataGridView1.DataSource = tablacategorias
-                frmrrhh.DataGridView1.Columns(0).HeaderText = "id"
-                frmrrhh.DataGridView1.Columns(1).HeaderText = "Código"
-                frmrrhh.DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
+                Try
+                    Dim instruccion As String = "update tblbeneficiarios set razonsocial=@razonsocial,cedula=@cedula,telefonos=@telefonos,direccion=@direccion,idroll=@idroll,usuario=@usuario,password=@password WHERE id=@id"
+                    Dim comando As New MySqlCommand(instruccion, conectarh)
+                    comando.Parameters.AddWithValue("@razonsocial", TextBox2.Text)
+                    comando.Parameters.AddWithValue("@cedula", TextBox3.Text)
+                    comando.Parameters.AddWithValue("@telefonos", TextBox4.Text)
+                    comando.Parameters.AddWithValue("@direccion", TextBox5.Text)
+                    comando.Parameters.AddWithValue("@idroll", CStr(NumericUpDown1.Value))
+                    comando.Parameters.AddWithValue("@usuario", TextBox6.Text)
+                    comando.Parameters.AddWithValue("@password", If(TextBox7.Text = CStr(TextBox7.Tag), TextBox7.Text, Frmacceso.HashPassword(TextBox7.Text)))
+                    comando.Parameters.AddWithValue("@id", frmrrhh.TextBox3.Text)
+                    comando.ExecuteNonQuery()
+                    Dim consultacategorias As String = "SELECT id, codigo, razonsocial FROM tblbeneficiarios WHERE 1   Order by razonsocial"
+                    Dim tablacategorias As System.Data.DataTable = New System.Data.DataTable
+                    Dim da As MySqlDataAdapter = New MySqlDataAdapter(consultacategorias, conecta.conn)
+                    da.Fill(tablacategorias)
+                    frmrrhh.DataGridView1.DataSource = tablacategorias
+                    frmrrhh.DataGridView1.Columns(0).HeaderText = "id"
+                    frmrrhh.DataGridView1.Columns(1).HeaderText = "Código"
+                    frmrrhh.DataGridView1.Columns(2).HeaderText = "Nombres y Apellidos"
 
 
-                frmrrhh.DataGridView1.Columns(0).Width = 5
-                frmrrhh.DataGridView1.Columns(1).Width = 100
-                frmrrhh.DataGridView1.Columns(2).Width = 300
-                conectarh.Close()
+                    frmrrhh.DataGridView1.Columns(0).Width = 5
+                    frmrrhh.DataGridView1.Columns(1).Width = 100
+                    frmrrhh.DataGridView1.Columns(2).Width = 300
+                Finally
+                    conectarh.Close()
+                End Try
                 Me.Close()
             Else
                 Label10.Text = "Favor espere un momento, mientras se Inserta el registro"
@@ -177,7 +184,7 @@ Public Class Frmbenefi
                 comando.Parameters.AddWithValue("@direccion", TextBox5.Text)
                 comando.Parameters.AddWithValue("@idroll", NumericUpDown1.Text)
                 comando.Parameters.AddWithValue("@usuario", TextBox6.Text)
-                comando.Parameters.AddWithValue("@password", TextBox7.Text)
+                comando.Parameters.AddWithValue("@password", Frmacceso.HashPassword(TextBox7.Text))
                 comando.ExecuteNonQuery()
                 conectarh.Close()
                 TextBox2.Text = ""

@@ -51,11 +51,31 @@ Public Class PeopleTests
                    form.TextBox6.Text = "cajero"
                    form.TextBox7.Text = "clave"
                    Click(form.Button2)
+                   ' The password is kept as its hash, which an edit that leaves it alone keeps.
+                   OpenRow(F.frmrrhh, "Cajero Uno")
+                   Assert.NotEqual("clave", F.Frmbenefi.TextBox7.Text)
+                   F.Frmbenefi.TextBox4.Text = "2222-3333"
+                   Click(F.Frmbenefi.Button2)
                    Login("cajero", "clave")
                    Assert.False(F.Frmacceso.Visible)
                    Assert.Equal("2", F.Frmacceso.elroll.Text)
                    Assert.Equal("Cajero Uno", F.Frmacceso.nombreuser.Text)
                End Sub)
         Assert.Equal(New String() {"No ha registrado un nombre de usuario"}, Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub UserWhoIsNotTheAdministratorSeesNoOneElsesLogin()
+        Dim cajero = Db.Exec("INSERT INTO tblbeneficiarios (codigo, razonsocial, idroll, usuario, password) VALUES ('U2', 'Cajero Uno', 2, 'cajero', @p0)", Frmacceso.HashPassword("clave"))
+        Db.Exec("INSERT INTO tblaccesosucursal (idbeneficiario, idsucursal) VALUES (@p0, 1)", cajero)
+        Ui.Run(Sub()
+                   Login("cajero", "clave")
+                   ChooseBranch()
+                   Click(F.Frmmain.btnPersonal)
+                   OpenRow(F.frmrrhh, "Administrador")
+                   Assert.Equal("admin", F.Frmbenefi.TextBox6.Text)
+                   Assert.False(F.Frmbenefi.TextBox6.Visible)
+                   Assert.False(F.Frmbenefi.TextBox7.Visible)
+               End Sub)
     End Sub
 End Class

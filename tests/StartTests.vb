@@ -9,6 +9,7 @@ Public Class StartTests
     Public Sub LoginWithRightPasswordShowsBranchesAndChoosingOneShowsMainMenu()
         Ui.Run(Sub()
                    Login()
+                   Assert.Equal("*"c, F.Frmacceso.pwd.PasswordChar)
                    Assert.False(F.Frmacceso.Visible)
                    Assert.True(F.frmselesucur.Visible)
                    Assert.Equal(1, F.frmselesucur.ListBox1.Items.Count)
@@ -76,6 +77,27 @@ Public Class RateAndRegistrationTests
         Finally
             IO.File.Delete("c:\winsc\regsct.txt")
             Db.Exec("DELETE FROM welrotixo_admin.tblempresa WHERE idref='EMP01'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartWithTheAdminDatabaseDownSaysSoAndTheLoginStillWorks()
+        Try
+            Ui.Run(Sub()
+                       F.Frmacceso.Show()
+                       F.Frmacceso.TextBox3.Text = "EMP01"
+                       Raise(F.Frmacceso.TextBox3, "OnLeave")
+                       Db.Exec("DROP DATABASE welrotixo_admin")
+                       F.Frmacceso = Nothing
+                       F.Frmacceso.Show()
+                       Assert.Equal("localhost", F.Frmacceso.server.Text)
+                       Login()
+                       Assert.True(F.frmselesucur.Visible)
+                   End Sub)
+            Assert.Contains(Ui.Messages, Function(m) m.Contains("welrotixo_admin"))
+        Finally
+            IO.File.Delete("c:\winsc\regsct.txt")
+            Db.Load()
         End Try
     End Sub
 End Class
