@@ -112,15 +112,15 @@ Partial Public Class FrmcuentasxcCredito
 
                 ElseIf tipocredito = 1 Then
                     ' Method 1 keeps principal and interest the same in every installment,
-                    ' whatever the balance or the month length.
+                    ' whatever the balance or the month length: one month of the yearly rate.
                     s = cuotaq
-                    t = cuota
+                    t = pa * ((TextBox4.Text / 100) / 12)
 
                 ElseIf tipocredito = 2 Then
-                    ' Method 2 takes the day-count interest first, and principal is whatever
-                    ' remains of pp. The payment therefore stays at pp while the principal part
-                    ' grows as the balance falls.
-                    t = terminoC * ((TextBox4.Text / 100) / 360) * diastotal
+                    ' Method 2 takes the month's interest at the rate pp uses first, and principal
+                    ' is whatever remains of pp. The payment therefore stays at pp while the
+                    ' principal part grows as the balance falls.
+                    t = terminoC * ((TextBox4.Text / 100) / 12)
                     s = pp - t
                 End If
 
@@ -249,7 +249,7 @@ Partial Public Class FrmcuentasxcCredito
 
                 ElseIf tipocredito = 1 Then
                     s = cuotaq
-                    t = cuota
+                    t = pa * ((TextBox4.Text / 100) / 4)
 
                 ElseIf tipocredito = 2 Then
                     t = terminoC * ((TextBox4.Text / 100) / 360) * diastotal
@@ -306,7 +306,7 @@ Partial Public Class FrmcuentasxcCredito
 
                 ElseIf tipocredito = 1 Then
                     s = cuotaq
-                    t = cuota
+                    t = pa * ((TextBox4.Text / 100) / 2)
 
                 ElseIf tipocredito = 2 Then
                     t = terminoC * ((TextBox4.Text / 100) / 360) * diastotal
@@ -366,8 +366,8 @@ Partial Public Class FrmcuentasxcCredito
 
                 Dim cmdGuardar As String = "INSERT INTO evenement (title,start,end,allday,tipo,idempresa,valorpresup,ccosto)values('Cxc, Cuota',@start,@end,'false','2',@idempresa,@valorpresup,@ccosto)"
                 Dim GuardarOK As New MySqlCommand(cmdGuardar, conectarh)
-                GuardarOK.Parameters.AddWithValue("@start", fechainicio.ToString("yyyy-MM-dd"))
-                GuardarOK.Parameters.AddWithValue("@end", fechainicio.ToString("yyyy-MM-dd"))
+                GuardarOK.Parameters.AddWithValue("@start", fv.ToString("yyyy-MM-dd"))
+                GuardarOK.Parameters.AddWithValue("@end", fv.ToString("yyyy-MM-dd"))
                 GuardarOK.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
                 GuardarOK.Parameters.AddWithValue("@valorpresup", s)
                 GuardarOK.Parameters.AddWithValue("@ccosto", t)
@@ -379,7 +379,8 @@ Partial Public Class FrmcuentasxcCredito
 
         Else
             ' The remaining indexes step a fixed dias days per installment, and fv is numcuotas *
-            ' dias days after the start. For example, 10 weekly installments end 70 days out.
+            ' dias days after the start. For example, 10 weekly installments end 70 days out. After
+            ' the loop fv is set to the last due date, which is later when weekends were skipped.
             Dim fpa As Date = fechainicio
             fv = DateAdd(DateInterval.Day, numcuotas * dias, DateTimePicker1.Value)
             nodias = DateDiff(DateInterval.Day, DateTimePicker1.Value, fv)
@@ -548,6 +549,10 @@ Partial Public Class FrmcuentasxcCredito
                 terminoC = terminoC - s
 
             Next
+            ' Daily method-1 dates skip weekends, so the maturity and the term run to the last due
+            ' date.
+            fv = fechainicio
+            nodias = DateDiff(DateInterval.Day, DateTimePicker1.Value, fv)
 
         End If
 

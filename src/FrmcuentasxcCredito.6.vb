@@ -118,15 +118,15 @@ Partial Public Class FrmcuentasxcCredito
                 End If
                 If tipocredito = 1 Then
                     ' Type 1 charges the same flat interest every month, whatever the balance.
-                    interescalc = cuotanivel
+                    interescalc = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 12)
                     capitalcalc = cuotacal
                 End If
 
                 If tipocredito = 2 Then
-                    interescalc = (saldo2 * (((CDbl(Me.TextBox4.Text) / 100) / 360)) * difmeses)
-                    ' The capital share grows as the balance and its interest shrink. With the
-                    ' 1066.19 payment, first-month interest of about 103.33 on 10000 leaves about
-                    ' 962.86 of capital.
+                    interescalc = saldo2 * ((CDbl(Me.TextBox4.Text) / 100) / 12)
+                    ' The capital share grows as the balance and its interest shrink. The month's
+                    ' interest is at the rate of the level payment: with the 1066.19 payment,
+                    ' interest of 100 on 10000 leaves 966.19 of capital.
                     capitalcalc = cuotanivelada - interescalc ' Si inicio es diferente de vencimiento
                 End If
 
@@ -219,7 +219,7 @@ Partial Public Class FrmcuentasxcCredito
                     capitalcalc = cuotacal
                 End If
                 If tipocredito = 1 Then
-                    interescalc = cuotanivel
+                    interescalc = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 4)
                     capitalcalc = cuotacal
                 End If
 
@@ -262,7 +262,7 @@ Partial Public Class FrmcuentasxcCredito
                     capitalcalc = cuotacal
                 End If
                 If tipocredito = 1 Then
-                    interescalc = cuotanivel
+                    interescalc = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 2)
                     capitalcalc = cuotacal
                 End If
 
@@ -307,7 +307,7 @@ Partial Public Class FrmcuentasxcCredito
             Dim fecha2 As New Date
             fecha2 = value7
             ' The last due date is start plus frecp × numpagos days, e.g. weekly with 10 payments
-            ' gives 70 days.
+            ' gives 70 days, or later where daily dates skip weekends (set after the loop).
             fechafinal = DateAdd(DateInterval.Day, CDbl(frecp * numpagos), DateTimePicker1.Value)
             dias = DateDiff(DateInterval.Day, DateTimePicker1.Value, fechafinal)
             DataGridView2.Rows.Clear()
@@ -399,6 +399,8 @@ Partial Public Class FrmcuentasxcCredito
                 interestotal = interestotal + interescalc
                 saldo2 = saldo2 - capitalcalc
             Next
+            ' Daily type 1 dates skip weekends, so the plan ends on the last due date.
+            fechafinal = value7
 
         End If
         ' Formats are set after the rows are filled. N2 shows two decimals with group separators,
@@ -423,12 +425,12 @@ Partial Public Class FrmcuentasxcCredito
 
     ''' <summary>
     ''' Rebuilds the plan when the frequency box is left, but only if a frequency and a credit type
-    ''' are chosen and the count is non-empty and non-zero. OrElse keeps CDbl from running on empty
-    ''' text, but non-numeric text still throws. ComboBox4's index is passed as the type, so that
-    ''' list's order must match 0, 1, 2.
+    ''' are chosen, the count is non-empty and non-zero and the rate and the amount are non-empty.
+    ''' OrElse keeps CDbl from running on empty text, but non-numeric text still throws.
+    ''' ComboBox4's index is passed as the type, so that list's order must match 0, 1, 2.
     ''' </summary>
     Private Sub ComboBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.Validated
-        If Me.ComboBox4.SelectedIndex = -1 Or Me.ComboBox2.SelectedIndex = -1 OrElse Me.TextBox3.Text.Length = 0 OrElse CDbl(Me.TextBox3.Text) = 0 Then
+        If Me.ComboBox4.SelectedIndex = -1 Or Me.ComboBox2.SelectedIndex = -1 OrElse Me.TextBox3.Text.Length = 0 OrElse CDbl(Me.TextBox3.Text) = 0 OrElse Me.TextBox4.Text.Length = 0 OrElse Me.TextBox2.Text.Length = 0 Then
             Exit Sub
         Else
             planpag(ComboBox4.SelectedIndex)
@@ -436,11 +438,11 @@ Partial Public Class FrmcuentasxcCredito
 
     End Sub
     ''' <summary>
-    ''' Rebuilds the plan when the credit type box is left. The count is not checked here, so
-    ''' planpag runs with whatever TextBox3 holds.
+    ''' Rebuilds the plan when the credit type box is left, once the count, the rate and the
+    ''' amount are typed.
     ''' </summary>
     Private Sub ComboBox4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.Validated
-        If Me.ComboBox4.SelectedIndex = -1 Or Me.ComboBox2.SelectedIndex = -1 Then
+        If Me.ComboBox4.SelectedIndex = -1 Or Me.ComboBox2.SelectedIndex = -1 OrElse Me.TextBox3.Text.Length = 0 OrElse Me.TextBox4.Text.Length = 0 OrElse Me.TextBox2.Text.Length = 0 Then
             Exit Sub
         Else
             planpag(ComboBox4.SelectedIndex)

@@ -127,6 +127,64 @@ Public Class CreditTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PlanWaitsForTheCountAndTheRate()
+        Ui.Run(Sub()
+                   OpenMenu(Function(m) m.btnCreditos)
+                   Click(F.Frmcuentasxcob.Button1)
+                   Dim c = F.FrmcuentasxcCredito
+                   c.TextBox2.Text = "12000"
+                   c.TextBox3.Text = "12"
+                   c.TextBox4.Text = ""
+                   c.ComboBox2.SelectedIndex = 3
+                   Raise(c.ComboBox2, "OnValidated")
+                   Assert.Equal(0, c.DataGridView2.Rows.Count)
+                   c.TextBox3.Text = ""
+                   c.TextBox4.Text = "12"
+                   Raise(c.ComboBox4, "OnValidated")
+                   Assert.Equal(0, c.DataGridView2.Rows.Count)
+                   c.TextBox3.Text = "12"
+                   Raise(c.ComboBox2, "OnValidated")
+                   Assert.Equal(12, c.DataGridView2.Rows.Count)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A saved credit of 12000 at 12% from Wednesday 2025-01-15, under a month-first culture: the
+    ''' loan line's maturity and term and the calendar's instalments run to the last due date (daily
+    ''' Flat skips the weekend, a single payment falls on its chosen date), and 24 months of Flat
+    ''' carry two years of interest.
+    ''' </summary>
+    <Theory>
+    <InlineData(1, 0, 5, "2025-01-22", 7, Nothing)>
+    <InlineData(1, 3, 24, "2027-01-15", 730, "2880.00")>
+    <InlineData(1, 5, 1, "2025-03-16", 60, "240.00")>
+    Public Sub SavedCreditRunsToItsLastDueDate(tipo As Integer, frecuencia As Integer, cuotas As Integer, vence As String, plazo As Integer, interes As String)
+        Ui.Run(Sub()
+                   Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                   Try
+                       Dim c = NewCredit(tipo, frecuencia, cuotas, New Date(2025, 1, 15))
+                       If frecuencia = 5 Then
+                           c.DateTimePicker2.Value = Date.ParseExact(vence, "yyyy-MM-dd", Nothing)
+                           Raise(c.ComboBox4, "OnValidated")
+                       End If
+                       Assert.Equal(vence, c.DateTimePicker2.Value.ToString("yyyy-MM-dd"))
+                       c.ComboBox14.SelectedValue = CInt(loanCta)
+                       c.ComboBox15.SelectedValue = CInt(cashCta)
+                       c.ComboBox19.SelectedValue = CInt(tipodoc)
+                       c.TextBox7.Text = "Préstamo personal"
+                       Click(c.Button1)
+                       Assert.Contains("Registro de Préstamo guardado", Ui.Messages)
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+               End Sub)
+        Assert.Equal(vence & " " & plazo, Db.Scalar("SELECT concat_ws(' ', vence, plazo) FROM tblmovimientos WHERE idcta=@p0", loanCta))
+        Assert.Equal(cuotas & " " & vence, Db.Scalar("SELECT concat_ws(' ', count(*), max(start)) FROM evenement WHERE tipo=2"))
+        If interes IsNot Nothing Then Assert.Equal(interes, Db.Scalar("SELECT concat(sum(ccosto)) FROM evenement WHERE tipo=2"))
+    End Sub
+
     ''' <summary>Adds a line to the voucher open in Frmcomprobante on the account found by its code.</summary>
     Private Sub Line(codigo As String, debe As String, haber As String)
         Dim v = F.Frmcomprobante
