@@ -297,6 +297,7 @@ Partial Public Class FrmcuentasxcCredito
             Me.ComboBox18.SelectedValue = 0
         Else
             conectarh.Open()
+            Try
             ' Reads the first movement (lowest tblmovimientos.id, limit 0,1) posted to the
             ' selected credit account. The movement must be in a voucher with estado 4 at this
             ' branch, in categories 4, 5, 25 or 32, dated on or before the picker's date. The LEFT
@@ -366,7 +367,9 @@ Partial Public Class FrmcuentasxcCredito
             Me.txtTCambioColoc.Text = tdolar
             CMD1.Dispose()
             dtr.Close()
-            conectarh.Close()
+            Finally
+                conectarh.Close()
+            End Try
             ' Setting fixed indexes first and then the loaded ones leaves the loaded values in
             ' place. ComboBox4 takes its index from ahtipo here.
             Me.ComboBox2.SelectedIndex = 9

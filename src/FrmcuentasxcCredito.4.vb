@@ -75,6 +75,7 @@ Partial Public Class FrmcuentasxcCredito
         End If
 
         conectarh.Open()
+        Try
         ' An empty line list means the voucher has no header row yet. The header is created and
         ' numbered here, before the first movement can refer to it.
         If Frmcomprobante.ListView1.Items.Count = 0 Then
@@ -245,9 +246,9 @@ Partial Public Class FrmcuentasxcCredito
             Dim haber3 As Double
             Dim debe4 As Double
             Dim haber4 As Double
-            ' In this branch the rate is read from this form's TextBox2, while the amounts still
-            ' come from the voucher form's TextBox5 and TextBox6.
-            Dim tc2 As Double = TextBox2.Text
+            ' As in the creation branch, the rate is the voucher's, and the amounts come from the
+            ' voucher form's TextBox5 and TextBox6.
+            Dim tc2 As Double = Frmcomprobante.TextBox2.Text
 
             ' The same split as in the creation branch applies. A value of 0 divides the entered
             ' amounts by the rate to get DebeD and HaberD; any other value multiplies to get Debe
@@ -350,7 +351,7 @@ Partial Public Class FrmcuentasxcCredito
         Frmcomprobante.Label17.Text = total2.ToString("##,##0.00")
         ' A nonzero difference of debits minus credits is reported. For example, 700 against 650
         ' shows "Hay una diferencia de 50.00". A balanced voucher clears the label.
-        If total1 - total2 = 0 Then
+        If Math.Round(total1 - total2, 2) = 0 Then
             Frmcomprobante.Label18.Text = ""
         Else
             Frmcomprobante.Label18.Text = "Hay una diferencia de " + (total1 - total2).ToString("##,##0.00")
@@ -358,6 +359,8 @@ Partial Public Class FrmcuentasxcCredito
 
 
         sql2.Dispose()
-        conectarh.Close()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 End Class
