@@ -88,10 +88,10 @@ Partial Public Class FrmcuentasxcCredito
             ' Standard annuity payment P·r / (1 − (1+r)^−n) with r = annual rate / 12. Example:
             ' 12000 at 12% for 12 months gives r = 0.01 and a payment of about 1066.19.
             cuotanivelada = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 12) / (1 - ((1 + (CDbl(Me.TextBox4.Text) / 100) / 12) ^ (-numpagos)))
-            ' For type 2 the level payment is appended to whatever Label42 already holds. The
-            ' other types replace the label text with the plan title.
+            ' For type 2 the label shows the plan title and the level payment. The other types
+            ' show the plan title alone.
             If tipocredito = 2 Then 'cuidar el formato de las etiquetas
-                Me.Label42.Text = Me.Label42.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
+                Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
             Else
                 Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text
             End If
@@ -152,7 +152,7 @@ Partial Public Class FrmcuentasxcCredito
             ' years gives about 4825.38 a year.
             cuotanivelada = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100)) / (1 - ((1 + (CDbl(Me.TextBox4.Text) / 100)) ^ (-numpagos)))
             If tipocredito = 2 Then 'cuidar el formato de las etiquetas
-                Me.Label42.Text = Me.Label42.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
+                Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
             Else
                 Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text
             End If
@@ -201,7 +201,7 @@ Partial Public Class FrmcuentasxcCredito
             ' interest still uses actual days over 360.
             cuotanivelada = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 4) / (1 - ((1 + (CDbl(Me.TextBox4.Text) / 100) / 4) ^ (-numpagos)))
             If tipocredito = 2 Then 'cuidar el formato de las etiquetas
-                Me.Label42.Text = Me.Label42.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
+                Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
             Else
                 Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text
             End If
@@ -244,7 +244,7 @@ Partial Public Class FrmcuentasxcCredito
             ' actual/360 interest as in the monthly branch.
             cuotanivelada = CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 2) / (1 - ((1 + (CDbl(Me.TextBox4.Text) / 100) / 2) ^ (-numpagos)))
             If tipocredito = 2 Then 'cuidar el formato de las etiquetas
-                Me.Label42.Text = Me.Label42.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
+                Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
             Else
                 Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text
             End If
@@ -316,7 +316,7 @@ Partial Public Class FrmcuentasxcCredito
             cuotanivelada = (CDbl(Me.TextBox2.Text) * ((CDbl(Me.TextBox4.Text) / 100) / 360 * frecp)) / (1 - ((1 + ((CDbl(Me.TextBox4.Text) / 100) / 360 * frecp)) ^ (-numpagos))) 'Calculo la cuota nivelada
 
             If tipocredito = 2 Then 'cuidar el formato de las etiquetas
-                Me.Label42.Text = Me.Label42.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
+                Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text & " Cuota Nivelada: " & Format(cuotanivelada, "##,#00.00")
             Else
                 Me.Label42.Text = "Plan de Pagos de " & Me.TextBox1.Text
             End If
