@@ -105,7 +105,7 @@ Partial Public Class FrmcuentasxcCredito
                 value7 = value7.AddMonths(1)
 
                 ' Actual days in this period, e.g. Jan 15 to Feb 15 is 31. Because of this, months
-                ' of different lengths carry different interest.
+                ' of different lengths carry different type 0 interest.
                 difmeses = DateDiff(DateInterval.Day, fecha, value7)
                 DataGridView2.Rows.Add()
                 DataGridView2.Item(0, aux).Value = aux + 1
