@@ -45,55 +45,58 @@ Public Class Frmcuentasxc
             ComboBox12_Enter(Nothing, Nothing)
             ComboBox13_Enter(Nothing, Nothing)
             conectarh.Open()
-            ' LEFT JOIN on tblcambio keeps the movement even when no exchange rate exists for its
-            ' date. The filters keep only vouchers of the selected branch in state 4, with an
-            ' account category of 4, 5, 25 or 32, dated on or before the date picked in
-            ' FrmcuentasxcCredito and with ahcta equal to the chosen account. ORDER BY id ASC with
-            ' LIMIT 0,1 returns the oldest match, which is the row Insertamov created for this
-            ' placement.
-            Dim myquery As String = "SELECT tblmovimientos.id as idmovi, ahcta, razonsocial, Debe, Debe, fechaop, vence, fechaop, plazo,fPago,frecuencia,mora, Haber,tasa, mantval, tblcambio.cambiodolar, otros, tblcomprobante.id, tblmovimientos.benefi, tblmovimientos.idcta, tblcomprobante.idrefer,fondo,actividad,destino,rubro,tipocartera,situacion,plazos,periori from tblmovimientos JOIN tblcomprobante on tblcomprobante.id=tblmovimientos.idcd JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi join tblobjetodegastos on tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where tblcomprobante.idsucursal=@idsucursal And  tblcomprobante.estado=4 And tblobjetodegastos.categoria in(4,5,25,32) And tblmovimientos.fechaop<=@fechaop And tblmovimientos.ahcta=@ahcta  ORDER BY tblmovimientos.id ASC  limit 0,1"
+            Try
+                ' LEFT JOIN on tblcambio keeps the movement even when no exchange rate exists for its
+                ' date. The filters keep only vouchers of the selected branch in state 4, with an
+                ' account category of 4, 5, 25 or 32, dated on or before the date picked in
+                ' FrmcuentasxcCredito and with ahcta equal to the chosen account. ORDER BY id ASC with
+                ' LIMIT 0,1 returns the oldest match, which is the row Insertamov created for this
+                ' placement.
+                Dim myquery As String = "SELECT tblmovimientos.id as idmovi, ahcta, razonsocial, Debe, Debe, fechaop, vence, fechaop, plazo,fPago,frecuencia,mora, Haber,tasa, mantval, tblcambio.cambiodolar, otros, tblcomprobante.id, tblmovimientos.benefi, tblmovimientos.idcta, tblcomprobante.idrefer,fondo,actividad,destino,rubro,tipocartera,situacion,plazos,periori from tblmovimientos JOIN tblcomprobante on tblcomprobante.id=tblmovimientos.idcd JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi join tblobjetodegastos on tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where tblcomprobante.idsucursal=@idsucursal And  tblcomprobante.estado=4 And tblobjetodegastos.categoria in(4,5,25,32) And tblmovimientos.fechaop<=@fechaop And tblmovimientos.ahcta=@ahcta  ORDER BY tblmovimientos.id ASC  limit 0,1"
 
-            Dim comando As New MySqlCommand(myquery, conectarh)
-            comando.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
-            ' The date is sent as a yyyy-MM-dd string so MySQL compares it as a date and not in
-            ' the local culture's format.
-            comando.Parameters.AddWithValue("@fechaop", FrmcuentasxcCredito.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-            comando.Parameters.AddWithValue("@ahcta", Frmcuentasxcob.txtIdCxcSel.Text)
-            Dim reader As MySqlDataReader = comando.ExecuteReader
-            ' With no matching row every field keeps its designer default, and TextBox10 stays
-            ' empty.
-            If reader.HasRows = True Then
-                reader.Read()
-                ' TextBox8 (the beneficiary id) and TextBox10 (the movement id) are hidden or
-                ' unlabeled holders. Button1_Click sends them as @benefi and as the @id of the
-                ' UPDATE.
-                TextBox8.Text = reader.GetString("benefi")
-                TextBox1.Text = reader.GetString("razonsocial")
-                TextBox2.Text = reader.GetString("Debe")
-                TextBox10.Text = reader.GetString("idmovi")
-                idrefertemp.Text = reader.GetString("idrefer")
-                ' fpago was stored as ComboBox2's SelectedIndex, so restoring it by index only
-                ' works while the list keeps the order Diario, Semanal, … Semestral.
-                ComboBox2.SelectedIndex = reader.GetString("fpago")
-                TextBox4.Text = reader.GetString("tasa")
-                TextBox5.Text = reader.GetString("mora")
-                ' mantval is ComboBox3's index: 0 for "No", 1 for "Sí".
-                ComboBox3.SelectedIndex = reader.GetString("mantval")
-                TextBox6.Text = reader.GetString("otros")
-                ComboBox6.SelectedValue = reader.GetInt32("fondo")
-                ComboBox7.SelectedValue = reader.GetInt32("actividad")
-                ComboBox8.SelectedValue = reader.GetInt32("destino")
-                ComboBox9.SelectedValue = reader.GetInt32("rubro")
-                DateTimePicker2.Value = reader.GetString("vence")
-                TextBox3.Text = reader.GetString("plazo")
-                TextBox3.Text = reader.GetString("frecuencia")
-                DateTimePicker1.Value = reader.GetString("fechaop")
-                ComboBox5.SelectedIndex = reader.GetString("tipocartera")
-                ComboBox12.SelectedValue = reader.GetInt32("situacion")
-                ComboBox13.SelectedValue = reader.GetInt32("plazos")
-                TextBox3.Text = reader.GetString("periori")
-            End If
-            conectarh.Close()
+                Dim comando As New MySqlCommand(myquery, conectarh)
+                comando.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
+                ' The date is sent as a yyyy-MM-dd string so MySQL compares it as a date and not in
+                ' the local culture's format.
+                comando.Parameters.AddWithValue("@fechaop", FrmcuentasxcCredito.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+                comando.Parameters.AddWithValue("@ahcta", Frmcuentasxcob.txtIdCxcSel.Text)
+                Dim reader As MySqlDataReader = comando.ExecuteReader
+                ' With no matching row every field keeps its designer default, and TextBox10 stays
+                ' empty.
+                If reader.HasRows = True Then
+                    reader.Read()
+                    ' TextBox8 (the beneficiary id) and TextBox10 (the movement id) are hidden or
+                    ' unlabeled holders. Button1_Click sends them as @benefi and as the @id of the
+                    ' UPDATE.
+                    TextBox8.Text = reader.GetString("benefi")
+                    TextBox1.Text = reader.GetString("razonsocial")
+                    TextBox2.Text = reader.GetString("Debe")
+                    TextBox10.Text = reader.GetString("idmovi")
+                    idrefertemp.Text = reader.GetString("idrefer")
+                    ' fpago was stored as ComboBox2's SelectedIndex, so restoring it by index only
+                    ' works while the list keeps the order Diario, Semanal, … Semestral.
+                    ComboBox2.SelectedIndex = reader.GetString("fpago")
+                    TextBox4.Text = reader.GetString("tasa")
+                    TextBox5.Text = reader.GetString("mora")
+                    ' mantval is ComboBox3's index: 0 for "No", 1 for "Sí".
+                    ComboBox3.SelectedIndex = reader.GetString("mantval")
+                    TextBox6.Text = reader.GetString("otros")
+                    ComboBox6.SelectedValue = reader.GetInt32("fondo")
+                    ComboBox7.SelectedValue = reader.GetInt32("actividad")
+                    ComboBox8.SelectedValue = reader.GetInt32("destino")
+                    ComboBox9.SelectedValue = reader.GetInt32("rubro")
+                    DateTimePicker2.Value = reader.GetString("vence")
+                    TextBox3.Text = reader.GetString("plazo")
+                    TextBox3.Text = reader.GetString("frecuencia")
+                    DateTimePicker1.Value = reader.GetString("fechaop")
+                    ComboBox5.SelectedIndex = reader.GetString("tipocartera")
+                    ComboBox12.SelectedValue = reader.GetInt32("situacion")
+                    ComboBox13.SelectedValue = reader.GetInt32("plazos")
+                    TextBox3.Text = reader.GetString("periori")
+                End If
+            Finally
+                conectarh.Close()
+            End Try
         End If
 
     End Sub
@@ -288,7 +291,7 @@ Public Class Frmcuentasxc
             If TextBox8.Text.Length = 0 Then
                 MsgBox("No ha seleccionado un cliente o deudor de este prestamo")
                 TextBox1.Focus()
-            ElseIf TextBox2.Text.Length = 0 Or TextBox2.Text = 0 Then
+            ElseIf TextBox2.Text.Length = 0 OrElse TextBox2.Text = 0 Then
                 MsgBox("No ha registrado un valor del crédito")
                 TextBox2.Focus()
             ElseIf ComboBox1.SelectedIndex = -1 Then
@@ -759,8 +762,8 @@ Public Class Frmcuentasxc
             ' both docrelac and ahcta, and ahcta is the key Frmcuentasxc_Load later filters on in
             ' mode 2.
             codigo &= nrocom
-            ' moneda is always '0'. vence comes from DateTimePicker2, while plazo gets the day
-            ' count computed above.
+            ' moneda is always '0'. vence gets the due date and plazo the day count computed
+            ' above.
             guardacompro = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, fpago, tasa, mora, benefi,docrelac, ahcta,mantval,otros,fondo,actividad,destino,rubro,vence,plazo,frecuencia,fechaop,promotor,tipocartera,situacion,plazos,periori,moneda)values(@idcd,@idcta,@debe,@haber,@debed,@haberd,@fpago,@tasa,@mora,@benefi,@docrelac,@ahcta,@mantval,@otros,@fondo,@actividad,@destino,@rubro,@vence,@plazo,@frecuencia,@fechaop,@promotor,@tipocartera,@situacion,@plazos,@periori,'0')"
             Dim cmovi = New MySqlCommand(guardacompro, conectarh)
             cmovi.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
@@ -781,7 +784,7 @@ Public Class Frmcuentasxc
             cmovi.Parameters.AddWithValue("@actividad", Convert.ToString(ComboBox7.SelectedValue))
             cmovi.Parameters.AddWithValue("@destino", Convert.ToString(ComboBox8.SelectedValue))
             cmovi.Parameters.AddWithValue("@rubro", Convert.ToString(ComboBox9.SelectedValue))
-            cmovi.Parameters.AddWithValue("@vence", DateTimePicker2.Value.ToString("yyyy-MM-dd"))
+            cmovi.Parameters.AddWithValue("@vence", checkdate.ToString("yyyy-MM-dd"))
             cmovi.Parameters.AddWithValue("@plazo", CStr(diasvcto))
             cmovi.Parameters.AddWithValue("@frecuencia", TextBox3.Text)
             cmovi.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
@@ -845,7 +848,7 @@ Public Class Frmcuentasxc
             cmovim.Parameters.AddWithValue("@actividad", Convert.ToString(ComboBox7.SelectedValue))
             cmovim.Parameters.AddWithValue("@destino", Convert.ToString(ComboBox8.SelectedValue))
             cmovim.Parameters.AddWithValue("@rubro", Convert.ToString(ComboBox9.SelectedValue))
-            cmovim.Parameters.AddWithValue("@vence", DateTimePicker2.Value.ToString("yyyy-MM-dd"))
+            cmovim.Parameters.AddWithValue("@vence", checkdate.ToString("yyyy-MM-dd"))
             cmovim.Parameters.AddWithValue("@plazo", CStr(diasvcto))
             cmovim.Parameters.AddWithValue("@frecuencia", TextBox3.Text)
             cmovim.Parameters.AddWithValue("@fechaop", DateTimePicker1.Value.ToString("yyyy-MM-dd"))

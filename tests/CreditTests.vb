@@ -203,4 +203,27 @@ Public Class CreditTests
                End Sub)
         Assert.Equal(before, Db.Scalar(terms, idmov))
     End Sub
+
+    <Fact>
+    Public Sub PlacementAsksForItsAmountAndFallsDueAfterItsPeriods()
+        Ui.Run(Sub()
+                   OpenMenu(Function(m) m.btnContabilidad)
+                   Click(F.Frmcontab.Button3)
+                   F.Frmcomprobante.TextBox3.Text = "Desembolso a Ana"
+                   Line("1301", "4000", "0")
+                   Dim x = F.Frmcuentasxc
+                   x.TextBox1.Text = "Ana"
+                   x.DataGridView1.CurrentCell = x.DataGridView1.Rows(0).Cells(2)
+                   Raise(x.DataGridView1, "OnDoubleClick")
+                   x.TextBox2.Text = ""
+                   Click(x.Button1)
+                   Assert.Contains("No ha registrado un valor del crédito", Ui.Messages)
+                   x.TextBox2.Text = "4000"
+                   x.ComboBox2.SelectedIndex = 1
+                   x.TextBox3.Text = "10"
+                   x.TextBox4.Text = "12"
+                   Click(x.Button1)
+               End Sub)
+        Assert.Equal("70 70", Db.Scalar("SELECT concat_ws(' ', DATEDIFF(vence, fechaop), plazo) FROM tblmovimientos WHERE idcta=@p0", loanCta))
+    End Sub
 End Class
