@@ -249,40 +249,43 @@ Public Class frmAplicaCxPagar
     ''' </summary>
     Private Sub cargalista()
         conectarh.Open()
-        Dim queryf As String
-        If test.Text = 1 Then
-            Dim insertarg1 As String
-            insertarg1 = "INSERT INTO tbltempxpagar(idrefertemp,idcuenta,idtercero,valorxp) values (@idrefertemp,@idcuenta,@idtercero,@valorxp)"
-            Dim guardarg1 As New MySqlCommand(insertarg1, conectarh)
-            guardarg1.Parameters.AddWithValue("@idrefertemp", FrmcuentasxcCredito.idrefertemp.Text)
-            guardarg1.Parameters.AddWithValue("@idcuenta", txtCuenta.Text)
-            guardarg1.Parameters.AddWithValue("@idtercero", txtTercero.Text)
-            ' The amount is sent as the text typed in TextBox3.
-            guardarg1.Parameters.AddWithValue("@valorxp", TextBox3.Text)
-            guardarg1.ExecuteNonQuery()
-        End If
-        queryf = "SELECT tbltempxpagar.id, concat(tblobjetodegastos.codigo,' - ',tblobjetodegastos.descripcion), razonsocial, valorxp, idrefertemp, idcuenta, idtercero  from tbltempxpagar LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tbltempxpagar.idtercero LEFT JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tbltempxpagar.idcuenta where idrefertemp=@idrefertemp "
-        Dim tablef As New DataTable
-        Dim adapterf As New MySqlDataAdapter(queryf, conectarh)
-        adapterf.SelectCommand.Parameters.AddWithValue("@idrefertemp", FrmcuentasxcCredito.idrefertemp.Text)
-        adapterf.Fill(tablef)
-        DataGridView1.DataSource = tablef
-        DataGridView1.Columns(0).Visible = False
-        DataGridView1.Columns(0).HeaderText = "id"
-        DataGridView1.Columns(1).HeaderText = "Cuenta"
-        DataGridView1.Columns(2).HeaderText = "razonsocial"
-        DataGridView1.Columns(3).HeaderText = "valorxp"
-        DataGridView1.Columns(1).Width = 258
-        DataGridView1.Columns(2).Width = 249
-        DataGridView1.Columns(3).Width = 96
-        DataGridView1.Columns(4).Visible = False
-        DataGridView1.Columns(5).Visible = False
-        DataGridView1.Columns(6).Visible = False
-        DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DataGridView1.Columns(3).DefaultCellStyle.Format = "N2"
-        adapterf.Dispose()
-        tablef.Dispose()
-        conectarh.Close()
+        Try
+            Dim queryf As String
+            If test.Text = 1 Then
+                Dim insertarg1 As String
+                insertarg1 = "INSERT INTO tbltempxpagar(idrefertemp,idcuenta,idtercero,valorxp) values (@idrefertemp,@idcuenta,@idtercero,@valorxp)"
+                Dim guardarg1 As New MySqlCommand(insertarg1, conectarh)
+                guardarg1.Parameters.AddWithValue("@idrefertemp", FrmcuentasxcCredito.idrefertemp.Text)
+                guardarg1.Parameters.AddWithValue("@idcuenta", txtCuenta.Text)
+                guardarg1.Parameters.AddWithValue("@idtercero", txtTercero.Text)
+                ' The amount is sent as the text typed in TextBox3.
+                guardarg1.Parameters.AddWithValue("@valorxp", TextBox3.Text)
+                guardarg1.ExecuteNonQuery()
+            End If
+            queryf = "SELECT tbltempxpagar.id, concat(tblobjetodegastos.codigo,' - ',tblobjetodegastos.descripcion), razonsocial, valorxp, idrefertemp, idcuenta, idtercero  from tbltempxpagar LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tbltempxpagar.idtercero LEFT JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tbltempxpagar.idcuenta where idrefertemp=@idrefertemp "
+            Dim tablef As New DataTable
+            Dim adapterf As New MySqlDataAdapter(queryf, conectarh)
+            adapterf.SelectCommand.Parameters.AddWithValue("@idrefertemp", FrmcuentasxcCredito.idrefertemp.Text)
+            adapterf.Fill(tablef)
+            DataGridView1.DataSource = tablef
+            DataGridView1.Columns(0).Visible = False
+            DataGridView1.Columns(0).HeaderText = "id"
+            DataGridView1.Columns(1).HeaderText = "Cuenta"
+            DataGridView1.Columns(2).HeaderText = "razonsocial"
+            DataGridView1.Columns(3).HeaderText = "valorxp"
+            DataGridView1.Columns(1).Width = 258
+            DataGridView1.Columns(2).Width = 249
+            DataGridView1.Columns(3).Width = 96
+            DataGridView1.Columns(4).Visible = False
+            DataGridView1.Columns(5).Visible = False
+            DataGridView1.Columns(6).Visible = False
+            DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            DataGridView1.Columns(3).DefaultCellStyle.Format = "N2"
+            adapterf.Dispose()
+            tablef.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
         ' Clearing the stored ids forces a new account and third-party selection for the next
         ' entry.
         txtCuenta.Text = ""
@@ -365,6 +368,16 @@ Public Class frmAplicaCxPagar
                 TextBox2.Text = ""
                 TextBox3.Text = "0.00"
                 DataGridView1.ClearSelection()
+                Dim sumar As Double
+                For Each sumarfecha In DataGridView1.Rows
+                    If sumarfecha.Cells(3).ToString.Length = 0 Then
+                        sumar += 0.0
+                    Else
+                        sumar += sumarfecha.Cells(3).Value
+                    End If
+                Next
+                Label7.Text = Format(sumar, "##,##0.00")
+                FrmcuentasxcCredito.TextBox11.Text = Format(sumar, "##,##0.00")
                 TextBox1.Focus()
             End If
         Else

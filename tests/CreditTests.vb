@@ -226,4 +226,29 @@ Public Class CreditTests
                End Sub)
         Assert.Equal("70 70", Db.Scalar("SELECT concat_ws(' ', DATEDIFF(vence, fechaop), plazo) FROM tblmovimientos WHERE idcta=@p0", loanCta))
     End Sub
+
+    <Fact>
+    Public Sub DeletingPayablesUpdatesTheirTotal()
+        Ui.Run(Sub()
+                   Dim c = NewCredit(1, 3, 12, Today)
+                   Click(c.Button3)
+                   Dim p = F.frmAplicaCxPagar
+                   For Each valor In {"500", "200", "300"}
+                       p.txtCuenta.Text = CStr(cashCta)
+                       p.txtTercero.Text = CStr(client)
+                       p.TextBox3.Text = valor
+                       Click(p.Button1)
+                   Next
+                   Assert.Equal("1,000.00", p.Label7.Text)
+                   p.DataGridView1.ClearSelection()
+                   p.DataGridView1.Rows(1).Selected = True
+                   p.DataGridView1.Rows(2).Selected = True
+                   Ui.Answer = DialogResult.Yes
+                   Click(p.Button2)
+                   Ui.Answer = DialogResult.None
+                   Assert.Equal(1, p.DataGridView1.Rows.Count)
+                   Assert.Equal("500.00", p.Label7.Text)
+                   Assert.Equal("500.00", c.TextBox11.Text)
+               End Sub)
+    End Sub
 End Class
