@@ -38,7 +38,7 @@ CASE
 END, vence,
 if(fpago=5,Debe,Debe/frecuencia) as cuota, (DATEDIFF(if('" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "' <  vence, '" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "', vence),fechaop)) as diascredito,  ((DATEDIFF( IF( '" &
                 Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "' < vence, '" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "', vence ) , fechaop ))/if(fpago=5,1,plazo/frecuencia)) as cuotastrans, benefi,
-(select  sum(haber) from tblmovimientos as mv2 JOIN tblcomprobante as comp2  where mv2.ahcta=tblmovimientos.ahcta And mv2.benefi=tblmovimientos.benefi And comp2.estado=4 And mv2.idcta=tblmovimientos.idcta GROUP BY mv2.ahcta,mv2.benefi) as cuotaspagadas, razonsocial, idcta
+(select  sum(haber) from tblmovimientos as mv2 JOIN tblcomprobante as comp2 ON comp2.id=mv2.idcd where mv2.ahcta=tblmovimientos.ahcta And mv2.benefi=tblmovimientos.benefi And comp2.estado=4 And mv2.idcta=tblmovimientos.idcta GROUP BY mv2.ahcta,mv2.benefi) as cuotaspagadas, razonsocial, idcta
 from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd JOIN tblobjetodegastos On tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios On tblbeneficiarios.id=tblmovimientos.benefi where concat(ahcta,' ',tblbeneficiarios.codigo,' ',tblbeneficiarios.razonsocial) like @buscar And tblobjetodegastos.idempresa='" & frmselesucur.ListBox1.SelectedValue & "' GROUP BY ahcta,benefi  having saldo>0 ORDER BY ahcta"
         Dim selectad As New MySqlDataAdapter(selectcmd, conecta.conn)
         selectad.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox1.Text & "%")
@@ -220,211 +220,234 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
     Private Sub Insertamov()
 
         conectarh.Open()
+        Dim transa As MySqlTransaction = conectarh.BeginTransaction()
+        Try
 
 
-        Dim consec As String
+            Dim consec As String
 
-        Dim consulta As String
-        Dim cuenta As Integer
-        Dim codigod As String
-        Dim conet As String
-        Dim strf As String
+            Dim consulta As String
+            Dim cuenta As Integer
+            Dim codigod As String
+            Dim conet As String
+            Dim strf As String
 
-        If Frmcomprobante.ListView1.Items.Count = 0 Then
+            If Frmcomprobante.ListView1.Items.Count = 0 Then
 
-            codigod = ""
-            consulta = "SELECT consec,codigo FROM tbltipodoc WHERE idempresa='" & frmselesucur.ListBox1.SelectedValue & "' And id='" & Frmcomprobante.ComboBox1.SelectedValue & "'"
+                codigod = ""
+                consulta = "SELECT consec,codigo FROM tbltipodoc WHERE idempresa='" & frmselesucur.ListBox1.SelectedValue & "' And id='" & Frmcomprobante.ComboBox1.SelectedValue & "'"
 
-            Dim mysqlco As MySqlCommand = New MySqlCommand(consulta, conectarh)
-            Dim myrede As MySqlDataReader = mysqlco.ExecuteReader()
-            Dim consec5 As String
-            If myrede.HasRows Then
-                myrede.Read()
-                consec = myrede.GetString("consec")
-                codigod = myrede.GetString("codigo")
-                If consec = "" Then
-                    cuenta = 1
+                Dim mysqlco As MySqlCommand = New MySqlCommand(consulta, conectarh)
+                Dim myrede As MySqlDataReader = mysqlco.ExecuteReader()
+                Dim consec5 As String
+                If myrede.HasRows Then
+                    myrede.Read()
+                    consec = myrede.GetString("consec")
+                    codigod = myrede.GetString("codigo")
+                    If consec = "" Then
+                        cuenta = 1
+                    Else
+                        cuenta = CInt(consec) + 1
+                    End If
                 Else
-                    cuenta = CInt(consec) + 1
+                    cuenta = "1"
                 End If
+                mysqlco.Dispose()
+                consec5 = Format(cuenta, "0000000000")
+
+                myrede.Dispose()
+                conet = "INSERT INTO tblcomprobante(idempresa, idsucursal, codigo,fecha,concepto,elabora,tipodoc,tcd)values(1,'" & frmselesucur.ListBox1.SelectedValue & "','" & consec5 & "','" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "',@concepto,@elabora,'" & Frmcomprobante.ComboBox1.SelectedValue & "',@tcd)"
+
+                Dim comdo As New MySqlCommand(conet, conectarh)
+                comdo.Parameters.AddWithValue("@concepto", Frmcomprobante.TextBox3.Text)
+                comdo.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
+                comdo.Parameters.AddWithValue("@tcd", Frmcomprobante.TextBox2.Text)
+
+
+                comdo.ExecuteNonQuery()
+
+                mysqlco.Dispose()
+                Frmcomprobante.TextBox1.Text = consec5
+                Frmcomprobante.TextBox12.Text = codigod
+                Dim consultamaxcom As String
+
+                consultamaxcom = "SELECT MAX(id) as id from tblcomprobante where idsucursal='" & frmselesucur.ListBox1.SelectedValue & "' And elabora=@elabora"
+                Dim comandorta As New MySqlCommand(consultamaxcom, conectarh)
+                comandorta.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
+                Dim leercomando As MySqlDataReader = comandorta.ExecuteReader
+                If leercomando.HasRows Then
+                    leercomando.Read()
+                    Frmcomprobante.TextBox9.Text = leercomando.GetString("id")
+                End If
+                leercomando.Close()
+                comandorta.Dispose()
+
+                Dim conetc As String = "UPDATE tbltipodoc set consec=" & consec5 & " where idempresa='" & frmselesucur.ListBox1.SelectedValue & "' And id='" & Frmcomprobante.ComboBox1.SelectedValue & "'"
+                Frmcomprobante.TextBox13.Text = conetc & " " & consulta
+                Dim comdoc As New MySqlCommand(conetc, conectarh)
+                comdoc.ExecuteNonQuery()
+                comdoc.Dispose()
+
+                Dim nfac As Double
+                nfac = CDbl(Frmcomprobante.TextBox2.Text)
+
+                Dim Principalextran As Double
+                Dim Interesextran As Double
+                Dim principalx As Double
+                Dim interesx As Double
+
+                If Frmcomprobante.ComboBox2.SelectedValue = 0 Then
+                    Principalextran = CDbl(Frmcomprobante.TextBox5.Text)
+                    Interesextran = CDbl(Frmcomprobante.TextBox6.Text)
+
+                    principalx = CDbl(Frmcomprobante.TextBox5.Text) / CDbl(Frmcomprobante.TextBox2.Text)
+                    interesx = CDbl(Frmcomprobante.TextBox6.Text) / CDbl(Frmcomprobante.TextBox2.Text)
+                    principalx = principalx.ToString("##,##0.00")
+                    interesx = interesx.ToString("##,##0.00")
+                Else
+                    principalx = CDbl(Frmcomprobante.TextBox5.Text)
+                    interesx = CDbl(Frmcomprobante.TextBox6.Text)
+
+                    Principalextran = principalx * nfac
+                    Interesextran = interesx * nfac
+
+                    Principalextran = Principalextran.ToString("##,##0.00")
+                    Interesextran = Interesextran.ToString("##,##0.00")
+                End If
+                codigod = codigod & consec5
+
+                Dim mvu As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,@idcta,'" & Principalextran & "','" & Interesextran & "','" & principalx & "','" & interesx & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
+                Dim comsmov As New MySqlCommand(mvu, conectarh)
+                comsmov.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+                comsmov.Parameters.AddWithValue("@idcta", Frmcomprobante.TextBox7.Text)
+                comsmov.Parameters.AddWithValue("@docrelac", codigod)
+                comsmov.Parameters.AddWithValue("@benefi", txtbenefi.Text)
+                comsmov.Parameters.AddWithValue("@ahcta", txtahcta.Text)
+
+                comsmov.ExecuteNonQuery()
+
+
+                comsmov.Dispose()
+                Dim interesex As Double
+                interesex = (CDbl(txtInt.Text) / nfac)
+
+                Dim cmtg As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,@idcta,'0',@haber,'0',@haberd,@benefi,@docrelac,@ahcta,@fechaop,'0')"
+
+                Dim comsmoi As New MySqlCommand(cmtg, conectarh)
+                comsmoi.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+                comsmoi.Parameters.AddWithValue("@idcta", Convert.ToString(ComboBox2.SelectedValue))
+                comsmoi.Parameters.AddWithValue("@haber", txtInt.Text)
+                comsmoi.Parameters.AddWithValue("@haberd", interesex)
+                comsmoi.Parameters.AddWithValue("@docrelac", codigod)
+                comsmoi.Parameters.AddWithValue("@benefi", txtbenefi.Text)
+                comsmoi.Parameters.AddWithValue("@ahcta", txtahcta.Text)
+                comsmoi.Parameters.AddWithValue("@fechaop", Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+                comsmoi.ExecuteNonQuery()
+
             Else
-                cuenta = "1"
+
+                Dim nfac As Double
+                nfac = CDbl(Frmcomprobante.TextBox2.Text)
+
+                Dim Principalextran As Double
+                Dim Interesextran As Double
+                Dim principalx As Double
+                Dim interesx As Double
+                Dim relaci As String
+
+                If Frmcomprobante.ComboBox2.SelectedValue = 0 Then
+                    Principalextran = CDbl(Frmcomprobante.TextBox5.Text)
+                    Interesextran = CDbl(Frmcomprobante.TextBox6.Text)
+
+                    principalx = CDbl(Frmcomprobante.TextBox5.Text) / CDbl(Frmcomprobante.TextBox2.Text)
+                    interesx = CDbl(Frmcomprobante.TextBox6.Text) / CDbl(Frmcomprobante.TextBox2.Text)
+                    principalx = principalx.ToString("##,##0.00")
+                    interesx = interesx.ToString("##,##0.00")
+                Else
+                    principalx = CDbl(Frmcomprobante.TextBox5.Text)
+                    interesx = CDbl(Frmcomprobante.TextBox6.Text)
+
+                    Principalextran = principalx * nfac
+                    Interesextran = interesx * nfac
+
+                    Principalextran = Principalextran.ToString("##,##0.00")
+                    Interesextran = Interesextran.ToString("##,##0.00")
+                End If
+                relaci = Frmcomprobante.TextBox12.Text & Frmcomprobante.TextBox1.Text
+
+                Dim mvu As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,@idcta,'" & Principalextran & "','" & Interesextran & "','" & principalx & "','" & interesx & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
+
+                Dim comsmov As New MySqlCommand(mvu, conectarh)
+                comsmov.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+                comsmov.Parameters.AddWithValue("@idcta", Frmcomprobante.TextBox7.Text)
+                comsmov.Parameters.AddWithValue("@docrelac", relaci)
+                comsmov.Parameters.AddWithValue("@benefi", txtbenefi.Text)
+                comsmov.Parameters.AddWithValue("@ahcta", txtahcta.Text)
+                comsmov.ExecuteNonQuery()
+
+                Dim interesex As Double
+                interesex = (CDbl(txtInt.Text) / nfac)
+
+                Dim cmtg As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,'" & ComboBox2.SelectedValue & "','" & "0" & "',@haber,'" & "0" & "','" & interesex & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
+
+                Dim comsmoi As New MySqlCommand(cmtg, conectarh)
+                comsmoi.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+                comsmoi.Parameters.AddWithValue("@haber", txtInt.Text)
+                comsmoi.Parameters.AddWithValue("@docrelac", relaci)
+                comsmoi.Parameters.AddWithValue("@benefi", txtbenefi.Text)
+                comsmoi.Parameters.AddWithValue("@ahcta", txtahcta.Text)
+                comsmoi.ExecuteNonQuery()
+
             End If
-            mysqlco.Dispose()
-            consec5 = Format(cuenta, "0000000000")
 
-            myrede.Dispose()
-            conet = "INSERT INTO tblcomprobante(idempresa, idsucursal, codigo,fecha,concepto,elabora,tipodoc,tcd)values(1,'" & frmselesucur.ListBox1.SelectedValue & "','" & consec5 & "','" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "',@concepto,@elabora,'" & Frmcomprobante.ComboBox1.SelectedValue & "',@tcd)"
+            Frmcomprobante.ListView1.Items.Clear()
 
-            Dim comdo As New MySqlCommand(conet, conectarh)
-            comdo.Parameters.AddWithValue("@concepto", Frmcomprobante.TextBox3.Text)
-            comdo.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
-            comdo.Parameters.AddWithValue("@tcd", Frmcomprobante.TextBox2.Text)
+            Dim mq3e As String = "SELECT tblmovimientos.id, tblobjetodegastos.codigo as codcta,tblobjetodegastos.descripcion as cta, Debe,Haber,DebeD,HaberD,concat(tblbeneficiarios.codigo,' ',razonsocial) as razonsocial, ahcta,idcta from tblmovimientos JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi where idcd=@idcd"
+            Dim mservice3 As New MySqlDataAdapter(mq3e, conectarh)
+            mservice3.SelectCommand.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+
+            Dim tablmot As New DataTable
+            mservice3.Fill(tablmot)
+            Dim countmot As Integer
+            countmot = -1
+            Dim tdebe, thaber As Double
+            tdebe = 0
+            thaber = 0
+            For Each motdat As DataRow In tablmot.Rows
+                countmot += 1
+                With motdat
+                    Dim mitem3 As New ListViewItem(motdat("id").ToString)
+                    mitem3.SubItems.Add(motdat("codcta").ToString)
+                    strf = motdat("cta") & " - " & motdat("razonsocial") & " - " & motdat("ahcta")
+                    mitem3.SubItems.Add(strf.ToString)
+                    mitem3.SubItems.Add(Format(motdat("Debe"), "##,##0.00"))
+                    mitem3.SubItems.Add(Format(motdat("Haber"), "##,##0.00"))
+                    mitem3.SubItems.Add(motdat("idcta").ToString)
 
 
-            comdo.ExecuteNonQuery()
+                    Frmcomprobante.ListView1.Items.Add(mitem3)
 
-            mysqlco.Dispose()
-            Frmcomprobante.TextBox1.Text = consec5
-            Frmcomprobante.TextBox12.Text = codigod
-            Dim consultamaxcom As String
+                    tdebe = tdebe + motdat("Debe").ToString
+                    thaber = thaber + motdat("Haber").ToString
 
-            consultamaxcom = "SELECT MAX(id) as id from tblcomprobante where idsucursal='" & frmselesucur.ListBox1.SelectedValue & "' And elabora=@elabora"
-            Dim comandorta As New MySqlCommand(consultamaxcom, conectarh)
-            comandorta.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
-            Dim leercomando As MySqlDataReader = comandorta.ExecuteReader
-            If leercomando.HasRows Then
-                leercomando.Read()
-                Frmcomprobante.TextBox9.Text = leercomando.GetString("id")
-            End If
-            leercomando.Close()
-            comandorta.Dispose()
+                End With
+            Next
+            Frmcomprobante.Label16.Text = tdebe.ToString("##,##0.00")
+            Frmcomprobante.Label17.Text = thaber.ToString("##,##0.00")
 
-            Dim conetc As String = "UPDATE tbltipodoc set consec=" & consec5 & " where idempresa='" & frmselesucur.ListBox1.SelectedValue & "' And id='" & Frmcomprobante.ComboBox1.SelectedValue & "'"
-            Frmcomprobante.TextBox13.Text = conetc & " " & consulta
-            Dim comdoc As New MySqlCommand(conetc, conectarh)
-            comdoc.ExecuteNonQuery()
-            comdoc.Dispose()
-
-            Dim nfac As Double
-            nfac = CDbl(Frmcomprobante.TextBox2.Text)
-
-            Dim Principalextran As Double
-            Dim Interesextran As Double
-            Dim principalx As Double
-            Dim interesx As Double
-
-            If Frmcomprobante.ComboBox2.SelectedValue = 0 Then
-                Principalextran = CDbl(Frmcomprobante.TextBox5.Text)
-                Interesextran = CDbl(Frmcomprobante.TextBox6.Text)
-
-                principalx = CDbl(Frmcomprobante.TextBox5.Text) / CDbl(Frmcomprobante.TextBox2.Text)
-                interesx = CDbl(Frmcomprobante.TextBox6.Text) / CDbl(Frmcomprobante.TextBox2.Text)
-                principalx = principalx.ToString("##,##0.00")
-                interesx = interesx.ToString("##,##0.00")
+            If tdebe - thaber = 0 Then
+                Frmcomprobante.Label18.Text = ""
             Else
-                principalx = CDbl(Frmcomprobante.TextBox5.Text)
-                interesx = CDbl(Frmcomprobante.TextBox6.Text)
-
-                Principalextran = principalx * nfac
-                Interesextran = interesx * nfac
-
-                Principalextran = Principalextran.ToString("##,##0.00")
-                Interesextran = Interesextran.ToString("##,##0.00")
+                Frmcomprobante.Label18.Text = "Hay una diferencia de " & (tdebe - thaber).ToString("##,##0.00")
             End If
-            codigod = codigod & consec5
-
-            Dim mvu As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,@idcta,'" & Principalextran & "','" & Interesextran & "','" & principalx & "','" & interesx & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
-            Dim comsmov As New MySqlCommand(mvu, conectarh)
-            comsmov.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
-            comsmov.Parameters.AddWithValue("@idcta", Frmcomprobante.TextBox7.Text)
-            comsmov.Parameters.AddWithValue("@docrelac", codigod)
-            comsmov.Parameters.AddWithValue("@benefi", txtbenefi.Text)
-            comsmov.Parameters.AddWithValue("@ahcta", txtahcta.Text)
-
-            comsmov.ExecuteNonQuery()
-
-
-            comsmov.Dispose()
-
-        Else
-
-            Dim nfac As Double
-            nfac = CDbl(Frmcomprobante.TextBox2.Text)
-
-            Dim Principalextran As Double
-            Dim Interesextran As Double
-            Dim principalx As Double
-            Dim interesx As Double
-            Dim relaci As String
-
-            If Frmcomprobante.ComboBox2.SelectedValue = 0 Then
-                Principalextran = CDbl(Frmcomprobante.TextBox5.Text)
-                Interesextran = CDbl(Frmcomprobante.TextBox6.Text)
-
-                principalx = CDbl(Frmcomprobante.TextBox5.Text) / CDbl(Frmcomprobante.TextBox2.Text)
-                interesx = CDbl(Frmcomprobante.TextBox6.Text) / CDbl(Frmcomprobante.TextBox2.Text)
-                principalx = principalx.ToString("##,##0.00")
-                interesx = interesx.ToString("##,##0.00")
-            Else
-                principalx = CDbl(Frmcomprobante.TextBox5.Text)
-                interesx = CDbl(Frmcomprobante.TextBox6.Text)
-
-                Principalextran = principalx * nfac
-                Interesextran = interesx * nfac
-
-                Principalextran = Principalextran.ToString("##,##0.00")
-                Interesextran = Interesextran.ToString("##,##0.00")
-            End If
-            relaci = Frmcomprobante.TextBox12.Text & Frmcomprobante.TextBox1.Text
-
-            Dim mvu As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,@idcta,'" & Principalextran & "','" & Interesextran & "','" & principalx & "','" & interesx & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
-
-            Dim comsmov As New MySqlCommand(mvu, conectarh)
-            comsmov.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
-            comsmov.Parameters.AddWithValue("@idcta", Frmcomprobante.TextBox7.Text)
-            comsmov.Parameters.AddWithValue("@docrelac", relaci)
-            comsmov.Parameters.AddWithValue("@benefi", txtbenefi.Text)
-            comsmov.Parameters.AddWithValue("@ahcta", txtahcta.Text)
-            comsmov.ExecuteNonQuery()
-
-            Dim interesex As Double
-            interesex = (CDbl(txtInt.Text) / nfac)
-
-            Dim cmtg As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi,docrelac, ahcta,fechaop,moneda)values(@idcd,'" & ComboBox2.SelectedValue & "','" & "0" & "',@haber,'" & "0" & "','" & interesex & "',@benefi,@docrelac,@ahcta,'" & Frmcomprobante.DateTimePicker1.Value.ToString("yyyy-MM-dd") & "','0')"
-
-            Dim comsmoi As New MySqlCommand(cmtg, conectarh)
-            comsmoi.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
-            comsmoi.Parameters.AddWithValue("@haber", txtInt.Text)
-            comsmoi.Parameters.AddWithValue("@docrelac", relaci)
-            comsmoi.Parameters.AddWithValue("@benefi", txtbenefi.Text)
-            comsmoi.Parameters.AddWithValue("@ahcta", txtahcta.Text)
-            comsmoi.ExecuteNonQuery()
-
-        End If
-
-        Frmcomprobante.ListView1.Items.Clear()
-
-        Dim mq3e As String = "SELECT tblmovimientos.id, tblobjetodegastos.codigo as codcta,tblobjetodegastos.descripcion as cta, Debe,Haber,DebeD,HaberD,concat(tblbeneficiarios.codigo,' ',razonsocial) as razonsocial, ahcta,idcta from tblmovimientos JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi where idcd=@idcd"
-        Dim mservice3 As New MySqlDataAdapter(mq3e, conectarh)
-        mservice3.SelectCommand.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
-
-        Dim tablmot As New DataTable
-        mservice3.Fill(tablmot)
-        Dim countmot As Integer
-        countmot = -1
-        Dim tdebe, thaber As Double
-        tdebe = 0
-        thaber = 0
-        For Each motdat As DataRow In tablmot.Rows
-            countmot += 1
-            With motdat
-                Dim mitem3 As New ListViewItem(motdat("id").ToString)
-                mitem3.SubItems.Add(motdat("codcta").ToString)
-                strf = motdat("cta") & " - " & motdat("razonsocial") & " - " & motdat("ahcta")
-                mitem3.SubItems.Add(strf.ToString)
-                mitem3.SubItems.Add(Format(motdat("Debe"), "##,##0.00"))
-                mitem3.SubItems.Add(Format(motdat("Haber"), "##,##0.00"))
-                mitem3.SubItems.Add(motdat("idcta").ToString)
-
-
-                Frmcomprobante.ListView1.Items.Add(mitem3)
-
-                tdebe = tdebe + motdat("Debe").ToString
-                thaber = thaber + motdat("Haber").ToString
-
-            End With
-        Next
-        Frmcomprobante.Label16.Text = tdebe.ToString("##,##0.00")
-        Frmcomprobante.Label17.Text = thaber.ToString("##,##0.00")
-
-        If tdebe - thaber = 0 Then
-            Frmcomprobante.Label18.Text = ""
-        Else
-            Frmcomprobante.Label18.Text = "Hay una diferencia de " & (tdebe - thaber).ToString("##,##0.00")
-        End If
-        mservice3.Dispose()
-        conectarh.Close()
+            mservice3.Dispose()
+            transa.Commit()
+        Catch
+            transa.Rollback()
+            Throw
+        Finally
+            conectarh.Close()
+        End Try
 
     End Sub
 

@@ -228,6 +228,36 @@ Public Class CreditTests
     End Sub
 
     <Fact>
+    Public Sub RepaymentOnANewVoucherPostsPrincipalAndInterestOrNothing()
+        Dim placement = Db.Exec("INSERT INTO tblcomprobante (idsucursal, codigo, fecha, tipodoc, tcd, estado) VALUES (1, '0000000007', CURDATE() - INTERVAL 30 DAY, @p0, 36.5, 4)", tipodoc)
+        Db.Exec("INSERT INTO tblmovimientos (idcd, idcta, Debe, benefi, ahcta, fechaop, vence, plazo, fpago, frecuencia, periori) VALUES (@p0, @p1, 5000, @p2, 'CD0000000007', CURDATE() - INTERVAL 30 DAY, CURDATE() + INTERVAL 150 DAY, 180, 3, 6, 6)", placement, loanCta, client)
+        Dim payment = Db.Exec("INSERT INTO tblcomprobante (idsucursal, codigo, fecha, tipodoc, tcd, estado) VALUES (1, '0000000008', CURDATE() - INTERVAL 1 DAY, @p0, 36.5, 4)", tipodoc)
+        Db.Exec("INSERT INTO tblmovimientos (idcd, idcta, Haber, benefi, ahcta, fechaop) VALUES (@p0, @p1, 1000, @p2, 'CD0000000007', CURDATE() - INTERVAL 1 DAY)", payment, loanCta, client)
+        Db.Exec("UPDATE tbltipodoc SET consec=8 WHERE id=@p0", tipodoc)
+        Const written = "SELECT concat_ws(' ', (SELECT count(*) FROM tblcomprobante), (SELECT count(*) FROM tblmovimientos), (SELECT consec FROM tbltipodoc WHERE id=@p0))"
+        Dim before = Db.Scalar(written, tipodoc)
+        Ui.Run(Sub()
+                   OpenMenu(Function(m) m.btnContabilidad)
+                   Click(F.Frmcontab.Button3)
+                   Dim v = F.Frmcomprobante
+                   v.TextBox3.Text = "Abono de Ana"
+                   Line("1301", "0", "1050")
+                   Dim a = F.FrmAbonosClientes
+                   a.TextBox1.Text = "Ana"
+                   Raise(a.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(1000D, CDec(a.DataGridView1.Rows(0).Cells(12).Value))
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   a.txtPrincipal.Text = "1000"
+                   Assert.ThrowsAny(Of Exception)(Sub() Click(a.Button1))
+                   Assert.Equal(before, Db.Scalar(written, tipodoc))
+                   a.txtInt.Text = "50"
+                   Click(a.Button1)
+                   Assert.Equal(2, v.ListView1.Items.Count)
+                   Assert.Equal("1000.00 50.00", Db.Scalar("SELECT concat_ws(' ', sum(Haber*(idcta=@p1)), sum(Haber*(idcta<>@p1))) FROM tblmovimientos WHERE idcd=@p0 AND ahcta='CD0000000007'", v.TextBox9.Text, loanCta))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeletingPayablesUpdatesTheirTotal()
         Ui.Run(Sub()
                    Dim c = NewCredit(1, 3, 12, Today)
