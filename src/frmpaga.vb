@@ -261,6 +261,8 @@ Public Class frmpaga
     ''' </summary>
     Private Sub InsertaRecup(ByVal reftemporal As String)
         conectarh.Open()
+        Dim tran As MySqlTransaction = conectarh.BeginTransaction()
+        Try
 
 
         Dim consec, concom, Codigo As String
@@ -338,7 +340,7 @@ Public Class frmpaga
         Dim sqlmov As String
 
         Dim vltcomp As Double
-        Dim mn, usd, ck, card, transf, trete As Double
+        Dim mn, usd, ck, card, transf, trete, devsv As Double
         Dim tot As Double
         vltcomp = frmTurno.txtTCOfi.Text
         mn = txtMN.Text
@@ -347,10 +349,11 @@ Public Class frmpaga
         card = txtCard.Text
         transf = txtTransf.Text
         trete = txtRet.Text
-        ' The debit equals local cash, plus dollars at the official rate, plus cheques, plus
-        ' cards. For example, 300 + 5 × 36.6 + 0 + 100 = 583, which is 583 / 36.6 ≈ 15.93 in the
-        ' dollar column.
-        tot = mn + (usd * vltcomp) + ck + card
+        devsv = txtDevSV.Text
+        ' The debit equals local cash, plus dollars at the official rate, plus cheques, cards,
+        ' transfers, withholdings and sales returns, as sumarec counts them. For example, 300 + 5 ×
+        ' 36.6 + 0 + 100 = 583, which is 583 / 36.6 ≈ 15.93 in the dollar column.
+        tot = mn + (usd * vltcomp) + ck + card + transf + trete + devsv
 
         concom = concom & Codigo
         ' A single debit line for the whole amount goes to the account selected in
@@ -424,7 +427,13 @@ Public Class frmpaga
         sqlmovcmd6.ExecuteNonQuery()
         sqlmovcmd6.Dispose()
 
+        tran.Commit()
+        Catch ex As Exception
+            tran.Rollback()
+            Throw
+        Finally
         conectarh.Close()
+        End Try
 
 
     End Sub

@@ -203,4 +203,40 @@ Public Class TreasuryTests
         Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblmovimientos WHERE idcd=@p0 AND haber>0 AND fechaop<>CURDATE()", cd))
         Assert.Equal(11000D, CDec(Db.Scalar("SELECT sum(debe-haber) FROM tblmovimientos WHERE ahcta='PR0001' AND idcta=@p0", ctaPrest)))
     End Sub
+
+    <Fact>
+    Public Sub LoanRepaymentByTransferAndWithholdingPostsABalancedVoucherOnlyWhenComplete()
+        Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) VALUES (CURDATE() - INTERVAL 30 DAY, 36)")
+        Prestamo("PR0001", cliente)
+        Ui.Run(Sub()
+                   OpenShift()
+                   Click(F.frmTesoreria.btnIngresos)
+                   Click(F.frmIngresosTesoreria.btnAbonos)
+                   Dim a = F.FrmAbonosClientesEnTesor
+                   a.TextBox1.Text = "PR"
+                   Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                   Raise(a.TextBox1, "OnLeave")
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   a.txtMval.Text = "0"
+                   Click(a.Button3)
+                   Click(a.Button1)
+                   Dim p = F.frmpaga
+                   p.txtMN.Text = "1000"
+                   p.txtTransf.Text = "100"
+                   p.txtRet.Text = "21"
+                   Raise(p.txtRet, "OnValidated")
+                   Assert.Equal("0", p.txtCambio.Text)
+                   ' the cheques box left empty: the voucher is not posted, nor its number taken
+                   p.txtCK.Text = ""
+                   Assert.ThrowsAny(Of Exception)(Sub() Click(p.Button1))
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblcomprobante WHERE tipodoc=@p0", tdRecibo))
+                   Assert.Equal(4, CInt(Db.Scalar("SELECT consec FROM tbltipodoc WHERE id=@p0", tdRecibo)))
+                   p.txtCK.Text = "0"
+                   Click(p.Button1)
+               End Sub)
+        Dim cd = Db.Scalar("SELECT id FROM tblcomprobante WHERE tipodoc=@p0 AND codigo='0000000005'", tdRecibo)
+        Assert.NotNull(cd)
+        Assert.Equal("1121.00:0.00|0.00:1000.00|0.00:120.00|0.00:1.00",
+                     Db.Scalar("SELECT group_concat(concat_ws(':', debe, haber) ORDER BY id SEPARATOR '|') FROM tblmovimientos WHERE idcd=@p0", cd))
+    End Sub
 End Class
