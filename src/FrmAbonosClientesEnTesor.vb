@@ -64,7 +64,7 @@ Public Class FrmAbonosClientesEnTesor
         ' vouchers with estado 4 against the row's interest, value-maintenance and late-interest
         ' accounts. The search text can match the credit number, the beneficiary code or the
         ' beneficiary name.
-        Dim querycta As String = "SELECT tblmovimientos.ahcta, tblmovimientos.fechaop,Debe as importe,sum(Debe)-sum(Haber) as saldo,fPago, if(fpago=5,1,frecuencia) as numcuota," & vbCrLf & "razonsocial, vence," & vbCrLf & "if(fpago=5,Debe,Debe/frecuencia) as cuota, (DATEDIFF(if(@fecha <  vence, @fecha, vence),fechaop)) as diascredito,  ((DATEDIFF( IF( @fecha < vence, @fecha, vence ) , fechaop ))/if(fpago=5,1,plazo/frecuencia)) as cuotastrans, benefi," & vbCrLf & "(select  sum(haber) from tblmovimientos as mv2 JOIN tblcomprobante as comp2  where mv2.ahcta=tblmovimientos.ahcta And mv2.benefi=tblmovimientos.benefi And comp2.estado=4 And mv2.idcta=tblmovimientos.idcta GROUP BY mv2.ahcta,mv2.benefi) as cuotaspagadas, mora, idcta," & vbCrLf & "tasa,(SELECT fechaop from tblmovimientos as mvuf JOIN tblcomprobante as cduf on cduf.id=mvuf.idcd where mvuf.ahcta=tblmovimientos.ahcta And cduf.estado=4 ORDER BY mvuf.id DESC limit 0,1) as ultimafpago," & vbCrLf & "ahtipo,tblcambio.cambiodolar, idcctaintereses,idcctamv,idcctaimora, COALESCE(sum(intxcob),0) sintxcob, COALESCE(sum(MantvalXCob),0) as sMantValxCob,COALESCE(sum(IntMoraxCob),0) as sintmora," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctaintereses GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as pagadoint," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctamv GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as paadomv," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctaimora GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as pagadomora" & vbCrLf & "from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd JOIN tblobjetodegastos On tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios On tblbeneficiarios.id=tblmovimientos.benefi LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where concat(ahcta,' ',tblbeneficiarios.codigo,' ',tblbeneficiarios.razonsocial) like concat('%',@busca,'%') And tblobjetodegastos.idempresa=@idempresa GROUP BY ahcta,benefi  having saldo>0 ORDER BY ahcta"
+        Dim querycta As String = "SELECT tblmovimientos.ahcta, tblmovimientos.fechaop,Debe as importe,sum(Debe)-sum(Haber) as saldo,fPago, if(fpago=5,1,frecuencia) as numcuota," & vbCrLf & "razonsocial, vence," & vbCrLf & "if(fpago=5,Debe,Debe/frecuencia) as cuota, (DATEDIFF(if(@fecha <  vence, @fecha, vence),fechaop)) as diascredito,  ((DATEDIFF( IF( @fecha < vence, @fecha, vence ) , fechaop ))/if(fpago=5,1,plazo/frecuencia)) as cuotastrans, benefi," & vbCrLf & "(select  sum(haber) from tblmovimientos as mv2 JOIN tblcomprobante as comp2 ON comp2.id=mv2.idcd where mv2.ahcta=tblmovimientos.ahcta And mv2.benefi=tblmovimientos.benefi And comp2.estado=4 And mv2.idcta=tblmovimientos.idcta GROUP BY mv2.ahcta,mv2.benefi) as cuotaspagadas, mora, idcta," & vbCrLf & "tasa,(SELECT fechaop from tblmovimientos as mvuf JOIN tblcomprobante as cduf on cduf.id=mvuf.idcd where mvuf.ahcta=tblmovimientos.ahcta And cduf.estado=4 ORDER BY mvuf.id DESC limit 0,1) as ultimafpago," & vbCrLf & "ahtipo,tblcambio.cambiodolar, idcctaintereses,idcctamv,idcctaimora, COALESCE(sum(intxcob),0) sintxcob, COALESCE(sum(MantvalXCob),0) as sMantValxCob,COALESCE(sum(IntMoraxCob),0) as sintmora," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctaintereses GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as pagadoint," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctamv GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as paadomv," & vbCrLf & "COALESCE((select sum(Haber)-Sum(Debe) as pagaint from tblmovimientos as mvpi JOIN tblcomprobante as cdpi ON cdpi.id=mvpi.idcd JOIN tblobjetodegastos as tbopi ON tbopi.idobjgast=mvpi.idcta where cdpi.estado=4 And mvpi.ahcta=tblmovimientos.ahcta And mvpi.benefi=tblmovimientos.benefi And mvpi.idcta=tblmovimientos.idcctaimora GROUP BY mvpi.ahcta,mvpi.benefi  ),0) as pagadomora" & vbCrLf & "from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd JOIN tblobjetodegastos On tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios On tblbeneficiarios.id=tblmovimientos.benefi LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where concat(ahcta,' ',tblbeneficiarios.codigo,' ',tblbeneficiarios.razonsocial) like concat('%',@busca,'%') And tblobjetodegastos.idempresa=@idempresa GROUP BY ahcta,benefi  having saldo>0 ORDER BY ahcta"
 
 
         Dim tablacta As New DataTable()
@@ -304,6 +304,7 @@ Public Class FrmAbonosClientesEnTesor
     Private Sub FrmAbonosClientes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         conectarh.Open()
+        Try
 
         ' Principal accounts come from categories 4, 5, 25 and 32 with det 0, sorted by account
         ' code.
@@ -356,13 +357,12 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            ' Each GetString result is converted to Integer, so every column read here must hold a
-            ' numeric, non-null value. The Leave handlers insert a row with only one of these
-            ' columns set.
-            Dim regint As Integer = reader2.GetString("infinan")
-            Dim regmv As Integer = reader2.GetString("ingresoxdevaluacion")
-            Dim regmora As Integer = reader2.GetString("infinmora")
-            Dim regookfin As Integer = reader2.GetString("ointfin")
+            ' Each GetString result is converted to Integer. The Leave handlers insert a row with
+            ' only one of these columns set, so a NULL column is taken as 0.
+            Dim regint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
+            Dim regmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
+            Dim regmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
+            Dim regookfin As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
             ' Selecting by value picks the item whose idobjgast equals the stored account.
             cboCtaInteres.SelectedValue = regint
             cboCtaMV.SelectedValue = regmv
@@ -372,8 +372,9 @@ Public Class FrmAbonosClientesEnTesor
         comando2.Dispose()
         reader2.Close()
 
-
+        Finally
         conectarh.Close()
+        End Try
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
@@ -728,9 +729,9 @@ Public Class FrmAbonosClientesEnTesor
         Frmcomprobante.Label16.Text = debe22.ToString("##,##0.00")
         Frmcomprobante.Label17.Text = haber22.ToString("##,##0.00")
 
-        ' The totals must match exactly to clear the warning. Debe 1421 against Haber 1300 shows
+        ' The totals must match to the cent to clear the warning. Debe 1421 against Haber 1300 shows
         ' "Hay una diferencia de 121.00".
-        If ((debe22 - haber22) = 0) Then
+        If (Math.Round(debe22 - haber22, 2) = 0) Then
             Frmcomprobante.Label18.Text = ""
         Else
             Frmcomprobante.Label18.Text = "Hay una diferencia de " & (debe22 - haber22).ToString("##,##0.00")
@@ -755,6 +756,7 @@ Public Class FrmAbonosClientesEnTesor
     Private Sub ComboBox2_Leave(sender As Object, e As EventArgs) Handles cboCtaInteres.Leave
 
         conectarh.Open()
+        Try
 
         Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
         Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
@@ -770,7 +772,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            idinteres = reader2.GetString("infinan")
+            idinteres = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
             comando2.Dispose()
             reader2.Close()
 
@@ -796,7 +798,9 @@ Public Class FrmAbonosClientesEnTesor
 
         reader2.Dispose()
 
+        Finally
         conectarh.Close()
+        End Try
 
     End Sub
 
@@ -811,6 +815,7 @@ Public Class FrmAbonosClientesEnTesor
 
 
         conectarh.Open()
+        Try
 
         Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
         Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
@@ -822,7 +827,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            Dim idmv As Integer = reader2.GetString("ingresoxdevaluacion")
+            Dim idmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
             comando2.Dispose()
             reader2.Close()
 
@@ -847,8 +852,9 @@ Public Class FrmAbonosClientesEnTesor
 
         reader2.Dispose()
 
-
+        Finally
         conectarh.Close()
+        End Try
 
     End Sub
 
@@ -862,6 +868,7 @@ Public Class FrmAbonosClientesEnTesor
     Private Sub ComboBox4_Leave(sender As Object, e As EventArgs) Handles cboCtaIntMora.Leave
 
         conectarh.Open()
+        Try
 
         Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
         Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
@@ -873,7 +880,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            Dim idmora As Integer = reader2.GetString("infinmora")
+            Dim idmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
             comando2.Dispose()
             reader2.Close()
 
@@ -897,7 +904,9 @@ Public Class FrmAbonosClientesEnTesor
 
         reader2.Dispose()
 
+        Finally
         conectarh.Close()
+        End Try
 
     End Sub
 
@@ -922,7 +931,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            Dim ooftf As Integer = reader2.GetString("ointfin")
+            Dim ooftf As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
             comando2.Dispose()
             reader2.Close()
 
