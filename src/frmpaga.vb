@@ -241,6 +241,8 @@ Public Class frmpaga
                 ' this recovery.
                 InsertaRecup(FrmAbonosClientesEnTesor.txtidrefertemp.Text)
                 Me.Close()
+                ' The repayment form closes too, so the lines just posted are not offered again.
+                FrmAbonosClientesEnTesor.Close()
 
             ElseIf frmTesoreria.txtQuePaga.Text = 2 Then
 

@@ -239,4 +239,35 @@ Public Class TreasuryTests
         Assert.Equal("1121.00:0.00|0.00:1000.00|0.00:120.00|0.00:1.00",
                      Db.Scalar("SELECT group_concat(concat_ws(':', debe, haber) ORDER BY id SEPARATOR '|') FROM tblmovimientos WHERE idcd=@p0", cd))
     End Sub
+
+    <Fact>
+    Public Sub SecondRepaymentAtTheTillPostsOnlyItsOwnLines()
+        Db.Exec("INSERT INTO tblcambio (fecha, cambiodolar) VALUES (CURDATE() - INTERVAL 30 DAY, 36)")
+        Prestamo("PR0001", cliente)
+        Prestamo("PR0002", otro)
+        Ui.Run(Sub()
+                   OpenShift()
+                   For Each fila In {0, 1}
+                       Click(F.frmTesoreria.btnIngresos)
+                       Click(F.frmIngresosTesoreria.btnAbonos)
+                       Dim a = F.FrmAbonosClientesEnTesor
+                       Raise(a.TextBox1, "OnGotFocus")
+                       a.TextBox1.Text = "PR"
+                       Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                       Raise(a.TextBox1, "OnLeave")
+                       a.DataGridView1.CurrentCell = a.DataGridView1.Rows(fila).Cells(0)
+                       a.txtMval.Text = "0"
+                       Click(a.Button3)
+                       Assert.Equal("1,121.00", a.Label13.Text)
+                       Click(a.Button1)
+                       F.frmpaga.txtMN.Text = "1121"
+                       Raise(F.frmpaga.txtMN, "OnValidated")
+                       Click(F.frmpaga.Button1)
+                   Next
+               End Sub)
+        Dim cd = Db.Scalar("SELECT id FROM tblcomprobante WHERE tipodoc=@p0 AND codigo='0000000006'", tdRecibo)
+        Assert.NotNull(cd)
+        Assert.Equal("1121.00:0.00::0|0.00:1000.00:PR0002:" & otro & "|0.00:120.00:PR0002:" & otro & "|0.00:1.00:PR0002:" & otro,
+                     Db.Scalar("SELECT group_concat(concat_ws(':', debe, haber, ahcta, benefi) ORDER BY id SEPARATOR '|') FROM tblmovimientos WHERE idcd=@p0", cd))
+    End Sub
 End Class
