@@ -31,8 +31,8 @@ Public Class frmTurno
             TextBox1.Text = reader("saldoinicaja").ToString
             ' A string is assigned to a DateTime property through VB's implicit conversion, so the
             ' stored text must parse in the current culture. It is the same text CStr produces in
-            ' Button1_Click.
-            DateTimePicker1.Value = reader("turno").ToString
+            ' Button1_Click. A user who never opened a shift has no text, and the picker keeps now.
+            If reader("turno").ToString.Length > 0 Then DateTimePicker1.Value = reader("turno").ToString
             'validar para asignar el valor en las series de facturas
             If reader("misecfact").ToString.Length = 0 Then
                 misdocneg = 0
@@ -151,8 +151,8 @@ Public Class frmTurno
         ComboBox1.SelectedValue = CInt(Frmacceso.Iduser.Text)
 
         DateTimePicker1.Format = DateTimePickerFormat.Custom
-        ' hh is a 12-hour clock with no AM/PM marker, so 14:30 displays as 02:30:00.
-        DateTimePicker1.CustomFormat = "dd/MM/yyyy hh:mm:ss"
+        ' HH is a 24-hour clock, so 14:30 displays as 14:30:00.
+        DateTimePicker1.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         ComboBox3.SelectedValue = misdocneg
         ComboBox4.SelectedValue = misdocnerc
         ComboBox5.SelectedValue = misdocnert

@@ -150,6 +150,17 @@ Public Class TreasuryTests
     End Sub
 
     <Fact>
+    Public Sub CashierWithoutAShiftDateOpensAShift()
+        Db.Exec("UPDATE tblbeneficiarios SET turno='' WHERE id=1")
+        Ui.Run(Sub()
+                   OpenShift()
+                   Assert.Equal(Date.Today, F.frmTurno.DateTimePicker1.Value.Date)
+                   Assert.True(F.frmTesoreria.Visible)
+               End Sub)
+        Assert.Equal("Caja Principal", Db.Scalar("SELECT cajactual FROM tblbeneficiarios WHERE id=1"))
+    End Sub
+
+    <Fact>
     Public Sub MonthlyCreditIsDueTermMonthsLater()
         Ui.Run(Sub()
                    OpenShift()
