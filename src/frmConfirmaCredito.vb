@@ -22,6 +22,7 @@ Public Class frmConfirmaCredito
     ''' </summary>
     Private Sub frmConfirmaCredito_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         conectarh.Open()
+        Try
 
         Dim sentenciasql As String = "SELECT cambiodolar from tblcambio where fecha=@fecha"
         Dim comanda As New MySqlCommand(sentenciasql, conectarh)
@@ -38,7 +39,9 @@ Public Class frmConfirmaCredito
             dra.Read()
             Me.TextBox3.Text = dra.Item("cambiodolar")
         End If
+        Finally
         conectarh.Close()
+        End Try
 
         ' TextBox8 holds the beneficiary id; Button1_Click later writes it as benefi on the
         ' receivable entry.
@@ -139,14 +142,17 @@ Public Class frmConfirmaCredito
         Dim numerocomp As String = ""
         Dim vercred As String
 
-        ' Stops before any database write when the billed amount is zero.
-        If CDbl(lasumade.Text) = 0 Or lasumade.Text.Length = 0 Then
+        ' Stops before any database write when the billed amount is empty, not a number or zero.
+        If Not IsNumeric(lasumade.Text) OrElse CDbl(lasumade.Text) = 0 Then
             MsgBox("Debe registrar un valor facturar")
             Exit Sub
         End If
 
 
         conectarh.Open()
+        ' All the writes below are one transaction: a failure undoes them and closes the connection.
+        Dim transaccion As MySqlTransaction = conectarh.BeginTransaction()
+        Try
         ' Sets estado 3 on each invoice row selected in frmTesoreria's grid, using the id in the
         ' row's first cell.
         For Each fila As DataGridViewRow In frmTesoreria.DataGridView1.SelectedRows
@@ -342,8 +348,15 @@ Public Class frmConfirmaCredito
         comanda5.Parameters.AddWithValue("@promotor", Frmacceso.Iduser.Text)
         comanda5.ExecuteNonQuery()
         comanda5.Dispose()
-        ' Closes the dialog and the connection, then calls frmTesoreria.cargar so the treasury
-        ' screen reloads the invoices just marked.
+        transaccion.Commit()
+        Catch
+        transaccion.Rollback()
+        Throw
+        Finally
+        conectarh.Close()
+        End Try
+        ' Closes the dialog (the connection is already closed), then calls frmTesoreria.cargar so
+        ' the treasury screen reloads the invoices just marked.
         Me.Close()
         conectarh.Close()
         frmTesoreria.cargar()

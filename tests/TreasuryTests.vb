@@ -150,6 +150,33 @@ Public Class TreasuryTests
     End Sub
 
     <Fact>
+    Public Sub CreditSaleThatFailsLeavesNothingHalfPostedAndCanBeSavedAgain()
+        Ui.Run(Sub()
+                   ' a shift dated yesterday, a day with no rate: the credit dialog's rate stays empty
+                   OpenMenu(Function(m) m.btnTesoreria)
+                   Dim turno = F.frmTurno
+                   turno.ComboBox4.SelectedValue = CInt(tdCredito)
+                   turno.DateTimePicker1.Value = Date.Today.AddDays(-1)
+                   Raise(turno.DateTimePicker1, "OnValidated")
+                   Click(turno.Button1)
+                   SelectInvoice(facA)
+                   Click(F.frmTesoreria.btnCredito)
+                   Dim c = F.frmConfirmaCredito
+                   Assert.Equal("", c.TextBox3.Text)
+                   Assert.ThrowsAny(Of Exception)(Sub() Click(c.Button1))
+                   Assert.Equal(0, CInt(Db.Scalar("SELECT estado FROM tblfactura WHERE id=@p0", facA)))
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tblcomprobante"))
+                   Assert.Equal(0, CInt(Db.Scalar("SELECT consec FROM tbltipodoc WHERE id=@p0", tdCredito)))
+                   ' the cashier enters the rate and saves again
+                   c.TextBox3.Text = "36"
+                   Click(c.Button1)
+                   Assert.Equal({facB}, Pending())
+               End Sub)
+        Assert.Equal(3, CInt(Db.Scalar("SELECT estado FROM tblfactura WHERE id=@p0", facA)))
+        Assert.Equal("0000000001", Db.Scalar("SELECT group_concat(codigo) FROM tblcomprobante WHERE tipodoc=@p0", tdCredito))
+    End Sub
+
+    <Fact>
     Public Sub CashierWithoutAShiftDateOpensAShift()
         Db.Exec("UPDATE tblbeneficiarios SET turno='' WHERE id=1")
         Ui.Run(Sub()
