@@ -29,33 +29,36 @@ Public Class frmCompras
         DataGridView3.RowHeadersVisible = False
 
         conectarh.Open()
+        Try
 
-        ' The search text is wrapped in % wildcards, so "tor" matches any code or name containing
-        ' "tor". Results are sorted by product name, and "limit 0,30" keeps the first 30.
-        SQL = "SELECT id, concat(codigo, ' ',Producto) as produc from tblproductos where concat(codigo,' ',Producto) like @buscar And idempresa=@idempresa ORDER BY Producto limit 0,30"
+            ' The search text is wrapped in % wildcards, so "tor" matches any code or name containing
+            ' "tor". Results are sorted by product name, and "limit 0,30" keeps the first 30.
+            SQL = "SELECT id, concat(codigo, ' ',Producto) as produc from tblproductos where concat(codigo,' ',Producto) like @buscar And idempresa=@idempresa ORDER BY Producto limit 0,30"
 
-        Tabla = New DataTable
+            Tabla = New DataTable
 
-        Adaptador = New MySqlDataAdapter(SQL, conecta.conn)
-        ' The search is passed as a parameter instead of being concatenated into the SQL, so
-        ' quotes typed by the user stay inside the LIKE pattern.
-        Adaptador.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox8.Text & "%")
-        Adaptador.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Adaptador.Fill(Tabla)
-        DataGridView3.DataSource = Tabla
+            Adaptador = New MySqlDataAdapter(SQL, conecta.conn)
+            ' The search is passed as a parameter instead of being concatenated into the SQL, so
+            ' quotes typed by the user stay inside the LIKE pattern.
+            Adaptador.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox8.Text & "%")
+            Adaptador.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Adaptador.Fill(Tabla)
+            DataGridView3.DataSource = Tabla
 
-        ' Column 0 is the product id. It is hidden here but still read by DataGridView3_CellEnter
-        ' to fill txtIdProd, so the SELECT must keep id as its first column.
-        DataGridView3.Columns(0).HeaderText = "id"
-        DataGridView3.Columns(1).HeaderText = "rsocial"
+            ' Column 0 is the product id. It is hidden here but still read by DataGridView3_CellEnter
+            ' to fill txtIdProd, so the SELECT must keep id as its first column.
+            DataGridView3.Columns(0).HeaderText = "id"
+            DataGridView3.Columns(1).HeaderText = "rsocial"
 
-        DataGridView3.Columns(0).Visible = False
-        DataGridView3.Columns(1).Width = 300
-        DataGridView3.ScrollBars = ScrollBars.Vertical
+            DataGridView3.Columns(0).Visible = False
+            DataGridView3.Columns(1).Width = 300
+            DataGridView3.ScrollBars = ScrollBars.Vertical
 
-        Tabla.Dispose()
-        Adaptador.Dispose()
-        conectarh.Close()
+            Tabla.Dispose()
+            Adaptador.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
 
@@ -77,28 +80,31 @@ Public Class frmCompras
         DataGridView2.RowHeadersVisible = False
 
         conectarh.Open()
+        Try
 
-        ' Column order matters: id must stay first, because DataGridView2_CellEnter copies
-        ' Cells(0) into txtIdProve, which is later saved as the invoice's cliente.
-        SQL = "SELECT id, concat(codigo, ' ',razonsocial) as rsocial from tblbeneficiarios where concat(codigo,' ',razonsocial) like @buscar ORDER BY codigo limit 0,30"
+            ' Column order matters: id must stay first, because DataGridView2_CellEnter copies
+            ' Cells(0) into txtIdProve, which is later saved as the invoice's cliente.
+            SQL = "SELECT id, concat(codigo, ' ',razonsocial) as rsocial from tblbeneficiarios where concat(codigo,' ',razonsocial) like @buscar ORDER BY codigo limit 0,30"
 
-        Tabla = New DataTable    'proveedor'
+            Tabla = New DataTable    'proveedor'
 
-        Adaptador = New MySqlDataAdapter(SQL, conecta.conn)
-        Adaptador.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox7.Text & "%")
-        Adaptador.Fill(Tabla)
-        DataGridView2.DataSource = Tabla
+            Adaptador = New MySqlDataAdapter(SQL, conecta.conn)
+            Adaptador.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox7.Text & "%")
+            Adaptador.Fill(Tabla)
+            DataGridView2.DataSource = Tabla
 
-        DataGridView2.Columns(0).HeaderText = "id"
-        DataGridView2.Columns(1).HeaderText = "rsocial"
+            DataGridView2.Columns(0).HeaderText = "id"
+            DataGridView2.Columns(1).HeaderText = "rsocial"
 
-        DataGridView2.Columns(0).Visible = False
-        DataGridView2.Columns(1).Width = 300
-        DataGridView2.ScrollBars = ScrollBars.Vertical
+            DataGridView2.Columns(0).Visible = False
+            DataGridView2.Columns(1).Width = 300
+            DataGridView2.ScrollBars = ScrollBars.Vertical
 
-        Tabla.Dispose()
-        Adaptador.Dispose()
-        conectarh.Close()
+            Tabla.Dispose()
+            Adaptador.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -172,105 +178,111 @@ Public Class frmCompras
             ' existing invoice is being reopened rather than a new one started. The text is
             ' converted to a number implicitly for the comparison.
             conectarh.Open()
-            Dim temp As String = "SELECT tblfactura.id as idf, nofactura,fecha,tblfactura.cliente as clientef, razonsocial,recepcion from tblfactura JOIN tblbeneficiarios ON tblbeneficiarios.id=tblfactura.cliente where tblfactura.id=@idcompra"
-            Dim comando As MySqlCommand
-            Dim lector As MySqlDataReader
-            comando = New MySqlCommand(temp, conectarh)
-            comando.Parameters.AddWithValue("@idcompra", frminventarios.txtIdCompra.Text)
+            Try
+                Dim temp As String = "SELECT tblfactura.id as idf, nofactura,fecha,tblfactura.cliente as clientef, razonsocial,recepcion from tblfactura JOIN tblbeneficiarios ON tblbeneficiarios.id=tblfactura.cliente where tblfactura.id=@idcompra"
+                Dim comando As MySqlCommand
+                Dim lector As MySqlDataReader
+                comando = New MySqlCommand(temp, conectarh)
+                comando.Parameters.AddWithValue("@idcompra", frminventarios.txtIdCompra.Text)
 
-            lector = comando.ExecuteReader
+                lector = comando.ExecuteReader
 
-            ' When no invoice row matches, the header fields stay blank and txtIdF stays empty.
-            If lector.HasRows() Then
-                lector.Read()
-                TextBox1.Text = lector.GetString("nofactura")
-                ' The fecha string is converted implicitly to a Date for the picker. The
-                ' conversion depends on the current culture being able to parse the stored format.
-                DateTimePicker1.Value = lector.GetString("fecha")
-                txtIdProve.Text = lector.GetString("clientef")
-                TextBox7.Text = lector.GetString("razonsocial")
-                txtIdF.Text = lector.GetString("idf")
+                ' When no invoice row matches, the header fields stay blank and txtIdF stays empty.
+                If lector.HasRows() Then
+                    lector.Read()
+                    TextBox1.Text = lector.GetString("nofactura")
+                    ' The fecha string is converted implicitly to a Date for the picker. The
+                    ' conversion depends on the current culture being able to parse the stored format.
+                    DateTimePicker1.Value = lector.GetString("fecha")
+                    txtIdProve.Text = lector.GetString("clientef")
+                    TextBox7.Text = lector.GetString("razonsocial")
+                    txtIdF.Text = lector.GetString("idf")
 
-                ' Button2's caption carries state. Button2_Click reads the caption back to decide
-                ' whether to mark the invoice received or undo that, so both captions must stay
-                ' exactly "Recibir" and "Regresar".
-                If lector.GetString("recepcion") = 0 Then
-                    Button2.Text = "Recibir"
-                Else
-                    Button2.Text = "Regresar"
+                    ' Button2's caption carries state. Button2_Click reads the caption back to decide
+                    ' whether to mark the invoice received or undo that, so both captions must stay
+                    ' exactly "Recibir" and "Regresar".
+                    If lector.GetString("recepcion") = 0 Then
+                        Button2.Text = "Recibir"
+                    Else
+                        Button2.Text = "Regresar"
+
+                    End If
 
                 End If
 
-            End If
-
-            lector.Close()
-            comando.Dispose()
-            conectarh.Close()
+                lector.Close()
+                comando.Dispose()
+            Finally
+                conectarh.Close()
+            End Try
         End If
         ' Warehouses are limited to the branch selected in frmselesucur. ComboBox2.SelectedValue
         ' therefore holds a tblbodegas id, which Button9 stores as the detail line's bodega.
         conectarh.Open()
-        Dim temporal As String = "SELECT id, nombre from tblbodegas where idsucursal=@idsucursal"
-        Dim comando2 As MySqlDataAdapter
-        comando2 = New MySqlDataAdapter(temporal, conectarh)
-        comando2.SelectCommand.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
-        Dim tabla2 As New DataTable
-        comando2.Fill(tabla2)
-        ComboBox2.DataSource = tabla2
-        ComboBox2.ValueMember = "id"
-        ComboBox2.DisplayMember = "nombre"
-        comando2.Dispose()
+        Try
+            Dim temporal As String = "SELECT id, nombre from tblbodegas where idsucursal=@idsucursal"
+            Dim comando2 As MySqlDataAdapter
+            comando2 = New MySqlDataAdapter(temporal, conectarh)
+            comando2.SelectCommand.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
+            Dim tabla2 As New DataTable
+            comando2.Fill(tabla2)
+            ComboBox2.DataSource = tabla2
+            ComboBox2.ValueMember = "id"
+            ComboBox2.DisplayMember = "nombre"
+            comando2.Dispose()
 
-        ' Same line query that Button9 uses after adding an item. tcompra is computed in SQL as
-        ' subtotal plus VAT, so the Total column never depends on values typed on the screen.
-        Dim temporal2 As String = "select tbldetfactura.id, tblbodegas.nombre as bodeg, concat(tblproductos.codigo,' ',tblproductos.Producto) as prod,cantie, cuentrada,subtotalentrada, tbldetfactura.iva, (subtotalentrada+tbldetfactura.iva) as tcompra from tbldetfactura JOIN tblproductos ON tblproductos.id=tbldetfactura.idproducto JOIN tblbodegas ON tblbodegas.id=tbldetfactura.bodega where idfactura=@idfactura"
-        Dim tabla3 As New DataTable
-        Dim adaptar As New MySqlDataAdapter(temporal2, conectarh)
-        ' For a new invoice txtIdF is still empty at this point.
-        adaptar.SelectCommand.Parameters.AddWithValue("@idfactura", txtIdF.Text)
+            ' Same line query that Button9 uses after adding an item. tcompra is computed in SQL as
+            ' subtotal plus VAT, so the Total column never depends on values typed on the screen.
+            Dim temporal2 As String = "select tbldetfactura.id, tblbodegas.nombre as bodeg, concat(tblproductos.codigo,' ',tblproductos.Producto) as prod,cantie, cuentrada,subtotalentrada, tbldetfactura.iva, (subtotalentrada+tbldetfactura.iva) as tcompra from tbldetfactura JOIN tblproductos ON tblproductos.id=tbldetfactura.idproducto JOIN tblbodegas ON tblbodegas.id=tbldetfactura.bodega where idfactura=@idfactura"
+            Dim tabla3 As New DataTable
+            Dim adaptar As New MySqlDataAdapter(temporal2, conectarh)
+            ' For a new invoice txtIdF is still empty at this point.
+            adaptar.SelectCommand.Parameters.AddWithValue("@idfactura", txtIdF.Text)
 
-        Dim i As Integer
-        adaptar.Fill(tabla3)
-        i = -1
+            Dim i As Integer
+            adaptar.Fill(tabla3)
+            i = -1
 
-        Dim stotal, iva As Double
-        stotal = 0.0
-        iva = 0.0
+            Dim stotal, iva As Double
+            stotal = 0.0
+            iva = 0.0
 
-        ' Each row becomes a list item: the hidden id, then warehouse, product, quantity, unit
-        ' cost, subtotal, VAT and total, in the same order as the columns added above. The
-        ' variable i only counts rows.
-        For Each row1 As DataRow In tabla3.Rows
-            i = i + 1
-            Dim item1 As ListViewItem
-            Dim valorvar As String
-            item1 = New ListViewItem(row1("id").ToString)
-            item1.SubItems.Add(row1("bodeg").ToString)
-            valorvar = row1("prod")
-            item1.SubItems.Add(valorvar.ToString)
-            item1.SubItems.Add(Format(row1("cantie"), "##,##0.00"))
-            item1.SubItems.Add(Format(row1("cuentrada"), "##,##0.00"))
-            item1.SubItems.Add(Format(row1("subtotalentrada"), "##,##0.00"))
-            item1.SubItems.Add(Format(row1("iva"), "##,##0.00"))
-            item1.SubItems.Add(Format(row1("tcompra"), "##,##0.00"))
-            ListView1.Items.Add(item1)
-            ' The database values go through ToString and are converted back to Double implicitly
-            ' before being added. For example, lines with subtotals 10.00 and 5.50 and VAT 1.30
-            ' and 0.72 give stotal 15.50 and iva 2.02.
-            stotal += row1("subtotalentrada").ToString
-            iva += row1("iva").ToString
-        Next
+            ' Each row becomes a list item: the hidden id, then warehouse, product, quantity, unit
+            ' cost, subtotal, VAT and total, in the same order as the columns added above. The
+            ' variable i only counts rows.
+            For Each row1 As DataRow In tabla3.Rows
+                i = i + 1
+                Dim item1 As ListViewItem
+                Dim valorvar As String
+                item1 = New ListViewItem(row1("id").ToString)
+                item1.SubItems.Add(row1("bodeg").ToString)
+                valorvar = row1("prod")
+                item1.SubItems.Add(valorvar.ToString)
+                item1.SubItems.Add(Format(row1("cantie"), "##,##0.00"))
+                item1.SubItems.Add(Format(row1("cuentrada"), "##,##0.00"))
+                item1.SubItems.Add(Format(row1("subtotalentrada"), "##,##0.00"))
+                item1.SubItems.Add(Format(row1("iva"), "##,##0.00"))
+                item1.SubItems.Add(Format(row1("tcompra"), "##,##0.00"))
+                ListView1.Items.Add(item1)
+                ' The database values go through ToString and are converted back to Double implicitly
+                ' before being added. For example, lines with subtotals 10.00 and 5.50 and VAT 1.30
+                ' and 0.72 give stotal 15.50 and iva 2.02.
+                stotal += row1("subtotalentrada").ToString
+                iva += row1("iva").ToString
+            Next
 
-        ' The total label is recomputed from the two sums rather than from the tcompra column.
-        ' With the example above it shows 17.52. The pattern "##,##0.00" renders 1234.5 as
-        ' "1,234.50" in a culture that uses comma grouping.
-        lblSTotal.Text = Format(stotal, "##,##0.00")
-        lblIva.Text = Format(iva, "##,##0.00")
-        lblTotal.Text = Format(stotal + iva, "##,##0.00")
-        adaptar.Dispose()
-        tabla3.Dispose()
+            ' The total label is recomputed from the two sums rather than from the tcompra column.
+            ' With the example above it shows 17.52. The pattern "##,##0.00" renders 1234.5 as
+            ' "1,234.50" in a culture that uses comma grouping.
+            lblSTotal.Text = Format(stotal, "##,##0.00")
+            lblIva.Text = Format(iva, "##,##0.00")
+            lblTotal.Text = Format(stotal + iva, "##,##0.00")
+            adaptar.Dispose()
+            tabla3.Dispose()
 
-        conectarh.Close()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -372,171 +384,173 @@ Public Class frmCompras
     End Sub
 
     ''' <summary>
-    ''' Adds the current product line to the invoice. If the list is still empty, it first creates
-    ''' the invoice header. It then reloads all lines and totals from the database and clears the
-    ''' line inputs. The connection is opened before validation and closed at the end on every path,
-    ''' including when a check fails.
+    ''' Adds the current product line to the invoice. If the invoice has no header yet (txtIdF is
+    ''' empty), it first creates it. It then reloads all lines and totals from the database and clears
+    ''' the line inputs. The connection is opened before validation and closed on every path,
+    ''' including when a check or a query fails.
     ''' </summary>
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         conectarh.Open()
+        Try
 
-        ' Checks run in order and stop at the first failure, focusing the field that needs data.
-        ' The line inputs are reset after the checks whatever their result.
-        If TextBox1.Text.Length = 0 Then
-            MsgBox("No ha registrado el numero de factura del proveedor")
-            TextBox1.Focus()
-        ElseIf txtIdProve.Text.Length = 0 Then
-            MsgBox("No ha seleccionado un proveedor")
-            TextBox7.Focus()
-        ElseIf ComboBox2.Text.Length = 0 Then
-            MsgBox("No ha seleccionado una bodega")
-            ComboBox2.Focus()
-        ElseIf txtIdProd.Text.Length = 0 Then
-            MsgBox("No ha seleccionado un Producto")
-            TextBox8.Focus()
-        ElseIf TextBox2.Text.Length = 0 Then
-            MsgBox("No ha registrado una cantidad de producto que está comprando")
-            TextBox2.Focus()
-        ElseIf TextBox3.Text.Length = 0 Then
-            MsgBox("No ha registrado el Costo Unitario del producto que está comprando")
-            TextBox3.Focus()
-
-        Else
-            'Almacenar para ponerle un detalle a la compra
-            'Primer ingreso '
-            If ListView1.Items.Count = 0 Then
-                ' An empty list is taken to mean there is no header yet. A reopened invoice
-                ' already has lines, so it skips this block and reuses txtIdF.
-                Dim reg As String = "INSERT INTO tblfactura(nofactura,fecha,cliente,idempresa, vendedor) values (@nofactura,@fecha,@cliente,@idempresa,@vendedor)"
-                Dim comando3 As MySqlCommand
-                comando3 = New MySqlCommand(reg, conectarh)
-                comando3.Parameters.AddWithValue("@nofactura", TextBox1.Text)
-                ' The date is sent as "yyyy-MM-dd" text, independent of the culture the picker
-                ' displays.
-                comando3.Parameters.AddWithValue("@fecha", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-                comando3.Parameters.AddWithValue("@cliente", txtIdProve.Text)
-                comando3.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-                comando3.Parameters.AddWithValue("@vendedor", Frmacceso.Iduser.Text)
-                comando3.ExecuteNonQuery()
-                comando3.Dispose()
-                'recupera el id factura para pasarlo a la tabla detalle 
-                Dim elid As String = "SELECT MAX(id) as id from tblfactura where idempresa=@idempresa And vendedor=@vendedor"
-                Dim reg1, reg2 As MySqlCommand
-                Dim id As MySqlDataReader
-                ' The new invoice id is taken as the highest tblfactura id for this company and
-                ' user, right after the insert on the same connection.
-                reg1 = New MySqlCommand(elid, conectarh)
-                reg1.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-                reg1.Parameters.AddWithValue("@vendedor", Frmacceso.Iduser.Text)
-                id = reg1.ExecuteReader
-
-                If id.HasRows() Then
-                    id.Read()
-                    ' txtIdF now holds the header id. Every later line, the list reload and
-                    ' Button2 all use it.
-                    txtIdF.Text = id.GetString("id")
-
-                End If
-
-                id.Close()
-                reg1.Dispose()
-
-                'ALMACENAR EL DETALLE DE LA FACTURA
-                Dim reg4 As String = "INSERT INTO tbldetfactura(idfactura,bodega,idproducto,cantie,cuentrada,tbldetfactura.iva,subtotalentrada) values (@idfactura,@bodega,@idproducto,@cantie,@cuentrada,@iva,@subtotalentrada)"
-                ' The first detail line stores the quantity, unit cost, subtotal (TextBox4) and
-                ' VAT (TextBox5) exactly as typed. The line total in TextBox6 is not saved.
-                reg2 = New MySqlCommand(reg4, conectarh)
-                reg2.Parameters.AddWithValue("@idfactura", txtIdF.Text)
-                reg2.Parameters.AddWithValue("@bodega", ComboBox2.SelectedValue)
-                reg2.Parameters.AddWithValue("@idproducto", txtIdProd.Text)
-                reg2.Parameters.AddWithValue("@cantie", TextBox2.Text)
-                reg2.Parameters.AddWithValue("@cuentrada", TextBox3.Text)
-                reg2.Parameters.AddWithValue("@iva", TextBox5.Text)
-                reg2.Parameters.AddWithValue("@subtotalentrada", TextBox4.Text)
-                reg2.ExecuteNonQuery()
-                reg2.Dispose()
-
+            ' Checks run in order and stop at the first failure, focusing the field that needs data.
+            ' The line inputs are reset only once the line is saved.
+            If TextBox1.Text.Length = 0 Then
+                MsgBox("No ha registrado el numero de factura del proveedor")
+                TextBox1.Focus()
+            ElseIf txtIdProve.Text.Length = 0 Then
+                MsgBox("No ha seleccionado un proveedor")
+                TextBox7.Focus()
+            ElseIf ComboBox2.Text.Length = 0 Then
+                MsgBox("No ha seleccionado una bodega")
+                ComboBox2.Focus()
+            ElseIf txtIdProd.Text.Length = 0 Then
+                MsgBox("No ha seleccionado un Producto")
+                TextBox8.Focus()
+            ElseIf Val(TextBox2.Text) = 0 Then
+                MsgBox("No ha registrado una cantidad de producto que está comprando")
+                TextBox2.Focus()
+            ElseIf Val(TextBox3.Text) = 0 Then
+                MsgBox("No ha registrado el Costo Unitario del producto que está comprando")
+                TextBox3.Focus()
 
             Else
-                ' This is the same detail insert as the first-line branch, without creating a
-                ' header.
-                Dim reg4 As String = "INSERT INTO tbldetfactura(idfactura,bodega,idproducto,cantie,cuentrada,tbldetfactura.iva,subtotalentrada) values (@idfactura,@bodega,@idproducto,@cantie,@cuentrada,@iva,@subtotalentrada)"
-                Dim reg5 As MySqlCommand
-                reg5 = New MySqlCommand(reg4, conectarh)
-                reg5.Parameters.AddWithValue("@idfactura", txtIdF.Text)
-                reg5.Parameters.AddWithValue("@bodega", ComboBox2.SelectedValue)
-                reg5.Parameters.AddWithValue("@idproducto", txtIdProd.Text)
-                reg5.Parameters.AddWithValue("@cantie", TextBox2.Text)
-                reg5.Parameters.AddWithValue("@cuentrada", TextBox3.Text)
-                reg5.Parameters.AddWithValue("@iva", TextBox5.Text)
-                reg5.Parameters.AddWithValue("@subtotalentrada", TextBox4.Text)
-                reg5.ExecuteNonQuery()
-                reg5.Dispose()
+                'Almacenar para ponerle un detalle a la compra
+                'Primer ingreso '
+                If txtIdF.Text.Length = 0 Then
+                    ' An empty txtIdF means there is no header yet. A reopened invoice, or one whose
+                    ' first line failed after its header was saved, skips this block and reuses txtIdF.
+                    Dim reg As String = "INSERT INTO tblfactura(nofactura,fecha,cliente,idempresa, vendedor) values (@nofactura,@fecha,@cliente,@idempresa,@vendedor)"
+                    Dim comando3 As MySqlCommand
+                    comando3 = New MySqlCommand(reg, conectarh)
+                    comando3.Parameters.AddWithValue("@nofactura", TextBox1.Text)
+                    ' The date is sent as "yyyy-MM-dd" text, independent of the culture the picker
+                    ' displays.
+                    comando3.Parameters.AddWithValue("@fecha", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+                    comando3.Parameters.AddWithValue("@cliente", txtIdProve.Text)
+                    comando3.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                    comando3.Parameters.AddWithValue("@vendedor", Frmacceso.Iduser.Text)
+                    comando3.ExecuteNonQuery()
+                    comando3.Dispose()
+                    'recupera el id factura para pasarlo a la tabla detalle 
+                    Dim elid As String = "SELECT MAX(id) as id from tblfactura where idempresa=@idempresa And vendedor=@vendedor"
+                    Dim reg1, reg2 As MySqlCommand
+                    Dim id As MySqlDataReader
+                    ' The new invoice id is taken as the highest tblfactura id for this company and
+                    ' user, right after the insert on the same connection.
+                    reg1 = New MySqlCommand(elid, conectarh)
+                    reg1.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                    reg1.Parameters.AddWithValue("@vendedor", Frmacceso.Iduser.Text)
+                    id = reg1.ExecuteReader
+
+                    If id.HasRows() Then
+                        id.Read()
+                        ' txtIdF now holds the header id. Every later line, the list reload and
+                        ' Button2 all use it.
+                        txtIdF.Text = id.GetString("id")
+
+                    End If
+
+                    id.Close()
+                    reg1.Dispose()
+
+                    'ALMACENAR EL DETALLE DE LA FACTURA
+                    Dim reg4 As String = "INSERT INTO tbldetfactura(idfactura,bodega,idproducto,cantie,cuentrada,tbldetfactura.iva,subtotalentrada) values (@idfactura,@bodega,@idproducto,@cantie,@cuentrada,@iva,@subtotalentrada)"
+                    ' The first detail line stores the quantity, unit cost, subtotal (TextBox4) and
+                    ' VAT (TextBox5) exactly as typed. The line total in TextBox6 is not saved.
+                    reg2 = New MySqlCommand(reg4, conectarh)
+                    reg2.Parameters.AddWithValue("@idfactura", txtIdF.Text)
+                    reg2.Parameters.AddWithValue("@bodega", ComboBox2.SelectedValue)
+                    reg2.Parameters.AddWithValue("@idproducto", txtIdProd.Text)
+                    reg2.Parameters.AddWithValue("@cantie", TextBox2.Text)
+                    reg2.Parameters.AddWithValue("@cuentrada", TextBox3.Text)
+                    reg2.Parameters.AddWithValue("@iva", TextBox5.Text)
+                    reg2.Parameters.AddWithValue("@subtotalentrada", TextBox4.Text)
+                    reg2.ExecuteNonQuery()
+                    reg2.Dispose()
+
+
+                Else
+                    ' This is the same detail insert as the first-line branch, without creating a
+                    ' header.
+                    Dim reg4 As String = "INSERT INTO tbldetfactura(idfactura,bodega,idproducto,cantie,cuentrada,tbldetfactura.iva,subtotalentrada) values (@idfactura,@bodega,@idproducto,@cantie,@cuentrada,@iva,@subtotalentrada)"
+                    Dim reg5 As MySqlCommand
+                    reg5 = New MySqlCommand(reg4, conectarh)
+                    reg5.Parameters.AddWithValue("@idfactura", txtIdF.Text)
+                    reg5.Parameters.AddWithValue("@bodega", ComboBox2.SelectedValue)
+                    reg5.Parameters.AddWithValue("@idproducto", txtIdProd.Text)
+                    reg5.Parameters.AddWithValue("@cantie", TextBox2.Text)
+                    reg5.Parameters.AddWithValue("@cuentrada", TextBox3.Text)
+                    reg5.Parameters.AddWithValue("@iva", TextBox5.Text)
+                    reg5.Parameters.AddWithValue("@subtotalentrada", TextBox4.Text)
+                    reg5.ExecuteNonQuery()
+                    reg5.Dispose()
+                End If
+
+                'Seleccionar las facturas para presentar en la pantalla de compras
+                Dim i As Integer
+
+                Dim SQL As String
+                Dim Tabla As DataTable
+                Dim Adaptador As MySqlDataAdapter
+
+                ' Unlike the query in Load, this one orders lines by id, so the list shows items in
+                ' the order they were added.
+                SQL = "select tbldetfactura.id, tblbodegas.nombre as bodeg, concat(tblproductos.codigo,' ',tblproductos.Producto) as prod,cantie, cuentrada,subtotalentrada, tbldetfactura.iva, (subtotalentrada+tbldetfactura.iva) as tcompra  from tbldetfactura JOIN tblproductos ON tblproductos.id=tbldetfactura.idproducto JOIN tblbodegas ON tblbodegas.id=tbldetfactura.bodega where idfactura=@idfactura order by tbldetfactura.id"
+
+                Tabla = New DataTable
+
+                Adaptador = New MySqlDataAdapter(SQL, conectarh)
+                Adaptador.SelectCommand.Parameters.AddWithValue("@idfactura", txtIdF.Text)
+                Adaptador.Fill(Tabla)
+                i = -1
+                ' The list is cleared and rebuilt from the database rather than appended to, so it
+                ' always matches the stored lines.
+                ListView1.Items.Clear()
+
+                Dim stotal, iva As Double
+                stotal = 0.0
+                iva = 0.0
+                Dim item2 As String
+                For Each row As DataRow In Tabla.Rows
+                    i = i + 1
+                    Dim item As ListViewItem
+                    Dim valorvar As String
+                    item = New ListViewItem(row("id").ToString)
+                    item.SubItems.Add(row("bodeg").ToString)
+                    valorvar = row("prod")
+                    item.SubItems.Add(valorvar.ToString)
+                    item.SubItems.Add(Format(row("cantie"), "##,##0.00"))
+                    item.SubItems.Add(Format(row("cuentrada"), "##,##0.00"))
+                    item.SubItems.Add(Format(row("subtotalentrada"), "##,##0.00"))
+                    item.SubItems.Add(Format(row("iva"), "##,##0.00"))
+                    item.SubItems.Add(Format(row("tcompra"), "##,##0.00"))
+                    ListView1.Items.Add(item)
+                    ' Totals are recomputed from all stored lines in the same way as in Load, not by
+                    ' adding the new line to the old labels.
+                    stotal += row("subtotalentrada").ToString
+                    iva += row("iva").ToString
+                Next
+
+                lblSTotal.Text = Format(stotal, "##,##0.00")
+                lblIva.Text = Format(iva, "##,##0.00")
+                lblTotal.Text = Format(stotal + iva, "##,##0.00")
+
+                ' Resets the line inputs to empty or 0 and returns focus to product search so the next
+                ' item can be entered.
+                txtIdProd.Text = ""
+                TextBox8.Text = ""
+                TextBox2.Text = 0
+                TextBox3.Text = 0
+                TextBox4.Text = 0
+                TextBox5.Text = 0
+                TextBox6.Text = 0
+                TextBox8.Focus()
             End If
 
-            'Seleccionar las facturas para presentar en la pantalla de compras
-            Dim i As Integer
-
-            Dim SQL As String
-            Dim Tabla As DataTable
-            Dim Adaptador As MySqlDataAdapter
-
-            ' Unlike the query in Load, this one orders lines by id, so the list shows items in
-            ' the order they were added.
-            SQL = "select tbldetfactura.id, tblbodegas.nombre as bodeg, concat(tblproductos.codigo,' ',tblproductos.Producto) as prod,cantie, cuentrada,subtotalentrada, tbldetfactura.iva, (subtotalentrada+tbldetfactura.iva) as tcompra  from tbldetfactura JOIN tblproductos ON tblproductos.id=tbldetfactura.idproducto JOIN tblbodegas ON tblbodegas.id=tbldetfactura.bodega where idfactura=@idfactura order by tbldetfactura.id"
-
-            Tabla = New DataTable
-
-            Adaptador = New MySqlDataAdapter(SQL, conectarh)
-            Adaptador.SelectCommand.Parameters.AddWithValue("@idfactura", txtIdF.Text)
-            Adaptador.Fill(Tabla)
-            i = -1
-            ' The list is cleared and rebuilt from the database rather than appended to, so it
-            ' always matches the stored lines.
-            ListView1.Items.Clear()
-
-            Dim stotal, iva As Double
-            stotal = 0.0
-            iva = 0.0
-            Dim item2 As String
-            For Each row As DataRow In Tabla.Rows
-                i = i + 1
-                Dim item As ListViewItem
-                Dim valorvar As String
-                item = New ListViewItem(row("id").ToString)
-                item.SubItems.Add(row("bodeg").ToString)
-                valorvar = row("prod")
-                item.SubItems.Add(valorvar.ToString)
-                item.SubItems.Add(Format(row("cantie"), "##,##0.00"))
-                item.SubItems.Add(Format(row("cuentrada"), "##,##0.00"))
-                item.SubItems.Add(Format(row("subtotalentrada"), "##,##0.00"))
-                item.SubItems.Add(Format(row("iva"), "##,##0.00"))
-                item.SubItems.Add(Format(row("tcompra"), "##,##0.00"))
-                ListView1.Items.Add(item)
-                ' Totals are recomputed from all stored lines in the same way as in Load, not by
-                ' adding the new line to the old labels.
-                stotal += row("subtotalentrada").ToString
-                iva += row("iva").ToString
-            Next
-
-            lblSTotal.Text = Format(stotal, "##,##0.00")
-            lblIva.Text = Format(iva, "##,##0.00")
-            lblTotal.Text = Format(stotal + iva, "##,##0.00")
-
-        End If
-
-        ' Resets the line inputs to empty or 0 and returns focus to product search so the next
-        ' item can be entered.
-        txtIdProd.Text = ""
-        TextBox8.Text = ""
-        TextBox2.Text = 0
-        TextBox3.Text = 0
-        TextBox4.Text = 0
-        TextBox5.Text = 0
-        TextBox6.Text = 0
-        TextBox8.Focus()
-
-        conectarh.Close()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
@@ -622,22 +636,25 @@ Public Class frmCompras
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         conectarh.Open()
-        Dim r As String
-        ' The caption is checked here and again after the update. Both checks read the same
-        ' unchanged caption, so they always take matching branches.
-        If Button2.Text = "Recibir" Then
-            r = "UPDATE tblfactura set recepcion=1, estado=3 where id=@id"
-        Else
-            r = "UPDATE tblfactura set recepcion=0, estado=0 where id=@id"
+        Try
+            Dim r As String
+            ' The caption is checked here and again after the update. Both checks read the same
+            ' unchanged caption, so they always take matching branches.
+            If Button2.Text = "Recibir" Then
+                r = "UPDATE tblfactura set recepcion=1, estado=3 where id=@id"
+            Else
+                r = "UPDATE tblfactura set recepcion=0, estado=0 where id=@id"
 
-        End If
+            End If
 
-        Dim re As MySqlCommand
-        re = New MySqlCommand(r, conectarh)
-        re.Parameters.AddWithValue("@id", txtIdF.Text)
-        re.ExecuteNonQuery()
-        re.Dispose()
-        conectarh.Close()
+            Dim re As MySqlCommand
+            re = New MySqlCommand(r, conectarh)
+            re.Parameters.AddWithValue("@id", txtIdF.Text)
+            re.ExecuteNonQuery()
+            re.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
         ' After the update, it runs frminventarios' Button8 or Button7 click handler to match the
         ' action, focuses that button, and then closes this form.
         If Button2.Text = "Recibir" Then

@@ -100,6 +100,23 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
+    Public Sub LineRefusedByTheServerLeavesOneInvoiceAndTheFormWorking()
+        Ui.Run(Sub()
+                   Dim form = NewPurchase("F-200")
+                   form.ComboBox2.SelectedIndex = -1
+                   form.ComboBox2.Text = "Bodega Sur"
+                   Assert.Null(form.ComboBox2.SelectedValue)
+                   Assert.ThrowsAny(Of Exception)(Sub() AddLine(form, "Tornillo", "4", "2.50", "0"))
+                   form.ComboBox2.SelectedValue = CInt(bodega)
+                   AddLine(form, "Tornillo", "4", "2.50", "0")
+                   Assert.Equal(1, form.ListView1.Items.Count)
+                   Assert.Equal("10.00", form.lblTotal.Text)
+               End Sub)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblfactura WHERE nofactura='F-200'"))
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura WHERE bodega=@p0", bodega))
+    End Sub
+
+    <Fact>
     Public Sub WarehouseAddedToTheBranch()
         Ui.Run(Sub()
                    Click(OpenInventarios().Button2)
