@@ -27,26 +27,29 @@ Public Class frmadtipodoc
         Dim sql As String
         DataGridView1.RowHeadersVisible = False
         conectarh.Open()
-        sql = "SELECT id, codigo, consec, nombre, idempresa from tbltipodoc where idempresa=@idempresa And clasedoc=@clasedoc  ORDER BY codigo"
-        Dim dt As New DataTable()
-        Dim da As New MySqlDataAdapter(sql, conecta.conn)
-        da.SelectCommand.Parameters.AddWithValue("@idempresa", frmempresascrear.ListBox1.SelectedValue)
-        da.SelectCommand.Parameters.AddWithValue("@clasedoc", ComboBox1.SelectedValue)
-        da.Fill(dt)
+        Try
+            sql = "SELECT id, codigo, consec, nombre, idempresa from tbltipodoc where idempresa=@idempresa And clasedoc=@clasedoc  ORDER BY codigo"
+            Dim dt As New DataTable()
+            Dim da As New MySqlDataAdapter(sql, conecta.conn)
+            da.SelectCommand.Parameters.AddWithValue("@idempresa", frmempresascrear.ListBox1.SelectedValue)
+            da.SelectCommand.Parameters.AddWithValue("@clasedoc", ComboBox1.SelectedValue)
+            da.Fill(dt)
 
-        DataGridView1.DataSource = dt
-        ' Column indexes follow the SELECT order (id, codigo, consec, nombre, idempresa), so
-        ' reordering the query shifts these headers.
-        DataGridView1.Columns(0).HeaderText = "id"
-        DataGridView1.Columns(1).HeaderText = "Código"
-        DataGridView1.Columns(2).HeaderText = "Consecutivo"
-        DataGridView1.Columns(3).HeaderText = "Tipo Documento"
+            DataGridView1.DataSource = dt
+            ' Column indexes follow the SELECT order (id, codigo, consec, nombre, idempresa), so
+            ' reordering the query shifts these headers.
+            DataGridView1.Columns(0).HeaderText = "id"
+            DataGridView1.Columns(1).HeaderText = "Código"
+            DataGridView1.Columns(2).HeaderText = "Consecutivo"
+            DataGridView1.Columns(3).HeaderText = "Tipo Documento"
 
-        DataGridView1.Columns(0).Visible = False
-        DataGridView1.Columns(1).Width = 100
-        DataGridView1.Columns(2).Width = 150
-        DataGridView1.Columns(3).Width = 250
-        conectarh.Close()
+            DataGridView1.Columns(0).Visible = False
+            DataGridView1.Columns(1).Width = 100
+            DataGridView1.Columns(2).Width = 150
+            DataGridView1.Columns(3).Width = 250
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -55,15 +58,18 @@ Public Class frmadtipodoc
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         conectarh.Open()
-        Dim sInsert As String = "INSERT INTO tbltipodoc(codigo,consec,nombre,clasedoc,idempresa) VALUES (@codigo,@consec,@nombre,@clasedoc,@idempresa)"
-        Dim cmdGuardar As New MySqlCommand(sInsert, conectarh)
-        cmdGuardar.Parameters.AddWithValue("@codigo", TextBox1.Text)
-        cmdGuardar.Parameters.AddWithValue("@consec", TextBox2.Text)
-        cmdGuardar.Parameters.AddWithValue("@nombre", TextBox3.Text)
-        cmdGuardar.Parameters.AddWithValue("@clasedoc", ComboBox1.SelectedValue)
-        cmdGuardar.Parameters.AddWithValue("@idempresa", frmempresascrear.ListBox1.SelectedValue)
-        cmdGuardar.ExecuteNonQuery()
-        conectarh.Close()
+        Try
+            Dim sInsert As String = "INSERT INTO tbltipodoc(codigo,consec,nombre,clasedoc,idempresa) VALUES (@codigo,@consec,@nombre,@clasedoc,@idempresa)"
+            Dim cmdGuardar As New MySqlCommand(sInsert, conectarh)
+            cmdGuardar.Parameters.AddWithValue("@codigo", TextBox1.Text)
+            cmdGuardar.Parameters.AddWithValue("@consec", TextBox2.Text)
+            cmdGuardar.Parameters.AddWithValue("@nombre", TextBox3.Text)
+            cmdGuardar.Parameters.AddWithValue("@clasedoc", ComboBox1.SelectedValue)
+            cmdGuardar.Parameters.AddWithValue("@idempresa", frmempresascrear.ListBox1.SelectedValue)
+            cmdGuardar.ExecuteNonQuery()
+        Finally
+            conectarh.Close()
+        End Try
         Call Cargar()
     End Sub
 

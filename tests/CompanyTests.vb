@@ -65,4 +65,25 @@ Public Class CompanyTests
                    Assert.Equal(1, form.DataGridView1.Rows.Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DocumentTypeRefusedByTheServerLeavesTheFormWorking()
+        Ui.Run(Sub()
+                   Login()
+                   Click(F.frmselesucur.Button2)
+                   F.frmempresascrear.ListBox1.SelectedValue = 1
+                   Click(F.frmempresascrear.Button5)
+                   Dim form = F.frmadtipodoc
+                   form.ComboBox1.SelectedIndex = -1
+                   form.ComboBox1.Text = "Cheques"
+                   form.TextBox1.Text = "CK"
+                   form.TextBox2.Text = "0"
+                   form.TextBox3.Text = "Cheque"
+                   Assert.ThrowsAny(Of Exception)(Sub() Click(form.Button1))
+                   form.ComboBox1.SelectedValue = 1
+                   Click(form.Button1)
+                   Assert.Equal(1, form.DataGridView1.Rows.Count)
+               End Sub)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbltipodoc WHERE idempresa=1 AND clasedoc=1 AND codigo='CK'"))
+    End Sub
 End Class
