@@ -19,42 +19,45 @@ Public Class frmBodegas
         ' Opened here because ExecuteNonQuery needs an open connection; Fill then reuses it and
         ' Close below releases it.
         conectarh.Open()
+        Try
 
-        Dim consulta As String
+            Dim consulta As String
 
-        consulta = "INSERT INTO tblbodegas(codigo,nombre, idsucursal)values(@codigo,@nombre,@idsucursal)"
+            consulta = "INSERT INTO tblbodegas(codigo,nombre, idsucursal)values(@codigo,@nombre,@idsucursal)"
 
-        Dim ejecutarcomm As New MySqlCommand(consulta, conectarh)
-        ' The typed description goes into both codigo and nombre.
-        ejecutarcomm.Parameters.AddWithValue("@codigo", TextBox1.Text)
-        ejecutarcomm.Parameters.AddWithValue("@nombre", TextBox1.Text)
-        ' The branch comes from the list selection in frmselesucur, converted to text to match the
-        ' query parameter.
-        ejecutarcomm.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
-        ejecutarcomm.ExecuteNonQuery()
+            Dim ejecutarcomm As New MySqlCommand(consulta, conectarh)
+            ' The typed description goes into both codigo and nombre.
+            ejecutarcomm.Parameters.AddWithValue("@codigo", TextBox1.Text)
+            ejecutarcomm.Parameters.AddWithValue("@nombre", TextBox1.Text)
+            ' The branch comes from the list selection in frmselesucur, converted to text to match the
+            ' query parameter.
+            ejecutarcomm.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
+            ejecutarcomm.ExecuteNonQuery()
 
-        consulta = "select id, nombre from tblbodegas where idsucursal=@idsucursal"
+            consulta = "select id, nombre from tblbodegas where idsucursal=@idsucursal"
 
-        'Declaramos una variable tipo DataTable 
-        Dim dt As New DataTable
-        Dim mdatos As New MySqlDataAdapter(consulta, conectarh)
-        mdatos.SelectCommand.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
-        ''llenamos la tabla con los datos obtenidos en la consulta
-        mdatos.Fill(dt)
-        ''se la asignamos al griew
+            'Declaramos una variable tipo DataTable 
+            Dim dt As New DataTable
+            Dim mdatos As New MySqlDataAdapter(consulta, conectarh)
+            mdatos.SelectCommand.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
+            ''llenamos la tabla con los datos obtenidos en la consulta
+            mdatos.Fill(dt)
+            ''se la asignamos al griew
 
-        Me.DataGridView1.DataSource = dt
-        ''Ocultamos las columnas indeseadas
+            Me.DataGridView1.DataSource = dt
+            ''Ocultamos las columnas indeseadas
 
-        ' The id column stays in the table but is hidden, so only the warehouse name, 300 pixels
-        ' wide in a 320-pixel grid, is shown.
-        DataGridView1.Columns(0).HeaderText = "id"
-        DataGridView1.Columns(1).HeaderText = "Bodega"
-        DataGridView1.Columns(0).Visible = False
-        DataGridView1.Columns(1).Width = 300
-        mdatos.Dispose()
-        dt.Dispose()
-        conectarh.Close()
+            ' The id column stays in the table but is hidden, so only the warehouse name, 300 pixels
+            ' wide in a 320-pixel grid, is shown.
+            DataGridView1.Columns(0).HeaderText = "id"
+            DataGridView1.Columns(1).HeaderText = "Bodega"
+            DataGridView1.Columns(0).Visible = False
+            DataGridView1.Columns(1).Width = 300
+            mdatos.Dispose()
+            dt.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
         TextBox1.Text = ""
 
     End Sub
