@@ -3,9 +3,9 @@ Imports MySql.Data.MySqlClient
 ''' Lists the branches the logged-in user (Frmacceso.Iduser) may access, filters them by name, and
 ''' adds or renames branches. The hidden textbox test holds the mode: Button1 sets it to 1 (add),
 ''' double-clicking the list sets it to 2 (edit), and Button2 saves according to it and then resets
-''' it to 0. Adding inserts the branch, binds the row with the largest id to learn its id, grants
-''' the current user access to it, and rebinds both this list and frmselesucur's list. Every query
-''' filters by the same user id, so each list only ever shows granted branches.
+''' it to 0. Adding inserts the branch, binds the row with the largest id, grants the current
+''' user access to the inserted branch, and rebinds both this list and frmselesucur's list. Every
+''' query filters by the same user id, so each list only ever shows granted branches.
 ''' </summary>
 Public Class frmempresascrear
     'conexion a la base de datos '
@@ -109,118 +109,124 @@ Public Class frmempresascrear
             ' Add path: insert the branch, read back its id, grant the creator access, then
             ' refresh both lists.
             conectarh.Open()
-            Dim sgn As String
-            sgn = "INSERT INTO tblsucursal(descripcion) VALUES (@descripcion)"
-            Dim cmd As MySqlCommand
-            cmd = New MySqlCommand(sgn, conectarh)
-            cmd.Parameters.AddWithValue("@descripcion", TextBox1.Text)
-            cmd.ExecuteNonQuery()
-            Dim da As MySqlDataAdapter
-            Dim dt As DataTable
-            Dim sSQL As String
-            ' Takes the row with the largest id as the branch just inserted; binding it makes it
-            ' the selected item, so its id becomes SelectedValue for the access insert below.
-            sSQL = "SELECT tblsucursal.id,descripcion FROM tblsucursal   Order by id DESC LIMIT 0,1"
-            dt = New DataTable
-            da = New MySqlDataAdapter(sSQL, conecta.conn)
-            da.Fill(dt)
-            ListBox1.DataSource = dt
-            ListBox1.ValueMember = "id"
-            ListBox1.DisplayMember = "descripcion"
-            da.Dispose()
-            'Proceso para acceso a empresa creador de la empresa'
-            Dim sgn1 As String
-            sgn1 = "INSERT INTO tblaccesosucursal(idbeneficiario, idsucursal) VALUES (@idbeneficiario, @idsucursal)"
-            Dim cmd1 As MySqlCommand
-            cmd1 = New MySqlCommand(sgn1, conectarh)
-            cmd1.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
-            ' SelectedValue here is the id bound from the single-row table above; CInt fails if
-            ' the list is empty.
-            cmd1.Parameters.AddWithValue("@idsucursal", CStr(CInt(ListBox1.SelectedValue)))
-            cmd1.ExecuteNonQuery()
-            Dim da1 As MySqlDataAdapter
-            Dim dt1 As DataTable
-            Dim sSQL1 As String
-            ' llenado para mostrar la empresa
-            sSQL1 = "SELECT tblsucursal.id,descripcion FROM tblsucursal join tblaccesosucursal on tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario group by tblsucursal.id Order by id DESC"
-            dt1 = New DataTable
-            da1 = New MySqlDataAdapter(sSQL1, conecta.conn)
-            da1.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
-            da1.Fill(dt1)
-            ListBox1.DataSource = dt1
-            ListBox1.ValueMember = "id"
-            ListBox1.DisplayMember = "descripcion"
-            da1.Dispose()
+            Try
+                Dim sgn As String
+                sgn = "INSERT INTO tblsucursal(descripcion) VALUES (@descripcion)"
+                Dim cmd As MySqlCommand
+                cmd = New MySqlCommand(sgn, conectarh)
+                cmd.Parameters.AddWithValue("@descripcion", TextBox1.Text)
+                cmd.ExecuteNonQuery()
+                Dim da As MySqlDataAdapter
+                Dim dt As DataTable
+                Dim sSQL As String
+                ' Binds the row with the largest id until both lists are reloaded below; the access
+                ' insert takes the id the branch insert was given.
+                sSQL = "SELECT tblsucursal.id,descripcion FROM tblsucursal   Order by id DESC LIMIT 0,1"
+                dt = New DataTable
+                da = New MySqlDataAdapter(sSQL, conecta.conn)
+                da.Fill(dt)
+                ListBox1.DataSource = dt
+                ListBox1.ValueMember = "id"
+                ListBox1.DisplayMember = "descripcion"
+                da.Dispose()
+                'Proceso para acceso a empresa creador de la empresa'
+                Dim sgn1 As String
+                sgn1 = "INSERT INTO tblaccesosucursal(idbeneficiario, idsucursal) VALUES (@idbeneficiario, @idsucursal)"
+                Dim cmd1 As MySqlCommand
+                cmd1 = New MySqlCommand(sgn1, conectarh)
+                cmd1.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                ' The id the branch insert above was given, even if another client has inserted a
+                ' branch since.
+                cmd1.Parameters.AddWithValue("@idsucursal", cmd.LastInsertedId)
+                cmd1.ExecuteNonQuery()
+                Dim da1 As MySqlDataAdapter
+                Dim dt1 As DataTable
+                Dim sSQL1 As String
+                ' llenado para mostrar la empresa
+                sSQL1 = "SELECT tblsucursal.id,descripcion FROM tblsucursal join tblaccesosucursal on tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario group by tblsucursal.id Order by id DESC"
+                dt1 = New DataTable
+                da1 = New MySqlDataAdapter(sSQL1, conecta.conn)
+                da1.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                da1.Fill(dt1)
+                ListBox1.DataSource = dt1
+                ListBox1.ValueMember = "id"
+                ListBox1.DisplayMember = "descripcion"
+                da1.Dispose()
 
-            Dim sql As String
-            ' The id is aliased idsucs to match the ValueMember of frmselesucur's list, and the
-            ' name is converted to utf8 before display.
-            sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
-            Dim cmd2 As MySqlDataAdapter
-            Dim dt2 As DataTable
-            cmd2 = New MySqlDataAdapter(sql, conectarh)
-            cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
-            dt2 = New DataTable
-            cmd2.Fill(dt2)
-            ' Writes into the default instance of frmselesucur, so that screen reflects the change
-            ' without reloading itself.
-            frmselesucur.ListBox1.DataSource = dt2
-            frmselesucur.ListBox1.ValueMember = "idsucs"
-            frmselesucur.ListBox1.DisplayMember = "descripcion"
-            cmd2.Dispose()
+                Dim sql As String
+                ' The id is aliased idsucs to match the ValueMember of frmselesucur's list, and the
+                ' name is converted to utf8 before display.
+                sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
+                Dim cmd2 As MySqlDataAdapter
+                Dim dt2 As DataTable
+                cmd2 = New MySqlDataAdapter(sql, conectarh)
+                cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                dt2 = New DataTable
+                cmd2.Fill(dt2)
+                ' Writes into the default instance of frmselesucur, so that screen reflects the change
+                ' without reloading itself.
+                frmselesucur.ListBox1.DataSource = dt2
+                frmselesucur.ListBox1.ValueMember = "idsucs"
+                frmselesucur.ListBox1.DisplayMember = "descripcion"
+                cmd2.Dispose()
 
-            ' Back to idle: the mode is cleared and only Agregar stays usable until the next add
-            ' or double-click.
-            test.Text = 0
-            Button2.Enabled = False
-            Button1.Enabled = True
-            TextBox1.Enabled = False
-            conectarh.Close()
+                ' Back to idle: the mode is cleared and only Agregar stays usable until the next add
+                ' or double-click.
+                test.Text = 0
+                Button2.Enabled = False
+                Button1.Enabled = True
+                TextBox1.Enabled = False
+            Finally
+                conectarh.Close()
+            End Try
         ElseIf test.Text = 2 Then
             ' Edit path: rename the selected branch, then refresh this list and frmselesucur's
             ' list with the same queries as the add path.
             conectarh.Open()
-            'se proceso para editar el nombre de la empresa
-            Dim sgn As String
-            sgn = "UPDATE tblsucursal SET descripcion=@descripcion WHERE id=@id"
-            Dim cmd As MySqlCommand
-            cmd = New MySqlCommand(sgn, conectarh)
-            cmd.Parameters.AddWithValue("@descripcion", TextBox1.Text)
-            ' The id comes from the current selection; a selection change after the double-click
-            ' renames that other branch instead.
-            cmd.Parameters.AddWithValue("@id", CStr(CInt(ListBox1.SelectedValue)))
-            cmd.ExecuteNonQuery()
-            Dim da As MySqlDataAdapter
-            Dim dt As DataTable
-            Dim sSQL As String
-            ' aqui era en asc '
-            sSQL = "SELECT tblsucursal.id,descripcion FROM tblsucursal join tblaccesosucursal on tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario group by tblsucursal.id Order by descripcion ASC"
-            dt = New DataTable
-            da = New MySqlDataAdapter(sSQL, conecta.conn)
-            da.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
-            da.Fill(dt)
-            ListBox1.DataSource = dt
-            ListBox1.ValueMember = "id"
-            ListBox1.DisplayMember = "descripcion"
-            da.Dispose()
-            Dim sql As String
-            sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
-            Dim cmd2 As MySqlDataAdapter
-            Dim dt2 As DataTable
-            cmd2 = New MySqlDataAdapter(sql, conectarh)
-            cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
-            dt2 = New DataTable
-            cmd2.Fill(dt2)
-            frmselesucur.ListBox1.DataSource = dt2
-            frmselesucur.ListBox1.ValueMember = "idsucs"
-            frmselesucur.ListBox1.DisplayMember = "descripcion"
-            cmd2.Dispose()
-            test.Text = 0
-            Button2.Enabled = False
-            Button1.Enabled = True
-            TextBox1.Enabled = False
+            Try
+                'se proceso para editar el nombre de la empresa
+                Dim sgn As String
+                sgn = "UPDATE tblsucursal SET descripcion=@descripcion WHERE id=@id"
+                Dim cmd As MySqlCommand
+                cmd = New MySqlCommand(sgn, conectarh)
+                cmd.Parameters.AddWithValue("@descripcion", TextBox1.Text)
+                ' The id comes from the current selection; a selection change after the double-click
+                ' renames that other branch instead.
+                cmd.Parameters.AddWithValue("@id", CStr(CInt(ListBox1.SelectedValue)))
+                cmd.ExecuteNonQuery()
+                Dim da As MySqlDataAdapter
+                Dim dt As DataTable
+                Dim sSQL As String
+                ' aqui era en asc '
+                sSQL = "SELECT tblsucursal.id,descripcion FROM tblsucursal join tblaccesosucursal on tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario group by tblsucursal.id Order by descripcion ASC"
+                dt = New DataTable
+                da = New MySqlDataAdapter(sSQL, conecta.conn)
+                da.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                da.Fill(dt)
+                ListBox1.DataSource = dt
+                ListBox1.ValueMember = "id"
+                ListBox1.DisplayMember = "descripcion"
+                da.Dispose()
+                Dim sql As String
+                sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
+                Dim cmd2 As MySqlDataAdapter
+                Dim dt2 As DataTable
+                cmd2 = New MySqlDataAdapter(sql, conectarh)
+                cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                dt2 = New DataTable
+                cmd2.Fill(dt2)
+                frmselesucur.ListBox1.DataSource = dt2
+                frmselesucur.ListBox1.ValueMember = "idsucs"
+                frmselesucur.ListBox1.DisplayMember = "descripcion"
+                cmd2.Dispose()
+                test.Text = 0
+                Button2.Enabled = False
+                Button1.Enabled = True
+                TextBox1.Enabled = False
 
-            conectarh.Close()
+            Finally
+                conectarh.Close()
+            End Try
         End If
 
 
