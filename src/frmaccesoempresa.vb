@@ -85,25 +85,28 @@ Public Class frmaccesoempresa
     ''' </summary>
     Private Sub ListBox1_DoubleClick(sender As Object, e As EventArgs) Handles ListBox1.DoubleClick
         conectarh.Open()
-        Dim integra As String = "INSERT INTO tblaccesosucursal(idbeneficiario,idsucursal) VALUES ('" & CInt(ListBox1.SelectedValue) & "','" & CInt(frmempresascrear.ListBox1.SelectedValue) & "')"
-        Dim microCommand As New MySqlCommand(integra, conectarh)
-        microCommand.ExecuteNonQuery()
+        Try
+            Dim integra As String = "INSERT INTO tblaccesosucursal(idbeneficiario,idsucursal) VALUES ('" & CInt(ListBox1.SelectedValue) & "','" & CInt(frmempresascrear.ListBox1.SelectedValue) & "')"
+            Dim microCommand As New MySqlCommand(integra, conectarh)
+            microCommand.ExecuteNonQuery()
 
-        ' MODULO SUCURSAL   
+            ' MODULO SUCURSAL   
 
-        Dim querysucursal As String = "SELECT tblbeneficiarios.id,razonsocial FROM tblbeneficiarios JOIN  tblaccesosucursal ON tblaccesosucursal.idbeneficiario = tblbeneficiarios.id   WHERE tblaccesosucursal.idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'   Order by id"
+            Dim querysucursal As String = "SELECT tblbeneficiarios.id,razonsocial FROM tblbeneficiarios JOIN  tblaccesosucursal ON tblaccesosucursal.idbeneficiario = tblbeneficiarios.id   WHERE tblaccesosucursal.idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'   Order by id"
 
-        Dim consultaListar2 As New DataTable
-        Dim publicaListAdapter2 As New MySqlDataAdapter(querysucursal, conecta.conn)
+            Dim consultaListar2 As New DataTable
+            Dim publicaListAdapter2 As New MySqlDataAdapter(querysucursal, conecta.conn)
 
-        publicaListAdapter2.Fill(consultaListar2)
+            publicaListAdapter2.Fill(consultaListar2)
 
-        ListBox2.DataSource = consultaListar2
-        ListBox2.ValueMember = "id"
-        ListBox2.DisplayMember = "razonsocial"
+            ListBox2.DataSource = consultaListar2
+            ListBox2.ValueMember = "id"
+            ListBox2.DisplayMember = "razonsocial"
 
-        publicaListAdapter2.Dispose()
-        conectarh.Close()
+            publicaListAdapter2.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -112,24 +115,27 @@ Public Class frmaccesoempresa
     ''' </summary>
     Private Sub ListBox2_DoubleClick(sender As Object, e As EventArgs) Handles ListBox2.DoubleClick
         conectarh.Open()
-        Dim integra As String = "delete from tblaccesosucursal where idbeneficiario='" & CInt(ListBox2.SelectedValue) & "' And idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'"
-        Dim microCommand As New MySqlCommand(integra, conectarh)
-        microCommand.ExecuteNonQuery()
+        Try
+            Dim integra As String = "delete from tblaccesosucursal where idbeneficiario='" & CInt(ListBox2.SelectedValue) & "' And idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'"
+            Dim microCommand As New MySqlCommand(integra, conectarh)
+            microCommand.ExecuteNonQuery()
 
-        ' MODULO SUCURSAL   
+            ' MODULO SUCURSAL   
 
-        Dim querysucursal As String = "SELECT tblbeneficiarios.id,razonsocial FROM tblbeneficiarios JOIN  tblaccesosucursal ON tblaccesosucursal.idbeneficiario = tblbeneficiarios.id   WHERE tblaccesosucursal.idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'   Order by id"
+            Dim querysucursal As String = "SELECT tblbeneficiarios.id,razonsocial FROM tblbeneficiarios JOIN  tblaccesosucursal ON tblaccesosucursal.idbeneficiario = tblbeneficiarios.id   WHERE tblaccesosucursal.idsucursal='" & CInt(frmempresascrear.ListBox1.SelectedValue) & "'   Order by id"
 
-        Dim consultaListar2 As New DataTable
-        Dim publicaListAdapter2 As New MySqlDataAdapter(querysucursal, conecta.conn)
+            Dim consultaListar2 As New DataTable
+            Dim publicaListAdapter2 As New MySqlDataAdapter(querysucursal, conecta.conn)
 
-        publicaListAdapter2.Fill(consultaListar2)
+            publicaListAdapter2.Fill(consultaListar2)
 
-        ListBox2.DataSource = consultaListar2
-        ListBox2.ValueMember = "id"
-        ListBox2.DisplayMember = "razonsocial"
+            ListBox2.DataSource = consultaListar2
+            ListBox2.ValueMember = "id"
+            ListBox2.DisplayMember = "razonsocial"
 
-        publicaListAdapter2.Dispose()
-        conectarh.Close()
+            publicaListAdapter2.Dispose()
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
 End Class
