@@ -335,9 +335,9 @@ Public Class frmCompras
             Label5.Text = ""
             DataGridView3.Visible = True
             CargarProd()
-            ' Enter (character 13) selects the current product without waiting for a click.
-            ' e.Handled stops the Enter from reaching the text box.
-            If Asc(e.KeyChar) = 13 Then
+            ' Enter (character 13) selects the current product, if the search found one, without
+            ' waiting for a click. e.Handled stops the Enter from reaching the text box.
+            If Asc(e.KeyChar) = 13 And DataGridView3.Rows.Count > 0 Then
                 e.Handled = True
                 DataGridView3.Focus()
                 ' Overwrites the typed search text with the chosen grid cell. txtIdProd has
@@ -731,9 +731,9 @@ Public Class frmCompras
             Label5.Text = ""
             DataGridView2.Visible = True
             Cargar()
-            ' Enter after a search selects the supplier at once, overwriting the typed text with
-            ' the grid cell.
-            If Asc(e.KeyChar) = 13 Then
+            ' Enter after a search that found a supplier selects it at once, overwriting the typed
+            ' text with the grid cell.
+            If Asc(e.KeyChar) = 13 And DataGridView2.Rows.Count > 0 Then
                 e.Handled = True
                 DataGridView2.Focus()
                 TextBox7.Text = DataGridView2.SelectedCells(0).Value

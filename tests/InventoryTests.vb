@@ -94,8 +94,13 @@ Public Class InventoryTests
                    form.TextBox3.Text = "1"
                    Click(form.Button9)
                    Assert.Equal(1, form.ListView1.Items.Count)
+                   Pick(form.TextBox7, "Proveedor Dos")
+                   Pick(form.TextBox8, "Clavo")
+                   Assert.Equal("", form.txtIdProd.Text)
+                   Click(form.Button9)
+                   Assert.Equal(1, form.ListView1.Items.Count)
                End Sub)
-        Assert.Contains("No ha seleccionado un Producto", Ui.Messages)
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m = "No ha seleccionado un Producto").Count())
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura"))
     End Sub
 
