@@ -94,9 +94,31 @@ Public Class InventoryTests
                    form.TextBox3.Text = "1"
                    Click(form.Button9)
                    Assert.Equal(1, form.ListView1.Items.Count)
+                   Pick(form.TextBox7, "Proveedor Dos")
+                   Pick(form.TextBox8, "Clavo")
+                   Assert.Equal("", form.txtIdProd.Text)
+                   Click(form.Button9)
+                   Assert.Equal(1, form.ListView1.Items.Count)
                End Sub)
-        Assert.Contains("No ha seleccionado un Producto", Ui.Messages)
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m = "No ha seleccionado un Producto").Count())
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura"))
+    End Sub
+
+    <Fact>
+    Public Sub LineRefusedByTheServerLeavesOneInvoiceAndTheFormWorking()
+        Ui.Run(Sub()
+                   Dim form = NewPurchase("F-200")
+                   form.ComboBox2.SelectedIndex = -1
+                   form.ComboBox2.Text = "Bodega Sur"
+                   Assert.Null(form.ComboBox2.SelectedValue)
+                   Assert.ThrowsAny(Of Exception)(Sub() AddLine(form, "Tornillo", "4", "2.50", "0"))
+                   form.ComboBox2.SelectedValue = CInt(bodega)
+                   AddLine(form, "Tornillo", "4", "2.50", "0")
+                   Assert.Equal(1, form.ListView1.Items.Count)
+                   Assert.Equal("10.00", form.lblTotal.Text)
+               End Sub)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblfactura WHERE nofactura='F-200'"))
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura WHERE bodega=@p0", bodega))
     End Sub
 
     <Fact>
