@@ -113,47 +113,50 @@ Public Class Frmcontab
     ''' </summary>
     Public Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         conectarh.Open()
-        ListView1.Items.Clear()
-        Dim consult As String = "SELECT tblcomprobante.id,  tblcomprobante.codigo,tblcomprobante.fecha,CONCAT(concepto,' ',if(estado=5,concat('- Comp.Anulado: ',conceptoanulado),'')) as concepto,if(tblcomprobante.estado=0,'En Proceso',if(tblcomprobante.estado=5,'Anulado','Enviado')) as estado, sum(Debe)-Sum(Haber) as difer, razonsocial,estado as est from tblcomprobante JOIN tblmovimientos ON tblcomprobante.id=tblmovimientos.idcd LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi " &
-        "where tblcomprobante.idsucursal=@idsucursal And tblcomprobante.tipodoc=@tipodoc And tblcomprobante.fecha" &
-        " BETWEEN @desde And @hasta And (tblcomprobante.codigo like CONCAT('%',@buscar,'%') Or tblcomprobante.concepto like CONCAT('%',@buscar,'%')) GROUP BY tblcomprobante.id"
-        Dim da As MySqlDataAdapter = New MySqlDataAdapter(consult, conectarh)
-        da.SelectCommand.Parameters.AddWithValue("@idsucursal", CStr(frmselesucur.ListBox1.SelectedValue))
-        da.SelectCommand.Parameters.AddWithValue("@tipodoc", CStr(ComboBox1.SelectedValue))
-        ' Both dates are sent as yyyy-MM-dd text, and BETWEEN includes both ends of the range.
-        da.SelectCommand.Parameters.AddWithValue("@desde", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        da.SelectCommand.Parameters.AddWithValue("@hasta", DateTimePicker2.Value.ToString("yyyy-MM-dd"))
-        ' An empty search box becomes the pattern '%%', which matches any code or concept that is
-        ' not null. A blank search therefore lists every voucher of the chosen type and dates.
-        da.SelectCommand.Parameters.AddWithValue("@buscar", TextBox1.Text)
-        Dim dt As DataTable = New DataTable()
-        da.Fill(dt)
+        Try
+            ListView1.Items.Clear()
+            Dim consult As String = "SELECT tblcomprobante.id,  tblcomprobante.codigo,tblcomprobante.fecha,CONCAT(concepto,' ',if(estado=5,concat('- Comp.Anulado: ',conceptoanulado),'')) as concepto,if(tblcomprobante.estado=0,'En Proceso',if(tblcomprobante.estado=5,'Anulado','Enviado')) as estado, sum(Debe)-Sum(Haber) as difer, razonsocial,estado as est from tblcomprobante JOIN tblmovimientos ON tblcomprobante.id=tblmovimientos.idcd LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi " &
+            "where tblcomprobante.idsucursal=@idsucursal And tblcomprobante.tipodoc=@tipodoc And tblcomprobante.fecha" &
+            " BETWEEN @desde And @hasta And (tblcomprobante.codigo like CONCAT('%',@buscar,'%') Or tblcomprobante.concepto like CONCAT('%',@buscar,'%')) GROUP BY tblcomprobante.id"
+            Dim da As MySqlDataAdapter = New MySqlDataAdapter(consult, conectarh)
+            da.SelectCommand.Parameters.AddWithValue("@idsucursal", CStr(frmselesucur.ListBox1.SelectedValue))
+            da.SelectCommand.Parameters.AddWithValue("@tipodoc", CStr(ComboBox1.SelectedValue))
+            ' Both dates are sent as yyyy-MM-dd text, and BETWEEN includes both ends of the range.
+            da.SelectCommand.Parameters.AddWithValue("@desde", DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            da.SelectCommand.Parameters.AddWithValue("@hasta", DateTimePicker2.Value.ToString("yyyy-MM-dd"))
+            ' An empty search box becomes the pattern '%%', which matches any code or concept that is
+            ' not null. A blank search therefore lists every voucher of the chosen type and dates.
+            da.SelectCommand.Parameters.AddWithValue("@buscar", TextBox1.Text)
+            Dim dt As DataTable = New DataTable()
+            da.Fill(dt)
 
-        Dim index As Integer = -1
-        Dim fila As DataRow
-        For Each fila In dt.Rows
-            index += 1
+            Dim index As Integer = -1
+            Dim fila As DataRow
+            For Each fila In dt.Rows
+                index += 1
 
-            ' declaracion del ListViewItem
-            Dim lv As New ListViewItem(CStr(fila.Item("id").ToString()))
-            lv.SubItems.Add(CStr(fila.Item("codigo").ToString))
-            lv.SubItems.Add(CStr(fila.Item("fecha").ToString))
-            lv.SubItems.Add(CStr(fila.Item("concepto").ToString))
-            lv.SubItems.Add(CStr(fila.Item("estado").ToString))
-            lv.SubItems.Add(CStr(fila.Item("difer").ToString))
-            ListView1.Items.Add(lv)
-        Next
-        ' The colours are chosen by comparing the status strings the SQL produces. If the wording
-        ' changes in the query, these comparisons must change with it. "Enviado" rows keep the
-        ' default background, which matches Label9's white legend.
-        For itemInc = 0 To ListView1.Items.Count() - 1 Step 1
-            If ListView1.Items(itemInc).SubItems(4).Text = "Anulado" Then
-                ListView1.Items(itemInc).BackColor = Color.Pink
-            ElseIf ListView1.Items(itemInc).SubItems(4).Text = "En Proceso" Then
-                ListView1.Items(itemInc).BackColor = Color.Yellow
-            End If
-        Next
-        conectarh.Close()
+                ' declaracion del ListViewItem
+                Dim lv As New ListViewItem(CStr(fila.Item("id").ToString()))
+                lv.SubItems.Add(CStr(fila.Item("codigo").ToString))
+                lv.SubItems.Add(CStr(fila.Item("fecha").ToString))
+                lv.SubItems.Add(CStr(fila.Item("concepto").ToString))
+                lv.SubItems.Add(CStr(fila.Item("estado").ToString))
+                lv.SubItems.Add(CStr(fila.Item("difer").ToString))
+                ListView1.Items.Add(lv)
+            Next
+            ' The colours are chosen by comparing the status strings the SQL produces. If the wording
+            ' changes in the query, these comparisons must change with it. "Enviado" rows keep the
+            ' default background, which matches Label9's white legend.
+            For itemInc = 0 To ListView1.Items.Count() - 1 Step 1
+                If ListView1.Items(itemInc).SubItems(4).Text = "Anulado" Then
+                    ListView1.Items(itemInc).BackColor = Color.Pink
+                ElseIf ListView1.Items(itemInc).SubItems(4).Text = "En Proceso" Then
+                    ListView1.Items(itemInc).BackColor = Color.Yellow
+                End If
+            Next
+        Finally
+            conectarh.Close()
+        End Try
     End Sub
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ListView1.DoubleClick
         ' Reads the voucher id from the hidden first column.

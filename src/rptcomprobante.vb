@@ -10,10 +10,11 @@ Public Class rptcomprobante
 
         ReportViewer1.RefreshReport()
         Try
-            ' A failed open is only reported, not rethrown, so the query below still runs.
+            ' A failed open is only reported, not rethrown, and the report is left empty.
             conectarh.Open()
         Catch ex As Exception
             MessageBox.Show(ex.Message + vbCrLf + "Error al conectar", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         Dim Query As String
         ' One row per movement of the voucher, repeating its header fields and showing the account

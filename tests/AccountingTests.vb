@@ -352,4 +352,92 @@ Public Class AccountingTests
                    Assert.Equal("1101 Caja General", raiz.Nodes(0).Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SearchAndPrintGoOnAfterTheDatabaseFails()
+        Dim id = Voucher(0, Today, {caja, 500, 0}, {ingresos, 0, 500})
+        Ui.Run(Sub()
+                   OpenContab()
+                   ' The list's query fails while a table is missing; once it is back, the next search works.
+                   Db.Exec("RENAME TABLE tblbeneficiarios TO tblbeneficiarios_fuera")
+                   Assert.ThrowsAny(Of Exception)(Sub() Click(F.Frmcontab.Button9))
+                   Db.Exec("RENAME TABLE tblbeneficiarios_fuera TO tblbeneficiarios")
+                   Click(F.Frmcontab.Button9)
+                   Assert.Equal(1, F.Frmcontab.ListView1.Items.Count)
+
+                   ' A print while the server refuses the login's password reports it and goes on.
+                   F.Frmcontab.ListView1.Items(0).Selected = True
+                   Raise(F.Frmcontab.ListView1, "OnDoubleClick")
+                   Dim clave = F.Frmacceso.pwd.Text
+                   F.Frmacceso.pwd.Text = "otra"
+                   Try
+                       Click(F.Frmcomprobante.Button4)
+                   Finally
+                       F.Frmacceso.pwd.Text = clave
+                   End Try
+                   Assert.Contains(Ui.Messages, Function(m) m.EndsWith("Error al conectar"))
+                   Assert.True(F.Frmcomprobante.Visible)
+                   Assert.Equal(1, F.Frmcontab.ListView1.Items.Count)
+                   Click(F.Frmcomprobante.Button4)
+                   Assert.Equal(2, F.rptcomprobante.ReportViewer1.Grid.Rows.Count)
+                   Assert.Equal(id.ToString, F.rptcomprobante.ReportViewer1.Grid.Rows(0).Cells("id").Value.ToString)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LedgerKeepsTheChosenAccountAndSendsTheBranchName()
+        Db.Exec("UPDATE tblsucursal SET descripcion='Casa Matriz & Cía #1' WHERE id=1")
+        Dim activo = Cuenta("1201", "Banco Central", 1, 1)
+        Dim prestamo = Cuenta("201", "Banco Central", 2, 12)
+        Ui.Run(Sub()
+                   OpenContab()
+                   Click(F.Frmcontab.Button5)
+                   Dim lm = F.FrmLibroMayor
+                   lm.TextBox4.Text = "Banco Central"
+                   Assert.Equal(2, lm.DataGridView1.Rows.Count)
+                   lm.DataGridView1.CurrentCell = lm.DataGridView1.Rows(1).Cells(2)
+                   Raise(lm.DataGridView1, "OnDoubleClick")
+                   Assert.Equal("201 Banco Central", lm.TextBox4.Text)
+                   Assert.Equal(prestamo.ToString, lm.TextBox7.Text)
+                   Assert.Equal("0", lm.TextBox10.Text)
+
+                   Dim navegador = Motor.En(lm.WebBrowser1)
+                   Click(lm.Button1)
+                   Dim url = navegador.Direcciones.Single()
+                   Assert.Contains("&NOMEMP=Casa%20Matriz%20%26%20C%C3%ADa%20%231&grupando=", url)
+                   Assert.Contains("&cuenta=" & prestamo & "&", url)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Takes the place of a WebBrowser's engine, which Mono lacks, and keeps the addresses that the
+    ''' WebBrowser is sent to.
+    ''' </summary>
+    Private Class Motor
+        Inherits Runtime.Remoting.Proxies.RealProxy
+        Public ReadOnly Direcciones As List(Of String)
+
+        Private Sub New(tipo As Type, direcciones As List(Of String))
+            MyBase.New(tipo)
+            Me.Direcciones = direcciones
+        End Sub
+
+        Public Shared Function En(navegador As WebBrowser) As Motor
+            Dim campo = GetType(WebBrowserBase).GetField("webHost", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim m As New Motor(campo.FieldType, New List(Of String))
+            campo.SetValue(navegador, m.GetTransparentProxy())
+            Return m
+        End Function
+
+        Public Overrides Function Invoke(msg As Runtime.Remoting.Messaging.IMessage) As Runtime.Remoting.Messaging.IMessage
+            Dim llamada = CType(msg, Runtime.Remoting.Messaging.IMethodCallMessage)
+            Dim valor As Object = Nothing
+            If llamada.MethodName = "get_Navigation" Then
+                valor = New Motor(CType(llamada.MethodBase, Reflection.MethodInfo).ReturnType, Direcciones).GetTransparentProxy()
+            ElseIf llamada.MethodName = "Go" AndAlso TypeOf llamada.Args(0) Is String Then
+                Direcciones.Add(CStr(llamada.Args(0)))
+            End If
+            Return New Runtime.Remoting.Messaging.ReturnMessage(valor, Nothing, 0, llamada.LogicalCallContext, llamada)
+        End Function
+    End Class
 End Class
