@@ -28,9 +28,9 @@ Public Class FrmLibroMayor
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If (Frmacceso.server.Text = "localhost") Then
-            WebBrowser1.Navigate("http://localhost/WelrotixBasic/AuxiliarInsGBasico.php?idempresa=" & frmselesucur.ListBox1.SelectedValue & "&idsucursal=" & frmselesucur.ListBox1.SelectedValue & "&T5=" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "&T6=" & DateTimePicker2.Value.ToString("yyyy-MM-dd") & "&NOMEMP=" & TextBox2.Text & "&grupando=" & ComboBox1.SelectedIndex & "&cuenta=" & TextBox7.Text & "&monedacd=" & ComboBox1.SelectedIndex)
+            WebBrowser1.Navigate("http://localhost/WelrotixBasic/AuxiliarInsGBasico.php?idempresa=" & frmselesucur.ListBox1.SelectedValue & "&idsucursal=" & frmselesucur.ListBox1.SelectedValue & "&T5=" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "&T6=" & DateTimePicker2.Value.ToString("yyyy-MM-dd") & "&NOMEMP=" & Uri.EscapeDataString(TextBox2.Text) & "&grupando=" & ComboBox1.SelectedIndex & "&cuenta=" & TextBox7.Text & "&monedacd=" & ComboBox1.SelectedIndex)
         Else
-            WebBrowser1.Navigate("https://www." & Frmacceso.server.Text & "/WelrotixBasic/AuxiliarInsGBasico.php?idempresa=" & frmselesucur.ListBox1.SelectedValue & "&idsucursal=" & frmselesucur.ListBox1.SelectedValue & "&T5=" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "&T6=" & DateTimePicker2.Value.ToString("yyyy-MM-dd") & "&NOMEMP=" & TextBox2.Text & "&grupando=" & ComboBox1.SelectedIndex & "&cuenta=" & TextBox7.Text & "&monedacd=" & ComboBox1.SelectedIndex)
+            WebBrowser1.Navigate("https://www." & Frmacceso.server.Text & "/WelrotixBasic/AuxiliarInsGBasico.php?idempresa=" & frmselesucur.ListBox1.SelectedValue & "&idsucursal=" & frmselesucur.ListBox1.SelectedValue & "&T5=" & DateTimePicker1.Value.ToString("yyyy-MM-dd") & "&T6=" & DateTimePicker2.Value.ToString("yyyy-MM-dd") & "&NOMEMP=" & Uri.EscapeDataString(TextBox2.Text) & "&grupando=" & ComboBox1.SelectedIndex & "&cuenta=" & TextBox7.Text & "&monedacd=" & ComboBox1.SelectedIndex)
         End If
 
     End Sub
@@ -56,36 +56,39 @@ Public Class FrmLibroMayor
         Dim negrita As New DataGridViewCellStyle() With {.Font = New Font(DataGridView1.Font, FontStyle.Bold)}
         DataGridView1.RowHeadersVisible = False
         conectarh.Open()
-        ' The LIKE matches anywhere in "codigo descripcion" within the selected company. The
-        ' column order idobjgast, codigo, cuenta, categoria, det is relied on by index below and
-        ' in CellEnter.
-        Dim cad As String = "SELECT idobjgast, codigo, concat(codigo, ' ',descripcion)cuenta, categoria, det from tblobjetodegastos JOIN tblcatcta ON tblobjetodegastos.categoria=tblcatcta.id where concat(codigo,' ',descripcion) like @buscar And tblobjetodegastos.idempresa=@idempresa ORDER BY codigo"
-        Dim objRS As New DataTable
-        Dim objDA As New MySqlDataAdapter(cad, conecta.conn)
-        ' The typed text goes in as a parameter wrapped in wildcards, so "caj" becomes "%caj%".
-        objDA.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox4.Text & "%")
-        objDA.SelectCommand.Parameters.AddWithValue("@idempresa", CStr(frmselesucur.ListBox1.SelectedValue))
-        objDA.Fill(objRS)
-        Me.DataGridView1.DataSource = objRS
-        DataGridView1.Columns(0).HeaderText = "idobjgast"
-        DataGridView1.Columns(1).HeaderText = "Código"
-        DataGridView1.Columns(2).HeaderText = "Cuenta"
-        DataGridView1.Columns(3).HeaderText = "catcta"
-        DataGridView1.Columns(4).HeaderText = "det"
-        DataGridView1.Columns(0).Visible = False
-        DataGridView1.Columns(1).Width = 100
-        DataGridView1.Columns(2).Width = 265
-        DataGridView1.Columns(3).Visible = False
-        DataGridView1.Columns(4).Visible = False
-        ' Rows whose det is 1 are bolded, the same flag that blocks picking the row.
-        Dim i = DataGridView1.Rows.Count - 1
-        For fila As Integer = 0 To i Step 1
-            If DataGridView1.Rows(fila).Cells(4).Value = 1 Then
-                DataGridView1.Rows(fila).DefaultCellStyle = negrita
-            End If
-        Next
-        DataGridView1.ScrollBars = ScrollBars.Vertical
-        conectarh.Close()
+        Try
+            ' The LIKE matches anywhere in "codigo descripcion" within the selected company. The
+            ' column order idobjgast, codigo, cuenta, categoria, det is relied on by index below and
+            ' in CellEnter.
+            Dim cad As String = "SELECT idobjgast, codigo, concat(codigo, ' ',descripcion)cuenta, categoria, det from tblobjetodegastos JOIN tblcatcta ON tblobjetodegastos.categoria=tblcatcta.id where concat(codigo,' ',descripcion) like @buscar And tblobjetodegastos.idempresa=@idempresa ORDER BY codigo"
+            Dim objRS As New DataTable
+            Dim objDA As New MySqlDataAdapter(cad, conecta.conn)
+            ' The typed text goes in as a parameter wrapped in wildcards, so "caj" becomes "%caj%".
+            objDA.SelectCommand.Parameters.AddWithValue("@buscar", "%" & TextBox4.Text & "%")
+            objDA.SelectCommand.Parameters.AddWithValue("@idempresa", CStr(frmselesucur.ListBox1.SelectedValue))
+            objDA.Fill(objRS)
+            Me.DataGridView1.DataSource = objRS
+            DataGridView1.Columns(0).HeaderText = "idobjgast"
+            DataGridView1.Columns(1).HeaderText = "Código"
+            DataGridView1.Columns(2).HeaderText = "Cuenta"
+            DataGridView1.Columns(3).HeaderText = "catcta"
+            DataGridView1.Columns(4).HeaderText = "det"
+            DataGridView1.Columns(0).Visible = False
+            DataGridView1.Columns(1).Width = 100
+            DataGridView1.Columns(2).Width = 265
+            DataGridView1.Columns(3).Visible = False
+            DataGridView1.Columns(4).Visible = False
+            ' Rows whose det is 1 are bolded, the same flag that blocks picking the row.
+            Dim i = DataGridView1.Rows.Count - 1
+            For fila As Integer = 0 To i Step 1
+                If DataGridView1.Rows(fila).Cells(4).Value = 1 Then
+                    DataGridView1.Rows(fila).DefaultCellStyle = negrita
+                End If
+            Next
+            DataGridView1.ScrollBars = ScrollBars.Vertical
+        Finally
+            conectarh.Close()
+        End Try
 
     End Sub
 
@@ -108,16 +111,20 @@ Public Class FrmLibroMayor
                 MsgBox("No se puede seleccionar una cuenta de grupo")
             Else
                 ' Setting TextBox4 fires TextChanged, which reloads the grid and makes it visible
-                ' again. The grid is therefore hidden after the assignment.
-                TextBox4.Text = DataGridView1.SelectedCells(0).Value
+                ' again. The grid is therefore hidden after the assignment, and CellEnter is
+                ' unhooked meanwhile so the reload keeps the chosen row's values in the hidden boxes.
+                RemoveHandler DataGridView1.CellEnter, AddressOf DataGridView1_CellEnter
+                TextBox4.Text = DataGridView1.CurrentRow.Cells(2).Value
+                AddHandler DataGridView1.CellEnter, AddressOf DataGridView1_CellEnter
                 DataGridView1.Visible = False
             End If
         End If
     End Sub
 
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
-        ' This runs on every cell move, by mouse or keyboard, so the hidden boxes always describe
-        ' the current row: TextBox7 the idobjgast, TextBox8 the categoria, TextBox10 the det flag.
+        ' This runs on every cell move, by mouse or keyboard, so the hidden boxes describe the
+        ' current row: TextBox7 the idobjgast, TextBox8 the categoria, TextBox10 the det flag. The
+        ' reload that choosing a row starts is the one move it is unhooked from.
         TextBox7.Text = DataGridView1.Rows(e.RowIndex).Cells(0).Value
         TextBox8.Text = DataGridView1.Rows(e.RowIndex).Cells(3).Value
         TextBox10.Text = DataGridView1.Rows(e.RowIndex).Cells(4).Value
@@ -138,8 +145,10 @@ Public Class FrmLibroMayor
             MsgBox("No se puede seleccionar cuentas de grupo")
         Else
             ' The account is shown as column 2's "codigo descripcion" text. The grid is hidden
-            ' only after that text re-triggers the search.
+            ' only after that text re-triggers the search, whose reload must not enter its first row.
+            RemoveHandler DataGridView1.CellEnter, AddressOf DataGridView1_CellEnter
             TextBox4.Text = DataGridView1.SelectedCells(2).Value
+            AddHandler DataGridView1.CellEnter, AddressOf DataGridView1_CellEnter
             DataGridView1.Visible = False
         End If
     End Sub
