@@ -193,36 +193,39 @@ Public Class Frmcatalogo
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If MsgBox("Está seguro de querer eliminar este registro?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             conectarh.Open()
-            If DataGridView1.SelectedRows.Count = 0 Then
-                MsgBox("No ha seleccionado filas para eliminar")
-                conectarh.Close()
-                Exit Sub
-            End If
-            Dim comanddd = "SELECT idobjgast  FROM tblobjetodegastos where idpadre=@idpadre And idempresa=@idempresa"
-            Dim cmd As New MySqlCommand(comanddd, conectarh)
-            cmd.Parameters.AddWithValue("@idpadre", idog.Text)
-            cmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            Dim RS As MySqlDataReader
-            RS = cmd.ExecuteReader
-            RS.Read()
-            ' HasRows is true when the query returned at least one child, whatever Read returned.
-            ' For example, an account with two child rows is kept.
-            If RS.HasRows Then
-                MsgBox("No se puede eliminar por que hay cuentas relacionadas utilizando este elemento")
+            Try
+                If DataGridView1.SelectedRows.Count = 0 Then
+                    MsgBox("No ha seleccionado filas para eliminar")
+                    conectarh.Close()
+                    Exit Sub
+                End If
+                Dim comanddd = "SELECT idobjgast  FROM tblobjetodegastos where idpadre=@idpadre And idempresa=@idempresa"
+                Dim cmd As New MySqlCommand(comanddd, conectarh)
+                cmd.Parameters.AddWithValue("@idpadre", idog.Text)
+                cmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                Dim RS As MySqlDataReader
+                RS = cmd.ExecuteReader
+                RS.Read()
+                ' HasRows is true when the query returned at least one child, whatever Read returned.
+                ' For example, an account with two child rows is kept.
+                If RS.HasRows Then
+                    MsgBox("No se puede eliminar por que hay cuentas relacionadas utilizando este elemento")
+                    RS.Dispose()
+                    conectarh.Close()
+                    Exit Sub
+                End If
                 RS.Dispose()
+
+                Dim sq01 As String
+                sq01 = "delete from tblobjetodegastos where idobjgast=@idobjgast"
+
+                Dim cmd2 As New MySqlCommand(sq01, conectarh)
+                cmd2.Parameters.AddWithValue("@idobjgast", idog.Text)
+                cmd2.ExecuteNonQuery()
+                RS.Dispose()
+            Finally
                 conectarh.Close()
-                Exit Sub
-            End If
-            RS.Dispose()
-
-            Dim sq01 As String
-            sq01 = "delete from tblobjetodegastos where idobjgast=@idobjgast"
-
-            Dim cmd2 As New MySqlCommand(sq01, conectarh)
-            cmd2.Parameters.AddWithValue("@idobjgast", idog.Text)
-            cmd2.ExecuteNonQuery()
-            RS.Dispose()
-            conectarh.Close()
+            End Try
             Call Cargar()
         End If
     End Sub

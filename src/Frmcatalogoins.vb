@@ -5,7 +5,8 @@ Imports MySql.Data
 ''' Deudora/Acreedora nature list), then copies in an existing account's values when
 ''' Frmcatalogo.test reads 2. On save, Button1 checks that all five inputs are filled. It then
 ''' either inserts a new tblobjetodegastos row after a duplicate-code count, or updates the row
-''' whose idobjgast is Frmcatalogo.idog. Cargar then reloads Frmcatalogo's grid and restores its
+''' whose idobjgast is Frmcatalogo.idog after the same count among the other rows; a duplicate
+''' code leaves the form open. Cargar then reloads Frmcatalogo's grid and restores its
 ''' TextBox5. Frmacceso, frmselesucur and Frmcatalogo must already hold their values before this
 ''' form loads, because every step reads them.
 ''' </summary>
@@ -192,15 +193,25 @@ Public Class Frmcatalogoins
                 cmd2.Parameters.AddWithValue("@mayor", Frmcatalogo.TextBox1.Text)
                 cmd2.ExecuteNonQuery()
             Else
-                ' After this message the flow still clears TextBox5, reloads the grid and closes
-                ' the form.
+                ' The form stays open with what was typed, so the code can be corrected.
                 MsgBox("Este código ya existe, favor revisar")
+                conectarh.Close()
+                Exit Sub
             End If
 
 
         ElseIf Frmcatalogo.test.Text = 2 Then
             ' Changes code, description, nature, element and category; det, nivel, idpadre and
-            ' mayor stay as stored, and codigo gets no count check here.
+            ' mayor stay as stored. A code that another account of the company has is refused.
+            Dim cmd As New MySqlCommand("SELECT count(idobjgast) from tblobjetodegastos WHERE codigo=@codigo And idempresa=@idempresa And idobjgast<>@idobjgast", conectarh)
+            cmd.Parameters.AddWithValue("@codigo", TextBox1.Text)
+            cmd.Parameters.AddWithValue("@idempresa", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
+            cmd.Parameters.AddWithValue("@idobjgast", Frmcatalogo.idog.Text)
+            If cmd.ExecuteScalar() > 0 Then
+                MsgBox("Este código ya existe, favor revisar")
+                conectarh.Close()
+                Exit Sub
+            End If
             Dim consultaupdate As String = "UPDATE tblobjetodegastos SET codigo=@codigo,descripcion=@descripcion,naturaleza=@naturaleza,tipo=@tipo,categoria=@categoria WHERE idobjgast=@idobjgast"
             Dim cmd2 As New MySqlCommand(consultaupdate, conectarh)
             cmd2.Parameters.AddWithValue("@codigo", TextBox1.Text)

@@ -44,30 +44,33 @@ Public Class Frmelementosbalance
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If MsgBox("Está seguro de querer eliminar este registro?", vbYesNo) = vbYes Then
             conn.Open()
-            Dim consText = "SELECT idobjgast  FROM tblobjetodegastos where tipo=@tipo"
-            Dim myCmd = New MySqlCommand(consText, conn)
-            myCmd.Parameters.AddWithValue("@tipo", TextBox3.Text)
-            Dim mydatareader As MySqlDataReader = myCmd.ExecuteReader
-            mydatareader.Read()
-            ' HasRows tells whether the query returned any row at all, whatever the preceding Read
-            ' returned.
-            If mydatareader.HasRows = True Then
-                MsgBox("No se puede eliminar por que hay cuentas contables utilizando este elemento")
-                conn.Close()
+            Try
+                Dim consText = "SELECT idobjgast  FROM tblobjetodegastos where tipo=@tipo"
+                Dim myCmd = New MySqlCommand(consText, conn)
+                myCmd.Parameters.AddWithValue("@tipo", TextBox3.Text)
+                Dim mydatareader As MySqlDataReader = myCmd.ExecuteReader
+                mydatareader.Read()
+                ' HasRows tells whether the query returned any row at all, whatever the preceding Read
+                ' returned.
+                If mydatareader.HasRows = True Then
+                    MsgBox("No se puede eliminar por que hay cuentas contables utilizando este elemento")
+                    conn.Close()
+                    mydatareader.Dispose()
+                    Exit Sub
+                End If
+                ' The reader must be disposed before the DELETE runs on the same connection, since
+                ' Connector/NET allows only one open reader per connection.
                 mydatareader.Dispose()
-                Exit Sub
-            End If
-            ' The reader must be disposed before the DELETE runs on the same connection, since
-            ' Connector/NET allows only one open reader per connection.
-            mydatareader.Dispose()
 
 
-            Dim myinsert As String = "DELETE FROM tblelementos WHERE id=@id"
-            MsgBox(myinsert)
-            Dim myinsertcmd As New MySqlCommand(myinsert, conn)
-            myinsertcmd.Parameters.AddWithValue("@id", TextBox3.Text)
-            myinsertcmd.ExecuteNonQuery()
-            conn.Close()
+                Dim myinsert As String = "DELETE FROM tblelementos WHERE id=@id"
+                MsgBox(myinsert)
+                Dim myinsertcmd As New MySqlCommand(myinsert, conn)
+                myinsertcmd.Parameters.AddWithValue("@id", TextBox3.Text)
+                myinsertcmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
             Cargar()
         End If
     End Sub
@@ -165,38 +168,41 @@ Public Class Frmelementosbalance
         Dim myinsert As String
         Dim myinsertcmd As MySqlCommand
         conn.Open()
-        If test.Text = 1.0 Then
-            ' Stores both the group's display text in grupo and its id in tipoelem, and ties the
-            ' row to the company chosen in frmselesucur.
-            myinsert = "INSERT INTO tblelementos(codigo,elemento,naturaleza,grupo,tipoelem,idempresa) VALUES (@codigo,@elemento,@naturaleza,@grupo,@tipoelem,@idempresa)"
-            myinsertcmd = New MySqlCommand(myinsert, conn)
-            myinsertcmd.Parameters.AddWithValue("@codigo", TextBox2.Text)
-            myinsertcmd.Parameters.AddWithValue("@elemento", TextBox1.Text)
-            myinsertcmd.Parameters.AddWithValue("@naturaleza", ComboBox2.Text)
-            myinsertcmd.Parameters.AddWithValue("@grupo", ComboBox1.Text)
-            myinsertcmd.Parameters.AddWithValue("@tipoelem", ComboBox1.SelectedValue)
-            myinsertcmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            myinsertcmd.ExecuteNonQuery()
-            Limpiar()
-            Bloquear()
-        ElseIf test.Text = 2.0 Then ' es modificar
-            ' Changes tipoelem but not grupo or idempresa, so the grupo text keeps the value
-            ' written at insert time.
-            myinsert = "UPDATE tblelementos SET codigo=@codigo,elemento=@elemento,naturaleza=@naturaleza,tipoelem=@tipoelem WHERE id=@id"
-            myinsertcmd = New MySqlCommand(myinsert, conn)
-            myinsertcmd.Parameters.AddWithValue("@codigo", TextBox2.Text)
-            myinsertcmd.Parameters.AddWithValue("@elemento", TextBox1.Text)
-            myinsertcmd.Parameters.AddWithValue("@naturaleza", ComboBox2.Text)
-            myinsertcmd.Parameters.AddWithValue("@tipoelem", ComboBox1.SelectedValue)
-            myinsertcmd.Parameters.AddWithValue("@id", TextBox3.Text)
-            myinsertcmd.ExecuteNonQuery()
-            Bloquear()
+        Try
+            If test.Text = 1.0 Then
+                ' Stores both the group's display text in grupo and its id in tipoelem, and ties the
+                ' row to the company chosen in frmselesucur.
+                myinsert = "INSERT INTO tblelementos(codigo,elemento,naturaleza,grupo,tipoelem,idempresa) VALUES (@codigo,@elemento,@naturaleza,@grupo,@tipoelem,@idempresa)"
+                myinsertcmd = New MySqlCommand(myinsert, conn)
+                myinsertcmd.Parameters.AddWithValue("@codigo", TextBox2.Text)
+                myinsertcmd.Parameters.AddWithValue("@elemento", TextBox1.Text)
+                myinsertcmd.Parameters.AddWithValue("@naturaleza", ComboBox2.Text)
+                myinsertcmd.Parameters.AddWithValue("@grupo", ComboBox1.Text)
+                myinsertcmd.Parameters.AddWithValue("@tipoelem", ComboBox1.SelectedValue)
+                myinsertcmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                myinsertcmd.ExecuteNonQuery()
+                Limpiar()
+                Bloquear()
+            ElseIf test.Text = 2.0 Then ' es modificar
+                ' Changes tipoelem but not grupo or idempresa, so the grupo text keeps the value
+                ' written at insert time.
+                myinsert = "UPDATE tblelementos SET codigo=@codigo,elemento=@elemento,naturaleza=@naturaleza,tipoelem=@tipoelem WHERE id=@id"
+                myinsertcmd = New MySqlCommand(myinsert, conn)
+                myinsertcmd.Parameters.AddWithValue("@codigo", TextBox2.Text)
+                myinsertcmd.Parameters.AddWithValue("@elemento", TextBox1.Text)
+                myinsertcmd.Parameters.AddWithValue("@naturaleza", ComboBox2.Text)
+                myinsertcmd.Parameters.AddWithValue("@tipoelem", ComboBox1.SelectedValue)
+                myinsertcmd.Parameters.AddWithValue("@id", TextBox3.Text)
+                myinsertcmd.ExecuteNonQuery()
+                Bloquear()
 
-        ElseIf test.Text = 3.0 Then
-        End If
-        ' Closed before Cargar, which opens the connection again and would throw if it were still
-        ' open.
-        conn.Close()
+            ElseIf test.Text = 3.0 Then
+            End If
+            ' Closed before Cargar, which opens the connection again and would throw if it were still
+            ' open.
+        Finally
+            conn.Close()
+        End Try
         Cargar()
 
     End Sub

@@ -273,6 +273,7 @@ Public Class AccountingTests
                    Click(cat.btnAdDetalle)
                    SaveAccount("6101", "Otra")
                    Assert.Contains("Este código ya existe, favor revisar", Ui.Messages)
+                   Click(F.Frmcatalogoins.Button2)
 
                    EnterRow(cat.DataGridView1, "6101")
                    Raise(cat.DataGridView1, "OnDoubleClick")
