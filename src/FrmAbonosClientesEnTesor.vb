@@ -306,74 +306,74 @@ Public Class FrmAbonosClientesEnTesor
         conectarh.Open()
         Try
 
-        ' Principal accounts come from categories 4, 5, 25 and 32 with det 0, sorted by account
-        ' code.
-        Dim querycap As String = "SELECT idobjgast, concat(codigo,' ',descripcion) as cta from tblobjetodegastos where idempresa=@idempresa And det=0 And categoria in(4,5,25,32) ORDER BY codigo"
-        Dim adaptadorcap As New MySqlDataAdapter(querycap, conectarh)
-        adaptadorcap.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim tablacap As New DataTable()
-        adaptadorcap.Fill(tablacap)
+            ' Principal accounts come from categories 4, 5, 25 and 32 with det 0, sorted by account
+            ' code.
+            Dim querycap As String = "SELECT idobjgast, concat(codigo,' ',descripcion) as cta from tblobjetodegastos where idempresa=@idempresa And det=0 And categoria in(4,5,25,32) ORDER BY codigo"
+            Dim adaptadorcap As New MySqlDataAdapter(querycap, conectarh)
+            adaptadorcap.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim tablacap As New DataTable()
+            adaptadorcap.Fill(tablacap)
 
-        cboCtaPrincipal.DataSource = tablacap
-        cboCtaPrincipal.ValueMember = "idobjgast"
-        cboCtaPrincipal.DisplayMember = "cta"
-        adaptadorcap.Dispose()
-
-
-        ' The same category-13 list is filled into three separate DataTables. Binding several
-        ' combos to one table would share a single binding position, so choosing in one combo
-        ' would move the others.
-        Dim query As String = "SELECT idobjgast, concat(codigo,' ',descripcion) as cta from tblobjetodegastos where idempresa=@idempresa And det=0 And categoria=13 ORDER BY codigo"
-        Dim adaptador As New MySqlDataAdapter(query, conectarh)
-        adaptador.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim tabla As New DataTable()
-        Dim tabla2 As New DataTable()
-        Dim tabla3 As New DataTable()
-        Dim tabla4 As New DataTable()
-        adaptador.Fill(tabla)
-        cboCtaInteres.DataSource = tabla
-        cboCtaInteres.ValueMember = "idobjgast"
-        cboCtaInteres.DisplayMember = "cta"
+            cboCtaPrincipal.DataSource = tablacap
+            cboCtaPrincipal.ValueMember = "idobjgast"
+            cboCtaPrincipal.DisplayMember = "cta"
+            adaptadorcap.Dispose()
 
 
-        adaptador.Fill(tabla2)
-        cboCtaMV.DataSource = tabla2
-        cboCtaMV.ValueMember = "idobjgast"
-        cboCtaMV.DisplayMember = "cta"
+            ' The same category-13 list is filled into three separate DataTables. Binding several
+            ' combos to one table would share a single binding position, so choosing in one combo
+            ' would move the others.
+            Dim query As String = "SELECT idobjgast, concat(codigo,' ',descripcion) as cta from tblobjetodegastos where idempresa=@idempresa And det=0 And categoria=13 ORDER BY codigo"
+            Dim adaptador As New MySqlDataAdapter(query, conectarh)
+            adaptador.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim tabla As New DataTable()
+            Dim tabla2 As New DataTable()
+            Dim tabla3 As New DataTable()
+            Dim tabla4 As New DataTable()
+            adaptador.Fill(tabla)
+            cboCtaInteres.DataSource = tabla
+            cboCtaInteres.ValueMember = "idobjgast"
+            cboCtaInteres.DisplayMember = "cta"
 
-        adaptador.Fill(tabla3)
-        cboCtaIntMora.DataSource = tabla3
-        cboCtaIntMora.ValueMember = "idobjgast"
-        cboCtaIntMora.DisplayMember = "cta"
+
+            adaptador.Fill(tabla2)
+            cboCtaMV.DataSource = tabla2
+            cboCtaMV.ValueMember = "idobjgast"
+            cboCtaMV.DisplayMember = "cta"
+
+            adaptador.Fill(tabla3)
+            cboCtaIntMora.DataSource = tabla3
+            cboCtaIntMora.ValueMember = "idobjgast"
+            cboCtaIntMora.DisplayMember = "cta"
 
 
-        ' Only the first row returned for the company is used.
-        Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
-        Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
-        comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim reader2 As MySqlDataReader
-        reader2 = comando2.ExecuteReader
+            ' Only the first row returned for the company is used.
+            Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
+            Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
+            comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim reader2 As MySqlDataReader
+            reader2 = comando2.ExecuteReader
 
-        If reader2.HasRows Then
-            reader2.Read()
+            If reader2.HasRows Then
+                reader2.Read()
 
-            ' Each GetString result is converted to Integer. The Leave handlers insert a row with
-            ' only one of these columns set, so a NULL column is taken as 0.
-            Dim regint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
-            Dim regmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
-            Dim regmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
-            Dim regookfin As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
-            ' Selecting by value picks the item whose idobjgast equals the stored account.
-            cboCtaInteres.SelectedValue = regint
-            cboCtaMV.SelectedValue = regmv
-            cboCtaIntMora.SelectedValue = regmora
-        End If
+                ' Each GetString result is converted to Integer. The Leave handlers insert a row with
+                ' only one of these columns set, so a NULL column is taken as 0.
+                Dim regint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
+                Dim regmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
+                Dim regmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
+                Dim regookfin As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
+                ' Selecting by value picks the item whose idobjgast equals the stored account.
+                cboCtaInteres.SelectedValue = regint
+                cboCtaMV.SelectedValue = regmv
+                cboCtaIntMora.SelectedValue = regmora
+            End If
 
-        comando2.Dispose()
-        reader2.Close()
+            comando2.Dispose()
+            reader2.Close()
 
         Finally
-        conectarh.Close()
+            conectarh.Close()
         End Try
     End Sub
 
@@ -758,48 +758,48 @@ Public Class FrmAbonosClientesEnTesor
         conectarh.Open()
         Try
 
-        Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
-        Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
-        comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim reader2 As MySqlDataReader
-        reader2 = comando2.ExecuteReader
+            Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
+            Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
+            comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim reader2 As MySqlDataReader
+            reader2 = comando2.ExecuteReader
 
 
 
 
-        ' The reader is closed before the next command, because a connection can run only one
-        ' command while a reader is open on it.
-        If reader2.HasRows Then
-            reader2.Read()
+            ' The reader is closed before the next command, because a connection can run only one
+            ' command while a reader is open on it.
+            If reader2.HasRows Then
+                reader2.Read()
 
-            idinteres = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
-            comando2.Dispose()
-            reader2.Close()
+                idinteres = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
+                comando2.Dispose()
+                reader2.Close()
 
-            Dim queryupdate As String = "UPDATE tblvinculactasfac set infinan=@cta where idempresa=@idempresa"
-            Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-            comando14ct.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
-            comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comando14ct.ExecuteNonQuery()
-            comando14ct.Dispose()
+                Dim queryupdate As String = "UPDATE tblvinculactasfac set infinan=@cta where idempresa=@idempresa"
+                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comando14ct.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
+                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comando14ct.ExecuteNonQuery()
+                comando14ct.Dispose()
 
-        Else
+            Else
 
-            comando2.Dispose()
-            reader2.Close()
-            Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, infinan) values (@idempresa,@cta)"
-            Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
-            comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comandoinsert.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
-            comandoinsert.ExecuteNonQuery()
-            comandoinsert.Dispose()
+                comando2.Dispose()
+                reader2.Close()
+                Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, infinan) values (@idempresa,@cta)"
+                Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
+                comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoinsert.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
+                comandoinsert.ExecuteNonQuery()
+                comandoinsert.Dispose()
 
-        End If
+            End If
 
-        reader2.Dispose()
+            reader2.Dispose()
 
         Finally
-        conectarh.Close()
+            conectarh.Close()
         End Try
 
     End Sub
@@ -817,43 +817,43 @@ Public Class FrmAbonosClientesEnTesor
         conectarh.Open()
         Try
 
-        Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
-        Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
-        comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim reader2 As MySqlDataReader
-        reader2 = comando2.ExecuteReader
+            Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
+            Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
+            comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim reader2 As MySqlDataReader
+            reader2 = comando2.ExecuteReader
 
 
-        If reader2.HasRows Then
-            reader2.Read()
+            If reader2.HasRows Then
+                reader2.Read()
 
-            Dim idmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
-            comando2.Dispose()
-            reader2.Close()
+                Dim idmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
+                comando2.Dispose()
+                reader2.Close()
 
-            Dim queryupdate As String = "UPDATE tblvinculactasfac set ingresoxdevaluacion=@cta where idempresa=@idempresa"
-            Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-            comando14ct.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
-            comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comando14ct.ExecuteNonQuery()
-            comando14ct.Dispose()
+                Dim queryupdate As String = "UPDATE tblvinculactasfac set ingresoxdevaluacion=@cta where idempresa=@idempresa"
+                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comando14ct.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
+                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comando14ct.ExecuteNonQuery()
+                comando14ct.Dispose()
 
-        Else
-            comando2.Dispose()
-            reader2.Close()
-            Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, ingresoxdevaluacion) values (@idempresa,@cta)"
-            Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
-            comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comandoinsert.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
-            comandoinsert.ExecuteNonQuery()
-            comandoinsert.Dispose()
+            Else
+                comando2.Dispose()
+                reader2.Close()
+                Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, ingresoxdevaluacion) values (@idempresa,@cta)"
+                Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
+                comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoinsert.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
+                comandoinsert.ExecuteNonQuery()
+                comandoinsert.Dispose()
 
-        End If
+            End If
 
-        reader2.Dispose()
+            reader2.Dispose()
 
         Finally
-        conectarh.Close()
+            conectarh.Close()
         End Try
 
     End Sub
@@ -870,42 +870,42 @@ Public Class FrmAbonosClientesEnTesor
         conectarh.Open()
         Try
 
-        Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
-        Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
-        comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        Dim reader2 As MySqlDataReader
-        reader2 = comando2.ExecuteReader
+            Dim querycta As String = "select * from tblvinculactasfac where idempresa=@idempresa"
+            Dim comando2 As MySqlCommand = New MySqlCommand(querycta, conectarh)
+            comando2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            Dim reader2 As MySqlDataReader
+            reader2 = comando2.ExecuteReader
 
 
-        If reader2.HasRows Then
-            reader2.Read()
+            If reader2.HasRows Then
+                reader2.Read()
 
-            Dim idmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
-            comando2.Dispose()
-            reader2.Close()
+                Dim idmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
+                comando2.Dispose()
+                reader2.Close()
 
-            Dim queryupdate As String = "UPDATE tblvinculactasfac set infinmora=@cta where idempresa=@idempresa"
-            Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-            comando14ct.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
-            comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comando14ct.ExecuteNonQuery()
-            comando14ct.Dispose()
-        Else
-            comando2.Dispose()
-            reader2.Close()
-            Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, infinmora) values (@idempresa,@cta)"
-            Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
-            comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-            comandoinsert.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
-            comandoinsert.ExecuteNonQuery()
-            comandoinsert.Dispose()
+                Dim queryupdate As String = "UPDATE tblvinculactasfac set infinmora=@cta where idempresa=@idempresa"
+                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comando14ct.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
+                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comando14ct.ExecuteNonQuery()
+                comando14ct.Dispose()
+            Else
+                comando2.Dispose()
+                reader2.Close()
+                Dim queryinsert As String = "INSERT INTO tblvinculactasfac(idempresa, infinmora) values (@idempresa,@cta)"
+                Dim comandoinsert As MySqlCommand = New MySqlCommand(queryinsert, conectarh)
+                comandoinsert.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoinsert.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
+                comandoinsert.ExecuteNonQuery()
+                comandoinsert.Dispose()
 
-        End If
+            End If
 
-        reader2.Dispose()
+            reader2.Dispose()
 
         Finally
-        conectarh.Close()
+            conectarh.Close()
         End Try
 
     End Sub

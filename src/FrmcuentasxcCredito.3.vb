@@ -298,77 +298,77 @@ Partial Public Class FrmcuentasxcCredito
         Else
             conectarh.Open()
             Try
-            ' Reads the first movement (lowest tblmovimientos.id, limit 0,1) posted to the
-            ' selected credit account. The movement must be in a voucher with estado 4 at this
-            ' branch, in categories 4, 5, 25 or 32, dated on or before the picker's date. The LEFT
-            ' JOIN on tblcambio keeps the row even when no rate exists for its fechaop. The rate
-            ' shown later comes from tcd.
-            Dim sql As String = "SELECT tblmovimientos.id as idmovi, ahcta, razonsocial, Debe, Debe, fechaop, vence, fechaop, plazo,fPago,frecuencia,mora, Haber,tasa, mantval, tblcambio.cambiodolar, otros, tblcomprobante.id, tblmovimientos.benefi, tblmovimientos.idcta, tblcomprobante.idrefer,fondo,actividad,destino,rubro,tipocartera,situacion,plazos,periori,ahtipo,tblcomprobante.concepto,tblmovimientos.garantia as garantia, tcd, promotor,idctacctacred,idcctaintereses,idcctamv,idcctaimora from tblmovimientos JOIN tblcomprobante on tblcomprobante.id=tblmovimientos.idcd JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi join tblobjetodegastos on tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where tblcomprobante.idsucursal=@idsucursal And  tblcomprobante.estado=4 And tblobjetodegastos.categoria in(4,5,25,32) And tblmovimientos.fechaop<=@fechaop And tblmovimientos.ahcta=@ahcta " & " ORDER BY tblmovimientos.id ASC " & " limit 0,1"
-            Dim CMD1 As New MySqlCommand(sql, conectarh)
-            CMD1.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
-            CMD1.Parameters.AddWithValue("@fechaop", Me.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-            ' The credit account id comes from txtIdCxcSel on the list form, so that form must
-            ' hold a selection before this one loads in edit mode.
-            CMD1.Parameters.AddWithValue("@ahcta", Frmcuentasxcob.txtIdCxcSel.Text)
-            Dim dtr As MySqlDataReader
-            dtr = CMD1.ExecuteReader
-            If dtr.HasRows = True Then
-                dtr.Read()
-                Me.TextBox8.Text = dtr.GetString("benefi")
-                Me.TextBox1.Text = dtr.GetString("razonsocial")
-                Me.TextBox2.Text = dtr.GetString("Debe")
-                Me.TextBox10.Text = dtr.GetString("Debe")
-                Me.TextBox14.Text = dtr.GetString("Debe")
-                Me.idrefertemp.Text = dtr.GetString("idrefer")
-                ref = dtr.GetString("idrefer")
-                ' fpago goes into plazo and is later used as the ComboBox2 index. Likewise mantval
-                ' indexes ComboBox3, ahtipo (stored in id) indexes ComboBox4 and tipocartera
-                ' (stored in responsable) indexes ComboBox5. Each value must be below that combo's
-                ' item count, or setting SelectedIndex throws.
-                plazo = dtr.GetString("fpago")
-                Me.TextBox4.Text = dtr.GetString("tasa")
-                Me.TextBox5.Text = dtr.GetString("mora")
-                mantval = dtr.GetString("mantval")
-                id = dtr.GetString("ahtipo")
-                Me.TextBox6.Text = dtr.GetString("otros")
-                Me.ComboBox6.SelectedValue = dtr.GetInt32("fondo")
-                Me.ComboBox7.SelectedValue = dtr.GetInt32("actividad")
-                Me.ComboBox8.SelectedValue = dtr.GetInt32("destino")
-                Me.ComboBox9.SelectedValue = dtr.GetInt32("rubro")
-                ' DateTimePicker1 receives vence and then fechaop two lines later, so it ends on
-                ' the operation date. TextBox3 is likewise written with plazo, frecuencia and
-                ' finally periori, which is the value that stays visible.
-                Me.DateTimePicker1.Value = dtr.GetString("vence")
-                Me.TextBox3.Text = dtr.GetString("plazo")
-                Me.TextBox3.Text = dtr.GetString("frecuencia")
-                Me.DateTimePicker1.Value = dtr.GetString("fechaop")
-                responsable = dtr.GetString("tipocartera")
-                Me.ComboBox11.SelectedValue = dtr.GetInt32("garantia")
-                Me.ComboBox12.SelectedValue = dtr.GetInt32("situacion")
-                Me.ComboBox13.SelectedValue = dtr.GetInt32("plazos")
-                Me.ComboBox10.SelectedValue = dtr.GetInt32("promotor")
-                Me.TextBox3.Text = dtr.GetString("periori")
-                Me.TextBox7.Text = dtr.GetString("concepto")
-                Me.ComboBox14.SelectedValue = dtr.GetInt32("idcta")
-                Me.ComboBox15.SelectedValue = dtr.GetInt32("idctacctacred")
-                Me.ComboBox16.SelectedValue = dtr.GetInt32("idcctaintereses")
-                Me.ComboBox17.SelectedValue = dtr.GetInt32("idcctamv")
-                Me.ComboBox18.SelectedValue = dtr.GetInt32("idcctaimora")
+                ' Reads the first movement (lowest tblmovimientos.id, limit 0,1) posted to the
+                ' selected credit account. The movement must be in a voucher with estado 4 at this
+                ' branch, in categories 4, 5, 25 or 32, dated on or before the picker's date. The LEFT
+                ' JOIN on tblcambio keeps the row even when no rate exists for its fechaop. The rate
+                ' shown later comes from tcd.
+                Dim sql As String = "SELECT tblmovimientos.id as idmovi, ahcta, razonsocial, Debe, Debe, fechaop, vence, fechaop, plazo,fPago,frecuencia,mora, Haber,tasa, mantval, tblcambio.cambiodolar, otros, tblcomprobante.id, tblmovimientos.benefi, tblmovimientos.idcta, tblcomprobante.idrefer,fondo,actividad,destino,rubro,tipocartera,situacion,plazos,periori,ahtipo,tblcomprobante.concepto,tblmovimientos.garantia as garantia, tcd, promotor,idctacctacred,idcctaintereses,idcctamv,idcctaimora from tblmovimientos JOIN tblcomprobante on tblcomprobante.id=tblmovimientos.idcd JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi join tblobjetodegastos on tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT join tblcambio ON tblcambio.fecha=tblmovimientos.fechaop where tblcomprobante.idsucursal=@idsucursal And  tblcomprobante.estado=4 And tblobjetodegastos.categoria in(4,5,25,32) And tblmovimientos.fechaop<=@fechaop And tblmovimientos.ahcta=@ahcta " & " ORDER BY tblmovimientos.id ASC " & " limit 0,1"
+                Dim CMD1 As New MySqlCommand(sql, conectarh)
+                CMD1.Parameters.AddWithValue("@idsucursal", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
+                CMD1.Parameters.AddWithValue("@fechaop", Me.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+                ' The credit account id comes from txtIdCxcSel on the list form, so that form must
+                ' hold a selection before this one loads in edit mode.
+                CMD1.Parameters.AddWithValue("@ahcta", Frmcuentasxcob.txtIdCxcSel.Text)
+                Dim dtr As MySqlDataReader
+                dtr = CMD1.ExecuteReader
+                If dtr.HasRows = True Then
+                    dtr.Read()
+                    Me.TextBox8.Text = dtr.GetString("benefi")
+                    Me.TextBox1.Text = dtr.GetString("razonsocial")
+                    Me.TextBox2.Text = dtr.GetString("Debe")
+                    Me.TextBox10.Text = dtr.GetString("Debe")
+                    Me.TextBox14.Text = dtr.GetString("Debe")
+                    Me.idrefertemp.Text = dtr.GetString("idrefer")
+                    ref = dtr.GetString("idrefer")
+                    ' fpago goes into plazo and is later used as the ComboBox2 index. Likewise mantval
+                    ' indexes ComboBox3, ahtipo (stored in id) indexes ComboBox4 and tipocartera
+                    ' (stored in responsable) indexes ComboBox5. Each value must be below that combo's
+                    ' item count, or setting SelectedIndex throws.
+                    plazo = dtr.GetString("fpago")
+                    Me.TextBox4.Text = dtr.GetString("tasa")
+                    Me.TextBox5.Text = dtr.GetString("mora")
+                    mantval = dtr.GetString("mantval")
+                    id = dtr.GetString("ahtipo")
+                    Me.TextBox6.Text = dtr.GetString("otros")
+                    Me.ComboBox6.SelectedValue = dtr.GetInt32("fondo")
+                    Me.ComboBox7.SelectedValue = dtr.GetInt32("actividad")
+                    Me.ComboBox8.SelectedValue = dtr.GetInt32("destino")
+                    Me.ComboBox9.SelectedValue = dtr.GetInt32("rubro")
+                    ' DateTimePicker1 receives vence and then fechaop two lines later, so it ends on
+                    ' the operation date. TextBox3 is likewise written with plazo, frecuencia and
+                    ' finally periori, which is the value that stays visible.
+                    Me.DateTimePicker1.Value = dtr.GetString("vence")
+                    Me.TextBox3.Text = dtr.GetString("plazo")
+                    Me.TextBox3.Text = dtr.GetString("frecuencia")
+                    Me.DateTimePicker1.Value = dtr.GetString("fechaop")
+                    responsable = dtr.GetString("tipocartera")
+                    Me.ComboBox11.SelectedValue = dtr.GetInt32("garantia")
+                    Me.ComboBox12.SelectedValue = dtr.GetInt32("situacion")
+                    Me.ComboBox13.SelectedValue = dtr.GetInt32("plazos")
+                    Me.ComboBox10.SelectedValue = dtr.GetInt32("promotor")
+                    Me.TextBox3.Text = dtr.GetString("periori")
+                    Me.TextBox7.Text = dtr.GetString("concepto")
+                    Me.ComboBox14.SelectedValue = dtr.GetInt32("idcta")
+                    Me.ComboBox15.SelectedValue = dtr.GetInt32("idctacctacred")
+                    Me.ComboBox16.SelectedValue = dtr.GetInt32("idcctaintereses")
+                    Me.ComboBox17.SelectedValue = dtr.GetInt32("idcctamv")
+                    Me.ComboBox18.SelectedValue = dtr.GetInt32("idcctaimora")
+                    Me.ComboBox2.SelectedIndex = plazo
+                    Me.ComboBox3.SelectedIndex = mantval
+                    Me.ComboBox5.SelectedIndex = responsable
+                    tdolar = dtr.GetString("tcd")
+                End If
+                ' These run whether or not a row came back. With no row the locals are still 0, so the
+                ' combos go to their first item and the rate box shows 0.
                 Me.ComboBox2.SelectedIndex = plazo
                 Me.ComboBox3.SelectedIndex = mantval
                 Me.ComboBox5.SelectedIndex = responsable
-                tdolar = dtr.GetString("tcd")
-            End If
-            ' These run whether or not a row came back. With no row the locals are still 0, so the
-            ' combos go to their first item and the rate box shows 0.
-            Me.ComboBox2.SelectedIndex = plazo
-            Me.ComboBox3.SelectedIndex = mantval
-            Me.ComboBox5.SelectedIndex = responsable
-            Me.txtTCambioColoc.Text = tdolar
-            CMD1.Dispose()
-            dtr.Close()
+                Me.txtTCambioColoc.Text = tdolar
+                CMD1.Dispose()
+                dtr.Close()
             Finally
-                conectarh.Close()
+                    conectarh.Close()
             End Try
             ' Setting fixed indexes first and then the loaded ones leaves the loaded values in
             ' place. ComboBox4 takes its index from ahtipo here.

@@ -267,174 +267,174 @@ Public Class frmpaga
         Try
 
 
-        Dim consec, concom, Codigo As String
-        Dim sqltip As String
-        Dim concomp As Integer
-        concom = ""
-        ' The lookup uses the company selected in frmselesucur and the type selected in ComboBox1.
-        ' An empty consec gives 1, a value such as "41" gives 42, and a missing row also gives 1.
-        sqltip = "SELECT consec,codigo FROM tbltipodoc WHERE idempresa=@idempresa And id=@id"
-        Dim tipocmd As New MySqlCommand(sqltip, conectarh)
-        tipocmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        tipocmd.Parameters.AddWithValue("@id", Me.ComboBox1.SelectedValue)
-        Dim contip As MySqlDataReader
-        contip = tipocmd.ExecuteReader
-        If contip.HasRows = True Then
-            contip.Read()
-            consec = contip.GetString("consec")
-            concom = contip.GetString("codigo")
-            If consec = "" Then
-                concomp = 1
+            Dim consec, concom, Codigo As String
+            Dim sqltip As String
+            Dim concomp As Integer
+            concom = ""
+            ' The lookup uses the company selected in frmselesucur and the type selected in ComboBox1.
+            ' An empty consec gives 1, a value such as "41" gives 42, and a missing row also gives 1.
+            sqltip = "SELECT consec,codigo FROM tbltipodoc WHERE idempresa=@idempresa And id=@id"
+            Dim tipocmd As New MySqlCommand(sqltip, conectarh)
+            tipocmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            tipocmd.Parameters.AddWithValue("@id", Me.ComboBox1.SelectedValue)
+            Dim contip As MySqlDataReader
+            contip = tipocmd.ExecuteReader
+            If contip.HasRows = True Then
+                contip.Read()
+                consec = contip.GetString("consec")
+                concom = contip.GetString("codigo")
+                If consec = "" Then
+                    concomp = 1
+                Else
+                    concomp = CInt(consec) + 1
+                End If
             Else
-                concomp = CInt(consec) + 1
+                concomp = "1"
             End If
-        Else
-            concomp = "1"
-        End If
 
-        tipocmd.Dispose()
-        ' The number is padded to ten digits, so 42 becomes "0000000042".
-        Codigo = Format(concomp, "0000000000")
-        contip.Dispose()
+            tipocmd.Dispose()
+            ' The number is padded to ten digits, so 42 becomes "0000000042".
+            Codigo = Format(concomp, "0000000000")
+            contip.Dispose()
 
-        ' The header stores the date as yyyy-MM-dd, the creating user from Frmacceso and, in tcd,
-        ' the official rate from frmTurno.txtTCOfi.
-        Dim comprocmn As String = "INSERT INTO tblcomprobante(idempresa, idsucursal, codigo,fecha,concepto,elabora,tipodoc,tcd)values(1,@idsucursal,@codigo,@fecha,'Registrando recuperación de cuentas por Cobrar',@elabora,@tipodoc,@tcd)"
-        Dim comprocmndcmd As New MySqlCommand(comprocmn, conectarh)
-        comprocmndcmd.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
-        comprocmndcmd.Parameters.AddWithValue("@codigo", Codigo)
-        comprocmndcmd.Parameters.AddWithValue("@fecha", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        comprocmndcmd.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
-        comprocmndcmd.Parameters.AddWithValue("@tipodoc", Me.ComboBox1.SelectedValue)
-        comprocmndcmd.Parameters.AddWithValue("@tcd", frmTurno.txtTCOfi.Text)
-        comprocmndcmd.ExecuteNonQuery()
-        tipocmd.Dispose()
-        ' These boxes show the generated number and the document type's code.
-        TextBox1.Text = Codigo
-        TextBox12.Text = concom
+            ' The header stores the date as yyyy-MM-dd, the creating user from Frmacceso and, in tcd,
+            ' the official rate from frmTurno.txtTCOfi.
+            Dim comprocmn As String = "INSERT INTO tblcomprobante(idempresa, idsucursal, codigo,fecha,concepto,elabora,tipodoc,tcd)values(1,@idsucursal,@codigo,@fecha,'Registrando recuperación de cuentas por Cobrar',@elabora,@tipodoc,@tcd)"
+            Dim comprocmndcmd As New MySqlCommand(comprocmn, conectarh)
+            comprocmndcmd.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
+            comprocmndcmd.Parameters.AddWithValue("@codigo", Codigo)
+            comprocmndcmd.Parameters.AddWithValue("@fecha", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            comprocmndcmd.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
+            comprocmndcmd.Parameters.AddWithValue("@tipodoc", Me.ComboBox1.SelectedValue)
+            comprocmndcmd.Parameters.AddWithValue("@tcd", frmTurno.txtTCOfi.Text)
+            comprocmndcmd.ExecuteNonQuery()
+            tipocmd.Dispose()
+            ' These boxes show the generated number and the document type's code.
+            TextBox1.Text = Codigo
+            TextBox12.Text = concom
 
-        ' The new header's id is taken as the highest id for this branch and user. If no row comes
-        ' back, TextBox9 keeps whatever it held before.
-        Dim sin As String = "SELECT MAX(id) as id from tblcomprobante where idsucursal=@idsucursal And elabora=@elabora"
-        Dim comp As New MySqlCommand(sin, conectarh)
-        comp.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
-        comp.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
-        Dim comprob As MySqlDataReader
-        comprob = comp.ExecuteReader
-        If comprob.HasRows = True Then
-            comprob.Read()
-            TextBox9.Text = comprob.GetString("id")
-        End If
-        comprob.Close()
-        comp.Dispose()
+            ' The new header's id is taken as the highest id for this branch and user. If no row comes
+            ' back, TextBox9 keeps whatever it held before.
+            Dim sin As String = "SELECT MAX(id) as id from tblcomprobante where idsucursal=@idsucursal And elabora=@elabora"
+            Dim comp As New MySqlCommand(sin, conectarh)
+            comp.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
+            comp.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
+            Dim comprob As MySqlDataReader
+            comprob = comp.ExecuteReader
+            If comprob.HasRows = True Then
+                comprob.Read()
+                TextBox9.Text = comprob.GetString("id")
+            End If
+            comprob.Close()
+            comp.Dispose()
 
-        Dim sqltip2 As String
-        ' The counter is written back only after the header insert, so consec always holds the
-        ' last number used for this type.
-        sqltip2 = "UPDATE tbltipodoc set consec=@consec where idempresa=@idempresa And id=@id"
-        Dim tipocmd2 As New MySqlCommand(sqltip2, conectarh)
-        tipocmd2.Parameters.AddWithValue("@consec", concomp)
-        tipocmd2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-        tipocmd2.Parameters.AddWithValue("@id", Me.ComboBox1.SelectedValue)
-        tipocmd2.ExecuteNonQuery()
-        tipocmd2.Dispose()
+            Dim sqltip2 As String
+            ' The counter is written back only after the header insert, so consec always holds the
+            ' last number used for this type.
+            sqltip2 = "UPDATE tbltipodoc set consec=@consec where idempresa=@idempresa And id=@id"
+            Dim tipocmd2 As New MySqlCommand(sqltip2, conectarh)
+            tipocmd2.Parameters.AddWithValue("@consec", concomp)
+            tipocmd2.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+            tipocmd2.Parameters.AddWithValue("@id", Me.ComboBox1.SelectedValue)
+            tipocmd2.ExecuteNonQuery()
+            tipocmd2.Dispose()
 
-        Dim sqlmov As String
+            Dim sqlmov As String
 
-        Dim vltcomp As Double
-        Dim mn, usd, ck, card, transf, trete, devsv As Double
-        Dim tot As Double
-        vltcomp = frmTurno.txtTCOfi.Text
-        mn = txtMN.Text
-        usd = txtDol.Text
-        ck = txtCK.Text
-        card = txtCard.Text
-        transf = txtTransf.Text
-        trete = txtRet.Text
-        devsv = txtDevSV.Text
-        ' The debit equals local cash, plus dollars at the official rate, plus cheques, cards,
-        ' transfers, withholdings and sales returns, as sumarec counts them. For example, 300 + 5 ×
-        ' 36.6 + 0 + 100 = 583, which is 583 / 36.6 ≈ 15.93 in the dollar column.
-        tot = mn + (usd * vltcomp) + ck + card + transf + trete + devsv
+            Dim vltcomp As Double
+            Dim mn, usd, ck, card, transf, trete, devsv As Double
+            Dim tot As Double
+            vltcomp = frmTurno.txtTCOfi.Text
+            mn = txtMN.Text
+            usd = txtDol.Text
+            ck = txtCK.Text
+            card = txtCard.Text
+            transf = txtTransf.Text
+            trete = txtRet.Text
+            devsv = txtDevSV.Text
+            ' The debit equals local cash, plus dollars at the official rate, plus cheques, cards,
+            ' transfers, withholdings and sales returns, as sumarec counts them. For example, 300 + 5 ×
+            ' 36.6 + 0 + 100 = 583, which is 583 / 36.6 ≈ 15.93 in the dollar column.
+            tot = mn + (usd * vltcomp) + ck + card + transf + trete + devsv
 
-        concom = concom & Codigo
-        ' A single debit line for the whole amount goes to the account selected in
-        ' frmTurno.ComboBox2, recorded in both local currency and dollars.
-        sqlmov = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD) values(@idcd,@idcta,@debe,'0',@debed,'0')"
-        Dim sqlmovcmd2 As New MySqlCommand(sqlmov, conectarh)
-        sqlmovcmd2.Parameters.AddWithValue("@idcd", TextBox9.Text)
-        sqlmovcmd2.Parameters.AddWithValue("@idcta", frmTurno.ComboBox2.SelectedValue)
-        sqlmovcmd2.Parameters.AddWithValue("@debe", tot)
-        sqlmovcmd2.Parameters.AddWithValue("@debed", tot / vltcomp)
-        sqlmovcmd2.ExecuteNonQuery()
-        sqlmovcmd2.Dispose()
+            concom = concom & Codigo
+            ' A single debit line for the whole amount goes to the account selected in
+            ' frmTurno.ComboBox2, recorded in both local currency and dollars.
+            sqlmov = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD) values(@idcd,@idcta,@debe,'0',@debed,'0')"
+            Dim sqlmovcmd2 As New MySqlCommand(sqlmov, conectarh)
+            sqlmovcmd2.Parameters.AddWithValue("@idcd", TextBox9.Text)
+            sqlmovcmd2.Parameters.AddWithValue("@idcta", frmTurno.ComboBox2.SelectedValue)
+            sqlmovcmd2.Parameters.AddWithValue("@debe", tot)
+            sqlmovcmd2.Parameters.AddWithValue("@debed", tot / vltcomp)
+            sqlmovcmd2.ExecuteNonQuery()
+            sqlmovcmd2.Dispose()
 
-        'inserta el abono a capital
-        Dim sqlmov2 As String
-        Dim sqlmovcmd4 As MySqlCommand
-        ' One credit line per tbltemprecup row of this reference that has a positive principal. It
-        ' goes to that row's ctap, with the dollar column set to principal divided by the rate and
-        ' the row's idsocio and idptamo stored in benefi and ahcta. The date is sent as
-        ' yyyy-MM-dd, as in the header.
-        sqlmov2 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctap,'0',principal,'0',principal/@tc,idsocio,idptamo,@fechaop from tbltemprecup where idrefertemp=@ref And principal>0"
-        sqlmovcmd4 = New MySqlCommand(sqlmov2, conectarh)
-        sqlmovcmd4.Parameters.AddWithValue("@idcd", TextBox9.Text)
-        sqlmovcmd4.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd4.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        sqlmovcmd4.Parameters.AddWithValue("@ref", reftemporal)
-        sqlmovcmd4.ExecuteNonQuery()
-        sqlmovcmd4.Dispose()
+            'inserta el abono a capital
+            Dim sqlmov2 As String
+            Dim sqlmovcmd4 As MySqlCommand
+            ' One credit line per tbltemprecup row of this reference that has a positive principal. It
+            ' goes to that row's ctap, with the dollar column set to principal divided by the rate and
+            ' the row's idsocio and idptamo stored in benefi and ahcta. The date is sent as
+            ' yyyy-MM-dd, as in the header.
+            sqlmov2 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctap,'0',principal,'0',principal/@tc,idsocio,idptamo,@fechaop from tbltemprecup where idrefertemp=@ref And principal>0"
+            sqlmovcmd4 = New MySqlCommand(sqlmov2, conectarh)
+            sqlmovcmd4.Parameters.AddWithValue("@idcd", TextBox9.Text)
+            sqlmovcmd4.Parameters.AddWithValue("@tc", vltcomp)
+            sqlmovcmd4.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            sqlmovcmd4.Parameters.AddWithValue("@ref", reftemporal)
+            sqlmovcmd4.ExecuteNonQuery()
+            sqlmovcmd4.Dispose()
 
-        '*******************************************ahora inserta el abono a interes si hay***************************************
-        Dim sqlmov3 As String
-        Dim sqlmovcmd3 As MySqlCommand
+            '*******************************************ahora inserta el abono a interes si hay***************************************
+            Dim sqlmov3 As String
+            Dim sqlmovcmd3 As MySqlCommand
 
-        'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
-        sqlmov3 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctaingrcol,'0',interes,'0',interes /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And interes>0"
+            'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
+            sqlmov3 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctaingrcol,'0',interes,'0',interes /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And interes>0"
 
-        sqlmovcmd3 = New MySqlCommand(sqlmov3, conectarh)
-        sqlmovcmd3.Parameters.AddWithValue("@idcd", TextBox9.Text)
-        sqlmovcmd3.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd3.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        sqlmovcmd3.Parameters.AddWithValue("@ref", reftemporal)
-        sqlmovcmd3.ExecuteNonQuery()
-        sqlmovcmd3.Dispose()
-        '*******************************************desliza********************
-        Dim sqlmov4 As String
-        Dim sqlmovcmd5 As MySqlCommand
+            sqlmovcmd3 = New MySqlCommand(sqlmov3, conectarh)
+            sqlmovcmd3.Parameters.AddWithValue("@idcd", TextBox9.Text)
+            sqlmovcmd3.Parameters.AddWithValue("@tc", vltcomp)
+            sqlmovcmd3.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            sqlmovcmd3.Parameters.AddWithValue("@ref", reftemporal)
+            sqlmovcmd3.ExecuteNonQuery()
+            sqlmovcmd3.Dispose()
+            '*******************************************desliza********************
+            Dim sqlmov4 As String
+            Dim sqlmovcmd5 As MySqlCommand
 
-        'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
-        sqlmov4 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop)select @idcd,ctamvcol,'0',desliza,'0',desliza /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And desliza>0"
+            'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
+            sqlmov4 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop)select @idcd,ctamvcol,'0',desliza,'0',desliza /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And desliza>0"
 
-        sqlmovcmd5 = New MySqlCommand(sqlmov4, conectarh)
-        sqlmovcmd5.Parameters.AddWithValue("@idcd", TextBox9.Text)
-        sqlmovcmd5.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd5.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        sqlmovcmd5.Parameters.AddWithValue("@ref", reftemporal)
-        sqlmovcmd5.ExecuteNonQuery()
-        sqlmovcmd5.Dispose()
+            sqlmovcmd5 = New MySqlCommand(sqlmov4, conectarh)
+            sqlmovcmd5.Parameters.AddWithValue("@idcd", TextBox9.Text)
+            sqlmovcmd5.Parameters.AddWithValue("@tc", vltcomp)
+            sqlmovcmd5.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            sqlmovcmd5.Parameters.AddWithValue("@ref", reftemporal)
+            sqlmovcmd5.ExecuteNonQuery()
+            sqlmovcmd5.Dispose()
 
-        '*************************************inserta mora*****************************************
-        Dim sqlmov5 As String
-        Dim sqlmovcmd6 As MySqlCommand
+            '*************************************inserta mora*****************************************
+            Dim sqlmov5 As String
+            Dim sqlmovcmd6 As MySqlCommand
 
-        'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
-        sqlmov5 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctamoracol,'0',mora,'0',mora /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And mora>0"
+            'SQl para calculo Individual (este toma en cuenta el idcliente y idprestamo)
+            sqlmov5 = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, benefi, ahcta, fechaop) select @idcd,ctamoracol,'0',mora,'0',mora /@tc ,idsocio,idptamo,@fechaop from tbltemprecup   where idrefertemp=@ref And mora>0"
 
-        sqlmovcmd6 = New MySqlCommand(sqlmov5, conectarh)
-        sqlmovcmd6.Parameters.AddWithValue("@idcd", TextBox9.Text)
-        sqlmovcmd6.Parameters.AddWithValue("@tc", vltcomp)
-        sqlmovcmd6.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
-        sqlmovcmd6.Parameters.AddWithValue("@ref", reftemporal)
-        sqlmovcmd6.ExecuteNonQuery()
-        sqlmovcmd6.Dispose()
+            sqlmovcmd6 = New MySqlCommand(sqlmov5, conectarh)
+            sqlmovcmd6.Parameters.AddWithValue("@idcd", TextBox9.Text)
+            sqlmovcmd6.Parameters.AddWithValue("@tc", vltcomp)
+            sqlmovcmd6.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
+            sqlmovcmd6.Parameters.AddWithValue("@ref", reftemporal)
+            sqlmovcmd6.ExecuteNonQuery()
+            sqlmovcmd6.Dispose()
 
-        tran.Commit()
+            tran.Commit()
         Catch ex As Exception
-            tran.Rollback()
-            Throw
+                tran.Rollback()
+                Throw
         Finally
-        conectarh.Close()
+            conectarh.Close()
         End Try
 
 
