@@ -84,7 +84,7 @@ Public Class InventoryTests
     End Sub
 
     <Fact>
-    Public Sub LineWithoutAChosenProductIsRefused()
+    Public Sub LineWithoutAChosenProductOrAQuantityIsRefused()
         Ui.Run(Sub()
                    Dim form = NewPurchase("F-1")
                    AddLine(form, "Tornillo", "1", "1", "0")
@@ -99,7 +99,14 @@ Public Class InventoryTests
                    Assert.Equal("", form.txtIdProd.Text)
                    Click(form.Button9)
                    Assert.Equal(1, form.ListView1.Items.Count)
+                   ' A product chosen, with quantity and cost at 0, as a saved line leaves them.
+                   Pick(form.TextBox8, "Tuerca")
+                   form.TextBox2.Text = "0"
+                   form.TextBox3.Text = "0"
+                   Click(form.Button9)
+                   Assert.Equal(1, form.ListView1.Items.Count)
                End Sub)
+        Assert.Contains("No ha registrado una cantidad de producto que está comprando", Ui.Messages)
         Assert.Equal(2, Ui.Messages.Where(Function(m) m = "No ha seleccionado un Producto").Count())
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura"))
     End Sub
