@@ -124,7 +124,9 @@ Public Class FrmLibroMayor
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         ' This runs on every cell move, by mouse or keyboard, so the hidden boxes describe the
         ' current row: TextBox7 the idobjgast, TextBox8 the categoria, TextBox10 the det flag. The
-        ' reload that choosing a row starts is the one move it is unhooked from.
+        ' reload that choosing a row starts is unhooked from it, and the move that the grid makes
+        ' on the Enter that chose the row comes once the grid is hidden, so it is skipped.
+        If Not DataGridView1.Visible Then Exit Sub
         TextBox7.Text = DataGridView1.Rows(e.RowIndex).Cells(0).Value
         TextBox8.Text = DataGridView1.Rows(e.RowIndex).Cells(3).Value
         TextBox10.Text = DataGridView1.Rows(e.RowIndex).Cells(4).Value

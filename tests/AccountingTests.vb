@@ -390,6 +390,8 @@ Public Class AccountingTests
         Db.Exec("UPDATE tblsucursal SET descripcion='Casa Matriz & Cía #1' WHERE id=1")
         Dim activo = Cuenta("1201", "Banco Central", 1, 1)
         Dim prestamo = Cuenta("201", "Banco Central", 2, 12)
+        Dim fondo = Cuenta("1102", "Fondo", 1, 1)
+        Cuenta("11102", "Fondo fijo", 1, 1)
         Ui.Run(Sub()
                    OpenContab()
                    Click(F.Frmcontab.Button5)
@@ -407,6 +409,12 @@ Public Class AccountingTests
                    Dim url = navegador.Direcciones.Single()
                    Assert.Contains("&NOMEMP=Casa%20Matriz%20%26%20C%C3%ADa%20%231&grupando=", url)
                    Assert.Contains("&cuenta=" & prestamo & "&", url)
+
+                   ' Enter keeps the chosen account, though the grid then moves down the reloaded list.
+                   lm.TextBox4.Text = "Fondo"
+                   Raise(lm.DataGridView1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("1102 Fondo", lm.TextBox4.Text)
+                   Assert.Equal(fondo.ToString, lm.TextBox7.Text)
                End Sub)
     End Sub
 
