@@ -337,48 +337,9 @@ Public Class frmAplicaCxPagar
 
                     End If
                 Next
-                Dim queryf As String
-                ' Reloads the list with the same query as Load and cargalista, so the grid shows
-                ' what is left after the deletes.
-                queryf = "SELECT tbltempxpagar.id, concat(tblobjetodegastos.codigo,' - ',tblobjetodegastos.descripcion), razonsocial, valorxp, idrefertemp, idcuenta, idtercero  from tbltempxpagar LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tbltempxpagar.idtercero LEFT JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tbltempxpagar.idcuenta where idrefertemp=@idrefertemp "
-                Dim tablef As New DataTable
-                Dim adapterf As New MySqlDataAdapter(queryf, conectarh)
-                adapterf.SelectCommand.Parameters.AddWithValue("@idrefertemp", FrmcuentasxcCredito.idrefertemp.Text)
-                adapterf.Fill(tablef)
-                DataGridView1.DataSource = tablef
-                DataGridView1.Columns(0).Visible = False
-                DataGridView1.Columns(0).HeaderText = "id"
-                DataGridView1.Columns(1).HeaderText = "Cuenta"
-                DataGridView1.Columns(2).HeaderText = "razonsocial"
-                DataGridView1.Columns(3).HeaderText = "valorxp"
-                DataGridView1.Columns(1).Width = 258
-                DataGridView1.Columns(2).Width = 249
-                DataGridView1.Columns(3).Width = 96
-                DataGridView1.Columns(4).Visible = False
-                DataGridView1.Columns(5).Visible = False
-                DataGridView1.Columns(6).Visible = False
-                DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                DataGridView1.Columns(3).DefaultCellStyle.Format = "N2"
-                adapterf.Dispose()
-                tablef.Dispose()
-                conectarh.Close()
-                txtCuenta.Text = ""
-                txtTercero.Text = ""
-                TextBox1.Text = ""
-                TextBox2.Text = ""
-                TextBox3.Text = "0.00"
-                DataGridView1.ClearSelection()
-                Dim sumar As Double
-                For Each sumarfecha In DataGridView1.Rows
-                    If sumarfecha.Cells(3).ToString.Length = 0 Then
-                        sumar += 0.0
-                    Else
-                        sumar += sumarfecha.Cells(3).Value
-                    End If
-                Next
-                Label7.Text = Format(sumar, "##,##0.00")
-                FrmcuentasxcCredito.TextBox11.Text = Format(sumar, "##,##0.00")
-                TextBox1.Focus()
+                ' test is 2, so cargalista only reloads the list, clears the inputs and recalculates
+                ' the total, as after an insert.
+                cargalista()
             End If
         Else
             MsgBox("Debe seleccionar al menos una fila para eliminar")

@@ -430,9 +430,9 @@ Public Class frmpaga
             sqlmovcmd6.Dispose()
 
             tran.Commit()
-        Catch ex As Exception
-                tran.Rollback()
-                Throw
+        Catch
+            tran.Rollback()
+            Throw
         Finally
             conectarh.Close()
         End Try
