@@ -985,7 +985,7 @@ Public Class FrmAbonosClientesEnTesor
     ''' Enter starts the search, and marking the key handled keeps it from reaching the text box.
     ''' </summary>
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             Cargar()
         End If
@@ -1113,7 +1113,7 @@ Public Class FrmAbonosClientesEnTesor
     ''' reserve button.
     ''' </summary>
     Private Sub txtPrincipal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPrincipal.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtInt.Focus()
             e.Handled = True
         End If
@@ -1124,7 +1124,7 @@ Public Class FrmAbonosClientesEnTesor
     End Sub
 
     Private Sub txtInt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInt.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtMval.Focus()
             e.Handled = True
         End If
@@ -1136,7 +1136,7 @@ Public Class FrmAbonosClientesEnTesor
     End Sub
 
     Private Sub txtMval_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMval.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtMora.Focus()
             e.Handled = True
         End If
@@ -1147,7 +1147,7 @@ Public Class FrmAbonosClientesEnTesor
     End Sub
 
     Private Sub txtMora_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMora.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Button3.Focus()
             e.Handled = True
         End If

@@ -247,7 +247,7 @@ Public Class Frmacceso
     End Sub
 
     Private Sub TextBox3_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
-        If e.KeyChar = CChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             TextBox1.Focus()
             e.Handled = True
         End If
@@ -255,7 +255,7 @@ Public Class Frmacceso
 
 
     Private Sub TextBox1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        If e.KeyChar = CChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             TextBox2.Focus()
             e.Handled = True
         End If
@@ -266,7 +266,7 @@ Public Class Frmacceso
     End Sub
 
     Private Sub TextBox2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
-        If e.KeyChar = CChar(ChrW(Keys.Enter)) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Button1.Focus()
             e.Handled = True
         End If

@@ -262,7 +262,7 @@ Public Class Frmcuentasxc
     ''' return is not passed on to the text box.
     ''' </summary>
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        If (e.KeyChar = Chr(13)) Then
+        If (e.KeyChar = Chr(Keys.Enter)) Then
             DataGridView1.Focus()
             e.Handled = True
         End If

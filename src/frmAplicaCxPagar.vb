@@ -76,7 +76,7 @@ Public Class frmAplicaCxPagar
 
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
         'ENFOQUE SEGUN EL VALOR ESCRITO
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             DataGridView2.Visible = True
             cargarcta()
@@ -85,7 +85,7 @@ Public Class frmAplicaCxPagar
 
     Private Sub DataGridView2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DataGridView2.KeyPress
         Try
-            If Asc(e.KeyChar) = 13 Then
+            If Asc(e.KeyChar) = Keys.Enter Then
                 e.Handled = True
                 If DataGridView2.RowCount > 0 Then
                     ' Copies only the visible account text into TextBox1. The id was already
@@ -173,7 +173,7 @@ Public Class frmAplicaCxPagar
 
     Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress
         'ENFOQUE SEGUN EL VALOR ESCRITO
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             DataGridView3.Visible = True
             cargartercero()
@@ -194,7 +194,7 @@ Public Class frmAplicaCxPagar
     End Sub
     Private Sub DataGridView3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DataGridView3.KeyPress
         Try
-            If Asc(e.KeyChar) = 13 Then
+            If Asc(e.KeyChar) = Keys.Enter Then
                 e.Handled = True
                 If DataGridView3.RowCount > 0 Then
                     ' Shows the chosen name in TextBox2 and sends focus to the amount box.
@@ -216,7 +216,7 @@ Public Class frmAplicaCxPagar
     ''' Enter in the amount box moves focus to the Ok button, so a second Enter adds the row.
     ''' </summary>
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             Button1.Focus()
         End If

@@ -337,7 +337,7 @@ Public Class frmCompras
             CargarProd()
             ' Enter (character 13) selects the current product, if the search found one, without
             ' waiting for a click. e.Handled stops the Enter from reaching the text box.
-            If Asc(e.KeyChar) = 13 And DataGridView3.Rows.Count > 0 Then
+            If Asc(e.KeyChar) = Keys.Enter And DataGridView3.Rows.Count > 0 Then
                 e.Handled = True
                 DataGridView3.Focus()
                 ' Overwrites the typed search text with the chosen grid cell. txtIdProd has
@@ -357,7 +357,7 @@ Public Class frmCompras
     ''' supplier, product, quantity, unit cost, VAT, then the add button.
     ''' </summary>
     Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             TextBox5.Focus()
         End If
@@ -368,7 +368,7 @@ Public Class frmCompras
     ''' Enter in the VAT box moves to the add-line button (Button9).
     ''' </summary>
     Private Sub TextBox5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             Button9.Focus()
         End If
@@ -377,7 +377,7 @@ Public Class frmCompras
     ''' Enter in the line total box also goes to the add-line button.
     ''' </summary>
     Private Sub TextBox6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox6.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             Button9.Focus()
         End If
@@ -562,7 +562,7 @@ Public Class frmCompras
     ''' TextBox3_Validated.
     ''' </summary>
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             TextBox5.Focus()
         End If
@@ -682,7 +682,7 @@ Public Class frmCompras
     ''' Enter in the invoice number box moves on to the supplier search.
     ''' </summary>
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             TextBox7.Focus()
         End If
@@ -692,7 +692,7 @@ Public Class frmCompras
     ''' Enter in the quantity box moves on to the unit cost box.
     ''' </summary>
     Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             TextBox3.Focus()
         End If
@@ -707,7 +707,7 @@ Public Class frmCompras
     ''' hides the grid.
     ''' </summary>
     Private Sub DataGridView2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DataGridView2.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             TextBox7.Text = DataGridView2.SelectedCells(0).Value
             TextBox7.Focus()
@@ -733,7 +733,7 @@ Public Class frmCompras
             Cargar()
             ' Enter after a search that found a supplier selects it at once, overwriting the typed
             ' text with the grid cell.
-            If Asc(e.KeyChar) = 13 And DataGridView2.Rows.Count > 0 Then
+            If Asc(e.KeyChar) = Keys.Enter And DataGridView2.Rows.Count > 0 Then
                 e.Handled = True
                 DataGridView2.Focus()
                 TextBox7.Text = DataGridView2.SelectedCells(0).Value
