@@ -79,8 +79,7 @@ Public Class FrmLibroMayor
             DataGridView1.Columns(3).Visible = False
             DataGridView1.Columns(4).Visible = False
             ' Rows whose det is 1 are bolded, the same flag that blocks picking the row.
-            Dim i = DataGridView1.Rows.Count - 1
-            For fila As Integer = 0 To i Step 1
+            For fila As Integer = 0 To DataGridView1.Rows.Count - 1 Step 1
                 If DataGridView1.Rows(fila).Cells(4).Value = 1 Then
                     DataGridView1.Rows(fila).DefaultCellStyle = negrita
                 End If

@@ -419,7 +419,7 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
                     Dim mitem3 As New ListViewItem(motdat("id").ToString)
                     mitem3.SubItems.Add(motdat("codcta").ToString)
                     strf = motdat("cta") & " - " & motdat("razonsocial") & " - " & motdat("ahcta")
-                    mitem3.SubItems.Add(strf.ToString)
+                    mitem3.SubItems.Add(strf)
                     mitem3.SubItems.Add(Format(motdat("Debe"), "##,##0.00"))
                     mitem3.SubItems.Add(Format(motdat("Haber"), "##,##0.00"))
                     mitem3.SubItems.Add(motdat("idcta").ToString)

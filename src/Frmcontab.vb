@@ -136,12 +136,12 @@ Public Class Frmcontab
                 index += 1
 
                 ' declaracion del ListViewItem
-                Dim lv As New ListViewItem(CStr(fila.Item("id").ToString()))
-                lv.SubItems.Add(CStr(fila.Item("codigo").ToString))
-                lv.SubItems.Add(CStr(fila.Item("fecha").ToString))
-                lv.SubItems.Add(CStr(fila.Item("concepto").ToString))
-                lv.SubItems.Add(CStr(fila.Item("estado").ToString))
-                lv.SubItems.Add(CStr(fila.Item("difer").ToString))
+                Dim lv As New ListViewItem(fila.Item("id").ToString())
+                lv.SubItems.Add(fila.Item("codigo").ToString)
+                lv.SubItems.Add(fila.Item("fecha").ToString)
+                lv.SubItems.Add(fila.Item("concepto").ToString)
+                lv.SubItems.Add(fila.Item("estado").ToString)
+                lv.SubItems.Add(fila.Item("difer").ToString)
                 ListView1.Items.Add(lv)
             Next
             ' The colours are chosen by comparing the status strings the SQL produces. If the wording

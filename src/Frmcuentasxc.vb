@@ -661,7 +661,7 @@ Public Class Frmcuentasxc
                     numcomprobante = CInt(numecons) + 1
                 End If
             Else
-                numcomprobante = CInt("1")
+                numcomprobante = 1
             End If
 
             buscoricon.Dispose()
@@ -888,7 +888,7 @@ Public Class Frmcuentasxc
             ahcta = row("cta") & " - " & row("razonsocial") & " - " & row("ahcta")
 
 
-            item.SubItems.Add(ahcta.ToString)
+            item.SubItems.Add(ahcta)
 
 
             item.SubItems.Add(Format(row("Debe"), "##,##0.00"))

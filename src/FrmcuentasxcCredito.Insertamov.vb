@@ -267,8 +267,7 @@ Partial Public Class FrmcuentasxcCredito
                     debe3 = debe4 * tc2
                     haber3 = haber4 * tc2
                     debe3 = debe3.ToString("##,##0.00")
-                    Dim haberTexto As String = haber3.ToString("##,##0.00")
-                    haber3 = haberTexto
+                    haber3 = haber3.ToString("##,##0.00")
                 End If
 
                 Dim docrelac As String = Frmcomprobante.TextBox12.Text & Frmcomprobante.TextBox1.Text
@@ -334,7 +333,7 @@ Partial Public Class FrmcuentasxcCredito
                 ' The description column joins the account name, the beneficiary code and name, and
                 ' ahcta, separated by " - ".
                 conca = Dr2("cta") & " - " & Dr2("razonsocial") & " - " & Dr2("ahcta")
-                item.SubItems.Add(conca.ToString)
+                item.SubItems.Add(conca)
 
                 ' Only the Debe and Haber amounts are shown, with two decimals. The last column
                 ' carries idcta.

@@ -169,7 +169,7 @@ Public Class Frmelementosbalance
         Dim myinsertcmd As MySqlCommand
         conn.Open()
         Try
-            If test.Text = 1.0 Then
+            If test.Text = 1 Then
                 ' Stores both the group's display text in grupo and its id in tipoelem, and ties the
                 ' row to the company chosen in frmselesucur.
                 myinsert = "INSERT INTO tblelementos(codigo,elemento,naturaleza,grupo,tipoelem,idempresa) VALUES (@codigo,@elemento,@naturaleza,@grupo,@tipoelem,@idempresa)"
@@ -183,7 +183,7 @@ Public Class Frmelementosbalance
                 myinsertcmd.ExecuteNonQuery()
                 Limpiar()
                 Bloquear()
-            ElseIf test.Text = 2.0 Then ' es modificar
+            ElseIf test.Text = 2 Then ' es modificar
                 ' Changes tipoelem but not grupo or idempresa, so the grupo text keeps the value
                 ' written at insert time.
                 myinsert = "UPDATE tblelementos SET codigo=@codigo,elemento=@elemento,naturaleza=@naturaleza,tipoelem=@tipoelem WHERE id=@id"
@@ -196,7 +196,7 @@ Public Class Frmelementosbalance
                 myinsertcmd.ExecuteNonQuery()
                 Bloquear()
 
-            ElseIf test.Text = 3.0 Then
+            ElseIf test.Text = 3 Then
             End If
             ' Closed before Cargar, which opens the connection again and would throw if it were still
             ' open.

@@ -257,7 +257,7 @@ Public Class frmCompras
                 item1 = New ListViewItem(row1("id").ToString)
                 item1.SubItems.Add(row1("bodeg").ToString)
                 valorvar = row1("prod")
-                item1.SubItems.Add(valorvar.ToString)
+                item1.SubItems.Add(valorvar)
                 item1.SubItems.Add(Format(row1("cantie"), "##,##0.00"))
                 item1.SubItems.Add(Format(row1("cuentrada"), "##,##0.00"))
                 item1.SubItems.Add(Format(row1("subtotalentrada"), "##,##0.00"))
@@ -519,7 +519,7 @@ Public Class frmCompras
                     item = New ListViewItem(row("id").ToString)
                     item.SubItems.Add(row("bodeg").ToString)
                     valorvar = row("prod")
-                    item.SubItems.Add(valorvar.ToString)
+                    item.SubItems.Add(valorvar)
                     item.SubItems.Add(Format(row("cantie"), "##,##0.00"))
                     item.SubItems.Add(Format(row("cuentrada"), "##,##0.00"))
                     item.SubItems.Add(Format(row("subtotalentrada"), "##,##0.00"))
@@ -574,10 +574,7 @@ Public Class frmCompras
     Private Function totali(canti As Double, cu As Double, iva As Double)
 
 
-        Dim tox As Double
-        tox = canti * cu
-
-        Return tox
+        Return canti * cu
     End Function
 
     ''' <summary>
@@ -587,10 +584,7 @@ Public Class frmCompras
     Private Function sumat(stotal As Double, iva As Double)
 
 
-        Dim tot As Double
-        tot = stotal + iva
-
-        Return tot
+        Return stotal + iva
     End Function
 
     ''' <summary>

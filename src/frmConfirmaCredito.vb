@@ -31,11 +31,8 @@ Public Class frmConfirmaCredito
             comanda.Parameters.AddWithValue("@fecha", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
             Dim dra As MySqlDataReader
             dra = comanda.ExecuteReader
-            Dim fila As Integer
-            ' HasRows is a Boolean, and Boolean True converts to -1 in Visual Basic, so fila is
-            ' nonzero only when a rate exists for that date. With no row, TextBox3 stays empty.
-            fila = (dra.HasRows)
-            If fila <> 0 Then
+            ' With no rate for that date, TextBox3 stays empty.
+            If dra.HasRows Then
                 dra.Read()
                 Me.TextBox3.Text = dra.Item("cambiodolar")
             End If

@@ -112,11 +112,11 @@ Public Class Frmbenefi
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        If Convert.ToString(TextBox2.Text.Length) = 0 Then
+        If TextBox2.Text.Length = 0 Then
             MsgBox("Debe registrar el nombre o razón Social")
-        ElseIf Convert.ToString(TextBox6.Text.Length) = 0 And NumericUpDown1.Value > 1 Then
+        ElseIf TextBox6.Text.Length = 0 And NumericUpDown1.Value > 1 Then
             MsgBox("No ha registrado un nombre de usuario")
-        ElseIf Convert.ToString(TextBox7.Text.Length) = 0 And NumericUpDown1.Value > 1 Then
+        ElseIf TextBox7.Text.Length = 0 And NumericUpDown1.Value > 1 Then
             MsgBox("No ha registrado un password")
         Else
             If frmrrhh.TextBox3.Text > 0 Then
@@ -171,7 +171,7 @@ Public Class Frmbenefi
                         consecutivo = CInt(exs) + 1
                     End If
                 Else
-                    consecutivo = CInt("1")
+                    consecutivo = 1
                 End If
                 Dim consecu As String = Format(consecutivo, "0000000000")
                 reda.Dispose()
