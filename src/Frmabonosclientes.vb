@@ -150,19 +150,19 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
 
         Dim Cmdau As String = "select * from tblvinculactasfac where idempresa='" & frmselesucur.ListBox1.SelectedValue & "'"
 
-        Dim infin, ingmora, oint, oint1 As Integer
+        Dim infin, ingmora, oint, ingdeva As Integer
         Dim comandoh As New MySqlCommand(Cmdau, conectarh)
         Dim readh As MySqlDataReader = comandoh.ExecuteReader
         If readh.HasRows Then
             readh.Read()
             infin = CInt(readh.GetString("infinan"))
-            oint1 = CInt(readh.GetString("ingresoxdevaluacion"))
+            ingdeva = CInt(readh.GetString("ingresoxdevaluacion"))
             ingmora = CInt(readh.GetString("infinmora"))
             oint = CInt(readh.GetString("ointfin"))
-            MsgBox("ctas de: intereses " & infin & ", mv " & oint1 & ", mora " & ingmora & ", otros " & oint)
+            MsgBox("ctas de: intereses " & infin & ", mv " & ingdeva & ", mora " & ingmora & ", otros " & oint)
 
             ComboBox2.SelectedValue = infin
-            ComboBox3.SelectedValue = oint1
+            ComboBox3.SelectedValue = ingdeva
             ComboBox4.SelectedValue = ingmora
             ComboBox5.SelectedValue = oint
         End If
@@ -402,12 +402,12 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
 
             Frmcomprobante.ListView1.Items.Clear()
 
-            Dim mq3e As String = "SELECT tblmovimientos.id, tblobjetodegastos.codigo as codcta,tblobjetodegastos.descripcion as cta, Debe,Haber,DebeD,HaberD,concat(tblbeneficiarios.codigo,' ',razonsocial) as razonsocial, ahcta,idcta from tblmovimientos JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi where idcd=@idcd"
-            Dim mservice3 As New MySqlDataAdapter(mq3e, conectarh)
-            mservice3.SelectCommand.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
+            Dim consultamov As String = "SELECT tblmovimientos.id, tblobjetodegastos.codigo as codcta,tblobjetodegastos.descripcion as cta, Debe,Haber,DebeD,HaberD,concat(tblbeneficiarios.codigo,' ',razonsocial) as razonsocial, ahcta,idcta from tblmovimientos JOIN tblobjetodegastos ON tblobjetodegastos.idobjgast=tblmovimientos.idcta LEFT JOIN tblbeneficiarios ON tblbeneficiarios.id=tblmovimientos.benefi where idcd=@idcd"
+            Dim adaptadormov As New MySqlDataAdapter(consultamov, conectarh)
+            adaptadormov.SelectCommand.Parameters.AddWithValue("@idcd", Frmcomprobante.TextBox9.Text)
 
             Dim tablmot As New DataTable
-            mservice3.Fill(tablmot)
+            adaptadormov.Fill(tablmot)
             Dim countmot As Integer
             countmot = -1
             Dim tdebe, thaber As Double
@@ -440,7 +440,7 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
             Else
                 Frmcomprobante.Label18.Text = "Hay una diferencia de " & (tdebe - thaber).ToString("##,##0.00")
             End If
-            mservice3.Dispose()
+            adaptadormov.Dispose()
             transa.Commit()
         Catch
             transa.Rollback()
@@ -501,8 +501,8 @@ from tblmovimientos JOIN tblcomprobante On tblcomprobante.id=tblmovimientos.idcd
         Dim readh As MySqlDataReader = comandoh.ExecuteReader
         If readh.HasRows Then
             readh.Read()
-            Dim oint As Integer
-            oint = CInt(readh.GetString("ingresoxdevaluacion"))
+            Dim ingdeva As Integer
+            ingdeva = CInt(readh.GetString("ingresoxdevaluacion"))
             comandoh.Dispose()
             readh.Close()
             Dim mvu As String = "UPDATE tblvinculactasfac set ingresoxdevaluacion='" & ComboBox3.SelectedValue & "' where idempresa='" & frmselesucur.ListBox1.SelectedValue & "'"

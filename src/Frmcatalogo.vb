@@ -80,9 +80,9 @@ Public Class Frmcatalogo
         fBd.Font = New Font(DataGridView1.Font, FontStyle.Bold)
         DataGridView1.RowHeadersVisible = False
         conectarh.Open()
-        Dim ds As String = "SELECT idobjgast, codigo, descripcion, idpadre, det, nivel, tipo, categoria, naturaleza, mayor FROM tblobjetodegastos where idempresa=@idempresa  ORDER BY codigo"
+        Dim consulta As String = "SELECT idobjgast, codigo, descripcion, idpadre, det, nivel, tipo, categoria, naturaleza, mayor FROM tblobjetodegastos where idempresa=@idempresa  ORDER BY codigo"
         Dim dt As New DataTable
-        Dim da As New MySqlDataAdapter(ds, conecta.conn)
+        Dim da As New MySqlDataAdapter(consulta, conecta.conn)
         da.SelectCommand.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
         da.Fill(dt)
         DataGridView1.DataSource = dt
@@ -199,8 +199,8 @@ Public Class Frmcatalogo
                     conectarh.Close()
                     Exit Sub
                 End If
-                Dim comanddd = "SELECT idobjgast  FROM tblobjetodegastos where idpadre=@idpadre And idempresa=@idempresa"
-                Dim cmd As New MySqlCommand(comanddd, conectarh)
+                Dim consulta = "SELECT idobjgast  FROM tblobjetodegastos where idpadre=@idpadre And idempresa=@idempresa"
+                Dim cmd As New MySqlCommand(consulta, conectarh)
                 cmd.Parameters.AddWithValue("@idpadre", idog.Text)
                 cmd.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
                 Dim RS As MySqlDataReader

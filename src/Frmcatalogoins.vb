@@ -36,9 +36,9 @@ Public Class Frmcatalogoins
         Dim consulta As String = "SELECT id, concat(codigo,' ',elemento) as elemento, tipoelem from tblelementos where idempresa=@idempresa ORDER BY codigo"
         Dim adaptador As New MySqlDataAdapter(consulta, conecta.conn)
         adaptador.SelectCommand.Parameters.AddWithValue("@idempresa", Convert.ToString(frmselesucur.ListBox1.SelectedValue))
-        Dim tablagastos As New DataTable
-        adaptador.Fill(tablagastos)
-        ComboBox1.DataSource = tablagastos
+        Dim tablaelementos As New DataTable
+        adaptador.Fill(tablaelementos)
+        ComboBox1.DataSource = tablaelementos
         ComboBox1.ValueMember = "id"
         ComboBox1.DisplayMember = "elemento"
         adaptador.Dispose()

@@ -876,7 +876,7 @@ Public Class Frmcuentasxc
         i = -1
         Dim sumad As Double
         Dim sumah As Double
-        Dim ahcta As String
+        Dim detalle As String
         ' Each line shows the movement id, the account code, a "description - beneficiary -
         ' reference" text, the debit and credit formatted to two decimals, and idcta as the last
         ' sub-item.
@@ -885,10 +885,10 @@ Public Class Frmcuentasxc
 
             Dim item As New ListViewItem(row("id").ToString)
             item.SubItems.Add(row("codcta").ToString)
-            ahcta = row("cta") & " - " & row("razonsocial") & " - " & row("ahcta")
+            detalle = row("cta") & " - " & row("razonsocial") & " - " & row("ahcta")
 
 
-            item.SubItems.Add(ahcta)
+            item.SubItems.Add(detalle)
 
 
             item.SubItems.Add(Format(row("Debe"), "##,##0.00"))

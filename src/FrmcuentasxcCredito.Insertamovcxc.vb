@@ -17,15 +17,15 @@ Partial Public Class FrmcuentasxcCredito
     Private Sub Insertamovcxc(tipocredito As Integer)
         Dim fp, fv As Date
         Dim dias, numcuotas, i, nodias As Integer
-        Dim pa, ita As Double
+        Dim pa, montodolar As Double
         Dim TC As Double
         ' Text fields are converted to numbers implicitly, so a blank or non-numeric entry raises
-        ' a conversion error before anything is written. TC divides the principal to give ita, the
+        ' a conversion error before anything is written. TC divides the principal to give montodolar, the
         ' second-currency amount posted next to pa; for example, 12000 at 36.5 gives about 328.77.
         TC = txtTCambioColoc.Text
         Dim valorp As Double = TextBox2.Text
         pa = TextBox2.Text
-        ita = pa / TC
+        montodolar = pa / TC
         ' Every schedule loop runs For 0 To numcuotas - 1, so zero installments produce no rows
         ' and no events.
         numcuotas = TextBox3.Text
@@ -675,7 +675,7 @@ Partial Public Class FrmcuentasxcCredito
         InsertTp.Parameters.AddWithValue("@idcd", TextBox9.Text)
         InsertTp.Parameters.AddWithValue("@idcta", ComboBox14.SelectedValue)
         InsertTp.Parameters.AddWithValue("@Debe", pa)
-        InsertTp.Parameters.AddWithValue("@DebeD", ita)
+        InsertTp.Parameters.AddWithValue("@DebeD", montodolar)
         InsertTp.Parameters.AddWithValue("@fpago", ComboBox2.SelectedIndex)
         InsertTp.Parameters.AddWithValue("@tasa", TextBox4.Text)
         InsertTp.Parameters.AddWithValue("@mora", TextBox5.Text)
@@ -706,7 +706,7 @@ Partial Public Class FrmcuentasxcCredito
         InsertTp.Parameters.AddWithValue("@idcctaimora", ComboBox18.SelectedValue)
         InsertTp.ExecuteNonQuery()
         InsertTp.Dispose()
-        ' The matching credit row posts the same pa and ita to the ComboBox15 account, so the
+        ' The matching credit row posts the same pa and montodolar to the ComboBox15 account, so the
         ' voucher balances. Its fechaop is the maturity date, whereas the debit row uses the start
         ' date.
         Dim cmds1 As String = "INSERT INTO tblmovimientos(idcd, idcta, Haber,Debe,HaberD,DebeD, benefi,docrelac,fechaop)values(@idcd,@idcta,@Haber,'0',@HaberD,'0',@benefi,@docrelac,@fechaop)"
@@ -714,7 +714,7 @@ Partial Public Class FrmcuentasxcCredito
         micmds1.Parameters.AddWithValue("@idcd", TextBox9.Text)
         micmds1.Parameters.AddWithValue("@idcta", ComboBox15.SelectedValue)
         micmds1.Parameters.AddWithValue("@Haber", pa)
-        micmds1.Parameters.AddWithValue("@HaberD", ita)
+        micmds1.Parameters.AddWithValue("@HaberD", montodolar)
         micmds1.Parameters.AddWithValue("@benefi", TextBox8.Text)
         micmds1.Parameters.AddWithValue("@docrelac", codigo)
         micmds1.Parameters.AddWithValue("@fechaop", DateTimePicker2.Value.ToString("yyyy-MM-dd"))

@@ -6,17 +6,17 @@ Partial Public Class FrmcuentasxcCredito
     ''' <summary>
     ''' Runs in a fixed order: fill every lookup combo from its table, bind the document types, read
     ''' the day's exchange rate, then either reset the combos to their placeholder rows (mode 0) or
-    ''' fill the fields from the credit's first movement and its outstanding sum. The locals id,
-    ''' plazo, mantval, responsable and tdolar start at 0 and carry values from the movement row to
+    ''' fill the fields from the credit's first movement and its outstanding sum. The locals tipocredito,
+    ''' fpago, mantval, tipocartera and tdolar start at 0 and carry values from the movement row to
     ''' the index settings at the end.
     ''' </summary>
     Private Sub Frmcuentasxc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.TextBox1.Focus()
         conectarh.Open()
-        Dim id As Integer
+        Dim tipocredito As Integer
         Dim tdolar As Double
-        Dim responsable As Integer
-        Dim plazo As Integer
+        Dim tipocartera As Integer
+        Dim fpago As Integer
         Dim mantval As Integer
         Dim ref As String
         Dim sqlfondo As String = "SELECT id, financiador from tblfinanciadores"
@@ -321,15 +321,15 @@ Partial Public Class FrmcuentasxcCredito
                     Me.TextBox14.Text = dtr.GetString("Debe")
                     Me.idrefertemp.Text = dtr.GetString("idrefer")
                     ref = dtr.GetString("idrefer")
-                    ' fpago goes into plazo and is later used as the ComboBox2 index. Likewise mantval
-                    ' indexes ComboBox3, ahtipo (stored in id) indexes ComboBox4 and tipocartera
-                    ' (stored in responsable) indexes ComboBox5. Each value must be below that combo's
+                    ' fpago is later used as the ComboBox2 index. Likewise mantval
+                    ' indexes ComboBox3, ahtipo (stored in tipocredito) indexes ComboBox4 and tipocartera
+                    ' indexes ComboBox5. Each value must be below that combo's
                     ' item count, or setting SelectedIndex throws.
-                    plazo = dtr.GetString("fpago")
+                    fpago = dtr.GetString("fpago")
                     Me.TextBox4.Text = dtr.GetString("tasa")
                     Me.TextBox5.Text = dtr.GetString("mora")
                     mantval = dtr.GetString("mantval")
-                    id = dtr.GetString("ahtipo")
+                    tipocredito = dtr.GetString("ahtipo")
                     Me.TextBox6.Text = dtr.GetString("otros")
                     Me.ComboBox6.SelectedValue = dtr.GetInt32("fondo")
                     Me.ComboBox7.SelectedValue = dtr.GetInt32("actividad")
@@ -342,7 +342,7 @@ Partial Public Class FrmcuentasxcCredito
                     Me.TextBox3.Text = dtr.GetString("plazo")
                     Me.TextBox3.Text = dtr.GetString("frecuencia")
                     Me.DateTimePicker1.Value = dtr.GetString("fechaop")
-                    responsable = dtr.GetString("tipocartera")
+                    tipocartera = dtr.GetString("tipocartera")
                     Me.ComboBox11.SelectedValue = dtr.GetInt32("garantia")
                     Me.ComboBox12.SelectedValue = dtr.GetInt32("situacion")
                     Me.ComboBox13.SelectedValue = dtr.GetInt32("plazos")
@@ -354,16 +354,16 @@ Partial Public Class FrmcuentasxcCredito
                     Me.ComboBox16.SelectedValue = dtr.GetInt32("idcctaintereses")
                     Me.ComboBox17.SelectedValue = dtr.GetInt32("idcctamv")
                     Me.ComboBox18.SelectedValue = dtr.GetInt32("idcctaimora")
-                    Me.ComboBox2.SelectedIndex = plazo
+                    Me.ComboBox2.SelectedIndex = fpago
                     Me.ComboBox3.SelectedIndex = mantval
-                    Me.ComboBox5.SelectedIndex = responsable
+                    Me.ComboBox5.SelectedIndex = tipocartera
                     tdolar = dtr.GetString("tcd")
                 End If
                 ' These run whether or not a row came back. With no row the locals are still 0, so the
                 ' combos go to their first item and the rate box shows 0.
-                Me.ComboBox2.SelectedIndex = plazo
+                Me.ComboBox2.SelectedIndex = fpago
                 Me.ComboBox3.SelectedIndex = mantval
-                Me.ComboBox5.SelectedIndex = responsable
+                Me.ComboBox5.SelectedIndex = tipocartera
                 Me.txtTCambioColoc.Text = tdolar
                 CMD1.Dispose()
                 dtr.Close()
@@ -375,10 +375,10 @@ Partial Public Class FrmcuentasxcCredito
             Me.ComboBox2.SelectedIndex = 9
             Me.ComboBox3.SelectedIndex = 0
             Me.ComboBox4.SelectedIndex = 0
-            Me.ComboBox2.SelectedIndex = plazo
+            Me.ComboBox2.SelectedIndex = fpago
             Me.ComboBox3.SelectedIndex = mantval
-            Me.ComboBox4.SelectedIndex = id
-            Me.ComboBox5.SelectedIndex = responsable
+            Me.ComboBox4.SelectedIndex = tipocredito
+            Me.ComboBox5.SelectedIndex = tipocartera
             Me.txtTCambioColoc.Text = tdolar
             conectarh.Open()
             ' Outstanding amount: the sum of valorxp over tbltempxpagar rows whose idrefertemp
@@ -406,10 +406,10 @@ Partial Public Class FrmcuentasxcCredito
         Me.ComboBox3.SelectedIndex = 0
         Me.ComboBox4.SelectedIndex = 0
         Me.ComboBox5.SelectedIndex = 0
-        Me.ComboBox2.SelectedIndex = plazo
+        Me.ComboBox2.SelectedIndex = fpago
         Me.ComboBox3.SelectedIndex = mantval
-        Me.ComboBox4.SelectedIndex = id
-        Me.ComboBox5.SelectedIndex = responsable
+        Me.ComboBox4.SelectedIndex = tipocredito
+        Me.ComboBox5.SelectedIndex = tipocartera
 
     End Sub
 

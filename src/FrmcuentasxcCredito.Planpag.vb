@@ -23,7 +23,7 @@ Partial Public Class FrmcuentasxcCredito
         Dim saldo As Double  ' para almacenar el monto inicial
         Dim frecp As Integer ' Para almacenar el número de días  entre cada pago
         Dim fecha As Date ' para almacenar temporalemnte la fecha
-        Dim tasainterescol As Double
+        Dim montodolar As Double
         Dim cuotanivel As Double ' Para guardar la cuota nivelada de los prestamos de cajachica
         Dim cuotanivelada As Double ' Para guardar la cuota nivelada según la frecuencia de pago
         Dim difmeses As Integer ' Para calcular la difernecia de días entre meses 
@@ -33,17 +33,17 @@ Partial Public Class FrmcuentasxcCredito
         ' the total days of the whole plan.
         frecp = 0
 
-        Dim tasainterescol1 As Double
+        Dim tcambio As Double
 
 
-        Dim value7 As New DateTime()
-        value7 = Me.DateTimePicker1.Value
+        Dim fechacuota As New DateTime()
+        fechacuota = Me.DateTimePicker1.Value
         ' Each CDbl or CInt here throws if its text is empty or not numeric, and that happens
         ' before the grid is cleared.
-        tasainterescol1 = CDbl(Me.txtTCambioColoc.Text)
+        tcambio = CDbl(Me.txtTCambioColoc.Text)
         interescal = CDbl(Me.TextBox2.Text)
         saldo = CDbl(Me.TextBox2.Text)
-        tasainterescol = (CDbl(Me.TextBox2.Text) / tasainterescol1)
+        montodolar = (CDbl(Me.TextBox2.Text) / tcambio)
         '-----------------------------DIAS
         Dim numpagos As Integer
         numpagos = CInt(Me.TextBox3.Text)
@@ -101,15 +101,15 @@ Partial Public Class FrmcuentasxcCredito
                 ' period. AddMonths clamps to the end of the month: a start of Jan 31 gives Feb 28
                 ' (or 29), and after that the 28th, because each step starts from the previous
                 ' result.
-                fecha = value7
-                value7 = value7.AddMonths(1)
+                fecha = fechacuota
+                fechacuota = fechacuota.AddMonths(1)
 
                 ' Actual days in this period, e.g. Jan 15 to Feb 15 is 31. Because of this, months
                 ' of different lengths carry different type 0 interest.
-                difmeses = DateDiff(DateInterval.Day, fecha, value7)
+                difmeses = DateDiff(DateInterval.Day, fecha, fechacuota)
                 DataGridView2.Rows.Add()
                 DataGridView2.Item(0, aux).Value = aux + 1
-                DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                 If tipocredito = 0 Then
                     ' Actual/360 interest on the open balance. Example: 10000 owed at 12% over a
                     ' 31-day month gives 10000 × 0.12 / 360 × 31 ≈ 103.33.
@@ -142,7 +142,7 @@ Partial Public Class FrmcuentasxcCredito
 
         ElseIf Me.ComboBox2.SelectedIndex = 4 Then 'Cálculo de intereses para periodos de pagos en años
             Dim fecha2 As New Date
-            fecha2 = value7
+            fecha2 = fechacuota
             fechafinal = DateAdd(DateInterval.Year, CDbl(numpagos), DateTimePicker1.Value) 'Calculo la fecha final
             dias = DateDiff(DateInterval.Day, DateTimePicker1.Value, fechafinal) 'Calculo de la diferencia de dias
             frecp = dias
@@ -158,15 +158,15 @@ Partial Public Class FrmcuentasxcCredito
             End If
             Dim velida As Integer ' sirve para guardar el resultado de la funcsion de diffdate para validar
             For aux = 0 To numpagos - 1
-                fecha2 = value7
+                fecha2 = fechacuota
                 ' Each due date falls one year after the previous one. A Feb 29 start moves to Feb
                 ' 28 in years that are not leap years.
-                value7 = value7.AddYears(1)
+                fechacuota = fechacuota.AddYears(1)
 
-                velida = DateDiff(DateInterval.Day, fecha2, value7)
+                velida = DateDiff(DateInterval.Day, fecha2, fechacuota)
                 DataGridView2.Rows.Add()
                 DataGridView2.Item(0, aux).Value = aux + 1
-                DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                 If tipocredito = 0 Then
                     ' Yearly interest is the whole annual rate on the open balance, with no day
                     ' count.
@@ -207,13 +207,13 @@ Partial Public Class FrmcuentasxcCredito
             End If
 
             For aux = 0 To numpagos - 1
-                fecha = value7
-                value7 = value7.AddMonths(3)
+                fecha = fechacuota
+                fechacuota = fechacuota.AddMonths(3)
 
-                difmeses = DateDiff(DateInterval.Day, fecha, value7)
+                difmeses = DateDiff(DateInterval.Day, fecha, fechacuota)
                 DataGridView2.Rows.Add()
                 DataGridView2.Item(0, aux).Value = aux + 1
-                DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                 If tipocredito = 0 Then
                     interescalc = (saldo2 * (((CDbl(Me.TextBox4.Text) / 100) / 360)) * difmeses)
                     capitalcalc = cuotacal
@@ -250,13 +250,13 @@ Partial Public Class FrmcuentasxcCredito
             End If
 
             For aux = 0 To numpagos - 1
-                fecha = value7
-                value7 = value7.AddMonths(6)
+                fecha = fechacuota
+                fechacuota = fechacuota.AddMonths(6)
 
-                difmeses = DateDiff(DateInterval.Day, fecha, value7)
+                difmeses = DateDiff(DateInterval.Day, fecha, fechacuota)
                 DataGridView2.Rows.Add()
                 DataGridView2.Item(0, aux).Value = aux + 1
-                DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                 If tipocredito = 0 Then
                     interescalc = (saldo2 * (((CDbl(Me.TextBox4.Text) / 100) / 360)) * difmeses)
                     capitalcalc = cuotacal
@@ -305,7 +305,7 @@ Partial Public Class FrmcuentasxcCredito
             Dim aux As Integer 'para el valor entero del aux
             Dim difmeses2 As Integer
             Dim fecha2 As New Date
-            fecha2 = value7
+            fecha2 = fechacuota
             ' The last due date is start plus frecp × numpagos days, e.g. weekly with 10 payments
             ' gives 70 days, or later where daily dates skip weekends (set after the loop).
             fechafinal = DateAdd(DateInterval.Day, CDbl(frecp * numpagos), DateTimePicker1.Value)
@@ -322,15 +322,15 @@ Partial Public Class FrmcuentasxcCredito
             End If
             ' ----------- Ciclo que calcula los pagos ----------------------------------
             For aux = 0 To numpagos - 1
-                ' fecha2 keeps the previous due date. Every path below advances value7 before its
+                ' fecha2 keeps the previous due date. Every path below advances fechacuota before its
                 ' row is added, so dates always move forward.
-                fecha2 = value7
+                fecha2 = fechacuota
                 If tipocredito = 0 Then
-                    value7 = value7.AddDays(frecp)
-                    difmeses2 = DateDiff(DateInterval.Day, fecha2, value7)
+                    fechacuota = fechacuota.AddDays(frecp)
+                    difmeses2 = DateDiff(DateInterval.Day, fecha2, fechacuota)
                     DataGridView2.Rows.Add()
                     DataGridView2.Item(0, aux).Value = aux + 1
-                    DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                    DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                     capitalcalc = cuotacal
                     ' Interest uses the fixed frecp days, not the measured difmeses2, e.g. 10000
                     ' at 24% for 15 days gives 100.
@@ -340,29 +340,29 @@ Partial Public Class FrmcuentasxcCredito
                     ' (Weekday with Sunday = 1): after a Friday (6) add 3, after a Saturday (7)
                     ' add 2, so the next date is Monday. Otherwise add 1.
                     If Me.ComboBox2.SelectedIndex = 0 Then 'Si es diaria hay que validar si el día cae en fin de semana se desplazara
-                        If Weekday(value7, Microsoft.VisualBasic.FirstDayOfWeek.Sunday) = 6 Then
-                            value7 = value7.AddDays(3)
+                        If Weekday(fechacuota, Microsoft.VisualBasic.FirstDayOfWeek.Sunday) = 6 Then
+                            fechacuota = fechacuota.AddDays(3)
                             DataGridView2.Rows.Add()
                             DataGridView2.Item(0, aux).Value = aux + 1
-                            DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                            DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                             ' Capital is written here and written again with the same value in the
                             ' shared block after the If.
                             DataGridView2.Item(2, aux).Value = cuotacal 'capital vacio
                             capitalcalc = cuotacal
                             interescalc = cuotanivel
-                        ElseIf Weekday(value7, Microsoft.VisualBasic.FirstDayOfWeek.Sunday) = 7 Then
-                            value7 = value7.AddDays(2)
+                        ElseIf Weekday(fechacuota, Microsoft.VisualBasic.FirstDayOfWeek.Sunday) = 7 Then
+                            fechacuota = fechacuota.AddDays(2)
                             DataGridView2.Rows.Add()
                             DataGridView2.Item(0, aux).Value = aux + 1
-                            DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                            DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                             DataGridView2.Item(2, aux).Value = cuotacal 'capital vacio
                             capitalcalc = cuotacal
                             interescalc = cuotanivel
                         Else
-                            value7 = value7.AddDays(1)
+                            fechacuota = fechacuota.AddDays(1)
                             DataGridView2.Rows.Add()
                             DataGridView2.Item(0, aux).Value = aux + 1
-                            DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                            DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                             DataGridView2.Item(2, aux).Value = cuotacal 'capital vacio
                             capitalcalc = cuotacal
                             interescalc = cuotanivel
@@ -370,20 +370,20 @@ Partial Public Class FrmcuentasxcCredito
                     Else 'Para las frecuencias mayores distintas de dias
                         ' Other frequencies of type 1 simply add frecp days, with no weekend
                         ' check.
-                        value7 = value7.AddDays(frecp)
+                        fechacuota = fechacuota.AddDays(frecp)
                         DataGridView2.Rows.Add()
                         DataGridView2.Item(0, aux).Value = aux + 1
-                        DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                        DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                         capitalcalc = cuotacal
                         interescalc = cuotanivel
                     End If
 
                 ElseIf tipocredito = 2 Then
-                    value7 = value7.AddDays(frecp)
-                    difmeses2 = DateDiff(DateInterval.Day, fecha2, value7)
+                    fechacuota = fechacuota.AddDays(frecp)
+                    difmeses2 = DateDiff(DateInterval.Day, fecha2, fechacuota)
                     DataGridView2.Rows.Add()
                     DataGridView2.Item(0, aux).Value = aux + 1
-                    DataGridView2.Item(1, aux).Value = value7.ToString("yyyy-MM-dd")
+                    DataGridView2.Item(1, aux).Value = fechacuota.ToString("yyyy-MM-dd")
                     interescalc = (saldo2 * ((CDbl(Me.TextBox4.Text) / 100) / 360) * frecp)
                     ' As in the monthly branch, capital is the level payment minus this period's
                     ' interest. Example: 1066.19 − 120 (12000 at 1%) leaves 946.19.
@@ -400,7 +400,7 @@ Partial Public Class FrmcuentasxcCredito
                 saldo2 = saldo2 - capitalcalc
             Next
             ' Daily type 1 dates skip weekends, so the plan ends on the last due date.
-            fechafinal = value7
+            fechafinal = fechacuota
 
         End If
         ' Formats are set after the rows are filled. N2 shows two decimals with group separators,

@@ -63,11 +63,11 @@ Public Class Frmelementosbalance
                 mydatareader.Dispose()
 
 
-                Dim myinsert As String = "DELETE FROM tblelementos WHERE id=@id"
-                MsgBox(myinsert)
-                Dim myinsertcmd As New MySqlCommand(myinsert, conn)
-                myinsertcmd.Parameters.AddWithValue("@id", TextBox3.Text)
-                myinsertcmd.ExecuteNonQuery()
+                Dim mydelete As String = "DELETE FROM tblelementos WHERE id=@id"
+                MsgBox(mydelete)
+                Dim mydeletecmd As New MySqlCommand(mydelete, conn)
+                mydeletecmd.Parameters.AddWithValue("@id", TextBox3.Text)
+                mydeletecmd.ExecuteNonQuery()
             Finally
                 conn.Close()
             End Try

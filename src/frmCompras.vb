@@ -73,9 +73,9 @@ Public Class frmCompras
         Dim SQL As String
         Dim Tabla As DataTable
         Dim Adaptador As MySqlDataAdapter
-        Dim bodegas As DataGridViewCellStyle = New DataGridViewCellStyle()
+        Dim estilo As DataGridViewCellStyle = New DataGridViewCellStyle()
 
-        bodegas.Font = New Font(DataGridView2.Font, FontStyle.Bold)
+        estilo.Font = New Font(DataGridView2.Font, FontStyle.Bold)
 
         DataGridView2.RowHeadersVisible = False
 
@@ -221,15 +221,15 @@ Public Class frmCompras
         conectarh.Open()
         Try
             Dim temporal As String = "SELECT id, nombre from tblbodegas where idsucursal=@idsucursal"
-            Dim comando2 As MySqlDataAdapter
-            comando2 = New MySqlDataAdapter(temporal, conectarh)
-            comando2.SelectCommand.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
+            Dim adaptador As MySqlDataAdapter
+            adaptador = New MySqlDataAdapter(temporal, conectarh)
+            adaptador.SelectCommand.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
             Dim tabla2 As New DataTable
-            comando2.Fill(tabla2)
+            adaptador.Fill(tabla2)
             ComboBox2.DataSource = tabla2
             ComboBox2.ValueMember = "id"
             ComboBox2.DisplayMember = "nombre"
-            comando2.Dispose()
+            adaptador.Dispose()
 
             ' Same line query that Button9 uses after adding an item. tcompra is computed in SQL as
             ' subtotal plus VAT, so the Total column never depends on values typed on the screen.
@@ -435,23 +435,23 @@ Public Class frmCompras
                     'recupera el id factura para pasarlo a la tabla detalle 
                     Dim elid As String = "SELECT MAX(id) as id from tblfactura where idempresa=@idempresa And vendedor=@vendedor"
                     Dim reg1, reg2 As MySqlCommand
-                    Dim id As MySqlDataReader
+                    Dim lector As MySqlDataReader
                     ' The new invoice id is taken as the highest tblfactura id for this company and
                     ' user, right after the insert on the same connection.
                     reg1 = New MySqlCommand(elid, conectarh)
                     reg1.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
                     reg1.Parameters.AddWithValue("@vendedor", Frmacceso.Iduser.Text)
-                    id = reg1.ExecuteReader
+                    lector = reg1.ExecuteReader
 
-                    If id.HasRows() Then
-                        id.Read()
+                    If lector.HasRows() Then
+                        lector.Read()
                         ' txtIdF now holds the header id. Every later line, the list reload and
                         ' Button2 all use it.
-                        txtIdF.Text = id.GetString("id")
+                        txtIdF.Text = lector.GetString("id")
 
                     End If
 
-                    id.Close()
+                    lector.Close()
                     reg1.Dispose()
 
                     'ALMACENAR EL DETALLE DE LA FACTURA

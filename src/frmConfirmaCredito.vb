@@ -230,17 +230,17 @@ Public Class frmConfirmaCredito
             commcomp.ExecuteNonQuery()
             commcomp.Dispose()
 
-            Dim totventa, venta1, tasamora As Double
+            Dim totventa, venta1, tcambio As Double
             Dim ventas2 As Double
             Dim totventa2 As Double
 
             ' The second-currency amounts are the total divided by TextBox3's value: 3650 / 36.5 gives
             ' 100.
-            tasamora = CDbl(TextBox3.Text)
+            tcambio = CDbl(TextBox3.Text)
             totventa = CDbl(lasumade.Text)
             totventa2 = CDbl(lasumade.Text)
-            venta1 = totventa / tasamora
-            ventas2 = totventa / tasamora
+            venta1 = totventa / tcambio
+            ventas2 = totventa / tcambio
 
             ' Converting to "##,##0.00" text and back to Double rounds each amount to two decimals, so
             ' 100.456 becomes 100.46.

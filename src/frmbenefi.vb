@@ -26,8 +26,8 @@ Public Class Frmbenefi
 
             conectarh.Open()
             Try
-                Dim conhn As String = "SELECT id,codigo,razonsocial, cedula, telefonos, direccion, usuario, password, idroll  FROM tblbeneficiarios where id=@id"
-                Dim cmdsn As New MySqlCommand(conhn, conectarh)
+                Dim consulta As String = "SELECT id,codigo,razonsocial, cedula, telefonos, direccion, usuario, password, idroll  FROM tblbeneficiarios where id=@id"
+                Dim cmdsn As New MySqlCommand(consulta, conectarh)
                 cmdsn.Parameters.AddWithValue("@id", frmrrhh.TextBox3.Text)
                 Dim redha As MySqlDataReader = cmdsn.ExecuteReader
                 Dim existea = redha.HasRows
@@ -154,11 +154,11 @@ Public Class Frmbenefi
             Else
                 Label10.Text = "Favor espere un momento, mientras se Inserta el registro"
                 conectarh.Open()
-                Dim orn As String = "SELECT codigo FROM tblbeneficiarios ORDER BY codigo DESC LIMIT 0,1"
+                Dim consulta As String = "SELECT codigo FROM tblbeneficiarios ORDER BY codigo DESC LIMIT 0,1"
                 Dim exs As String
                 Dim consecutivo As Integer
 
-                Dim cmnd As New MySqlCommand(orn, conectarh)
+                Dim cmnd As New MySqlCommand(consulta, conectarh)
                 Dim reda As MySqlDataReader = cmnd.ExecuteReader
                 Dim existe As Boolean = reda.HasRows
 

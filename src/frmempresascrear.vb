@@ -157,18 +157,18 @@ Public Class frmempresascrear
                 ' The id is aliased idsucs to match the ValueMember of frmselesucur's list, and the
                 ' name is converted to utf8 before display.
                 sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
-                Dim cmd2 As MySqlDataAdapter
+                Dim da2 As MySqlDataAdapter
                 Dim dt2 As DataTable
-                cmd2 = New MySqlDataAdapter(sql, conectarh)
-                cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                da2 = New MySqlDataAdapter(sql, conectarh)
+                da2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
                 dt2 = New DataTable
-                cmd2.Fill(dt2)
+                da2.Fill(dt2)
                 ' Writes into the default instance of frmselesucur, so that screen reflects the change
                 ' without reloading itself.
                 frmselesucur.ListBox1.DataSource = dt2
                 frmselesucur.ListBox1.ValueMember = "idsucs"
                 frmselesucur.ListBox1.DisplayMember = "descripcion"
-                cmd2.Dispose()
+                da2.Dispose()
 
                 ' Back to idle: the mode is cleared and only Agregar stays usable until the next add
                 ' or double-click.
@@ -209,16 +209,16 @@ Public Class frmempresascrear
                 da.Dispose()
                 Dim sql As String
                 sql = "SELECT tblsucursal.id as idsucs, CONVERT(descripcion USING utf8) as descripcion, tblsucursal.idempresa FROM tblsucursal JOIN tblaccesosucursal ON tblaccesosucursal.idsucursal = tblsucursal.id   WHERE tblaccesosucursal.idbeneficiario=@idbeneficiario GROUP BY tblsucursal.id"
-                Dim cmd2 As MySqlDataAdapter
+                Dim da2 As MySqlDataAdapter
                 Dim dt2 As DataTable
-                cmd2 = New MySqlDataAdapter(sql, conectarh)
-                cmd2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
+                da2 = New MySqlDataAdapter(sql, conectarh)
+                da2.SelectCommand.Parameters.AddWithValue("@idbeneficiario", Frmacceso.Iduser.Text)
                 dt2 = New DataTable
-                cmd2.Fill(dt2)
+                da2.Fill(dt2)
                 frmselesucur.ListBox1.DataSource = dt2
                 frmselesucur.ListBox1.ValueMember = "idsucs"
                 frmselesucur.ListBox1.DisplayMember = "descripcion"
-                cmd2.Dispose()
+                da2.Dispose()
                 test.Text = 0
                 Button2.Enabled = False
                 Button1.Enabled = True

@@ -315,8 +315,8 @@ Public Class frmpaga
 
             ' The new header's id is taken as the highest id for this branch and user. If no row comes
             ' back, TextBox9 keeps whatever it held before.
-            Dim sin As String = "SELECT MAX(id) as id from tblcomprobante where idsucursal=@idsucursal And elabora=@elabora"
-            Dim comp As New MySqlCommand(sin, conectarh)
+            Dim sqlcomp As String = "SELECT MAX(id) as id from tblcomprobante where idsucursal=@idsucursal And elabora=@elabora"
+            Dim comp As New MySqlCommand(sqlcomp, conectarh)
             comp.Parameters.AddWithValue("@idsucursal", frmselesucur.ListBox1.SelectedValue)
             comp.Parameters.AddWithValue("@elabora", Frmacceso.Iduser.Text)
             Dim comprob As MySqlDataReader
