@@ -710,7 +710,7 @@ Public Class FrmAbonosClientesEnTesor
             ' concatenates as an empty string.
             descrips2 = row2("cta") & " - " & row2("razonsocial") & " - " & row2("ahcta")
 
-            lista2.SubItems.Add(descrips2.ToString())
+            lista2.SubItems.Add(descrips2)
 
             lista2.SubItems.Add(Format(row2("Debe"), "##,##0.00"))
             lista2.SubItems.Add(Format(row2("Haber"), "##,##0.00"))
@@ -931,7 +931,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            Dim ooftf As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
+            Dim oint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
             comando2.Dispose()
             reader2.Close()
 

@@ -58,11 +58,11 @@ Public Class frmAplicaCxPagar
         ' Adds column 3 (valorxp) of every row; for example, rows of 100.00 and 250.50 give
         ' 350.50.
         Dim sumar As Double
-        For Each sumarfecha In DataGridView1.Rows
-            If sumarfecha.Cells(3).ToString.Length = 0 Then
+        For Each fila In DataGridView1.Rows
+            If fila.Cells(3).ToString.Length = 0 Then
                 sumar += 0.0
             Else
-                sumar += sumarfecha.Cells(3).Value
+                sumar += fila.Cells(3).Value
             End If
         Next
         Label7.Text = Format(sumar, "##,##0.00")
@@ -296,11 +296,11 @@ Public Class frmAplicaCxPagar
         DataGridView1.ClearSelection()
         DataGridView1.ClearSelection()
         Dim sumar As Double
-        For Each sumarfecha In DataGridView1.Rows
-            If sumarfecha.Cells(3).ToString.Length = 0 Then
+        For Each fila In DataGridView1.Rows
+            If fila.Cells(3).ToString.Length = 0 Then
                 sumar += 0.0
             Else
-                sumar += sumarfecha.Cells(3).Value
+                sumar += fila.Cells(3).Value
             End If
         Next
         ' The total is formatted with thousands separators, for example 1234.5 becomes "1,234.50".
@@ -325,14 +325,14 @@ Public Class frmAplicaCxPagar
 
                         ' The connection is opened and closed once for each deleted row.
                         conectarh.Open()
-                        Dim insertarg1 As String
-                        insertarg1 = "DELETE from tbltempxpagar where id=@id"
-                        Dim guardarg1 As New MySqlCommand(insertarg1, conectarh)
+                        Dim eliminarg1 As String
+                        eliminarg1 = "DELETE from tbltempxpagar where id=@id"
+                        Dim comandoeliminar As New MySqlCommand(eliminarg1, conectarh)
                         ' Column 0 is the hidden tbltempxpagar id, so each delete removes exactly
                         ' that temporary row.
-                        guardarg1.Parameters.AddWithValue("@id", EliminarFila.Cells(0).Value.ToString)
-                        guardarg1.ExecuteNonQuery()
-                        guardarg1.Dispose()
+                        comandoeliminar.Parameters.AddWithValue("@id", EliminarFila.Cells(0).Value.ToString)
+                        comandoeliminar.ExecuteNonQuery()
+                        comandoeliminar.Dispose()
                         conectarh.Close()
 
                     End If
