@@ -220,9 +220,9 @@ Public Class FrmAbonosClientesEnTesor
             Dim intere As Double
             Dim numcutas As Double
             Dim fechultp As Date
-            Dim ucuotasp As Double
-            Dim montmVal As Double
-            Dim intCorr As Double
+            Dim saldo As Double
+            Dim sintxcob As Double
+            Dim smantvalxcob As Double
             Dim moratorio As Double
             Dim interesxpagar As Double
             Dim moraxpagar As Double
@@ -232,11 +232,11 @@ Public Class FrmAbonosClientesEnTesor
 
 
             If row.cells(4).value = 3 Then
-                ' princi gets importe, ucuotasp gets saldo, numcutas gets numcuota, and fechultp
+                ' princi gets importe, saldo the saldo, numcutas gets numcuota, and fechultp
                 ' gets the latest posting date (column 16). For fPago 3 rows that column must not
                 ' be NULL, because DBNull does not convert to Date.
                 princi = row.cells(2).value
-                ucuotasp = row.cells(3).value
+                saldo = row.cells(3).value
                 intere = row.cells(15).value
                 numcutas = row.cells(5).value
                 fechultp = row.cells(16).value
@@ -247,10 +247,10 @@ Public Class FrmAbonosClientesEnTesor
                 moraxpagar = row.cells(27).value
 
 
-                ' The names do not match the contents. montmVal gets the sum of intxcob, intCorr
-                ' gets the sum of MantvalXCob, and moratorio gets the sum of IntMoraxCob.
-                montmVal = row.cells(22).value
-                intCorr = row.cells(23).value
+                ' sintxcob gets the sum of intxcob, smantvalxcob gets the sum of MantvalXCob, and
+                ' moratorio gets the sum of IntMoraxCob.
+                sintxcob = row.cells(22).value
+                smantvalxcob = row.cells(23).value
                 moratorio = row.cells(24).value
 
 
@@ -270,13 +270,13 @@ Public Class FrmAbonosClientesEnTesor
                     ' the interest billed and not yet paid. For example, 12000 at 12% for 30 days
                     ' is 12000·0.12/360·30 = 120; with 50 billed and 20 paid the result is 150.
                     ' The result is negative when the last payment date is after the turn date.
-                    row.cells(28).value = (princi * (intere / 100 / 360) * DateDiff(DateInterval.Day, fechultp, fechaf)) + (montmVal - interesxpagar)
+                    row.cells(28).value = (princi * (intere / 100 / 360) * DateDiff(DateInterval.Day, fechultp, fechaf)) + (sintxcob - interesxpagar)
 
                     ' Converts importe at the exchange rate of fechaop, revalues it at the
                     ' official rate in frmTurno and subtracts the saldo. With 7000 at 35 and 36.5
                     ' now, 200·36.5 - 7000 = 300. If tblcambio has no row for fechaop, column 18
                     ' is NULL and this division fails.
-                    row.cells(29).value = ((princi / row.cells(18).value) * frmTurno.txtTCOfi.Text) - ucuotasp
+                    row.cells(29).value = ((princi / row.cells(18).value) * frmTurno.txtTCOfi.Text) - saldo
                     ' Kept in the hidden Cuota Nivelada column.
                     row.cells(30).value = intcorrido
                     ' One day of late interest on the instalment amount (column 8) at the mora
@@ -405,7 +405,7 @@ Public Class FrmAbonosClientesEnTesor
         summav = txtMval.Text
         summora = txtMora.Text
 
-        TextBox2.Text = Math.Round(CDbl(sumprinci) + CDbl(sumintere) + CDbl(summav) + CDbl(summora), 2)
+        TextBox2.Text = Math.Round(sumprinci + sumintere + summav + summora, 2)
     End Sub
 
     ''' <summary>
@@ -509,7 +509,7 @@ Public Class FrmAbonosClientesEnTesor
                     consec = CInt(valor) + 1
                 End If
             Else
-                consec = "1"
+                consec = 1
             End If
 
             comando.Dispose()
@@ -568,7 +568,7 @@ Public Class FrmAbonosClientesEnTesor
             comando4.Dispose()
 
 
-            Dim totimp As Double = Frmcomprobante.TextBox2.Text
+            Dim tasa As Double = Frmcomprobante.TextBox2.Text
             Dim debe3 As Double
             Dim haber3 As Double
             Dim dide As Double
@@ -590,8 +590,8 @@ Public Class FrmAbonosClientesEnTesor
             Else
                 dide = Frmcomprobante.TextBox5.Text
                 hade = Frmcomprobante.TextBox6.Text
-                debe3 = dide * totimp
-                haber3 = hade * totimp
+                debe3 = dide * tasa
+                haber3 = hade * tasa
                 debe3 = debe3.ToString("##,##0.00")
                 haber3 = haber3.ToString("##,##0.00")
             End If
@@ -624,7 +624,7 @@ Public Class FrmAbonosClientesEnTesor
 
             ' The voucher already exists, and its id, code and number are taken from the voucher
             ' screen's boxes.
-            Dim totimp As Double = Frmcomprobante.TextBox2.Text
+            Dim tasa As Double = Frmcomprobante.TextBox2.Text
             Dim debe3 As Double
             Dim haber3 As Double
             Dim dide As Double
@@ -641,8 +641,8 @@ Public Class FrmAbonosClientesEnTesor
             Else
                 dide = Frmcomprobante.TextBox5.Text
                 hade = Frmcomprobante.TextBox6.Text
-                debe3 = dide * totimp
-                haber3 = hade * totimp
+                debe3 = dide * tasa
+                haber3 = hade * tasa
                 debe3 = debe3.ToString("##,##0.00")
                 haber3 = haber3.ToString("##,##0.00")
             End If
@@ -666,7 +666,7 @@ Public Class FrmAbonosClientesEnTesor
             comandomov.ExecuteNonQuery()
 
             ' insert para interese
-            Dim hiimp As Double = txtInt.Text / totimp
+            Dim hiimp As Double = txtInt.Text / tasa
 
             ' A credit-only line to the selected interest income account. It is added only on
             ' calls after the first, since the call that creates the header inserts just one
@@ -777,11 +777,11 @@ Public Class FrmAbonosClientesEnTesor
                 reader2.Close()
 
                 Dim queryupdate As String = "UPDATE tblvinculactasfac set infinan=@cta where idempresa=@idempresa"
-                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-                comando14ct.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
-                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-                comando14ct.ExecuteNonQuery()
-                comando14ct.Dispose()
+                Dim comandoupdate As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comandoupdate.Parameters.AddWithValue("@cta", cboCtaInteres.SelectedValue)
+                comandoupdate.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoupdate.ExecuteNonQuery()
+                comandoupdate.Dispose()
 
             Else
 
@@ -832,11 +832,11 @@ Public Class FrmAbonosClientesEnTesor
                 reader2.Close()
 
                 Dim queryupdate As String = "UPDATE tblvinculactasfac set ingresoxdevaluacion=@cta where idempresa=@idempresa"
-                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-                comando14ct.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
-                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-                comando14ct.ExecuteNonQuery()
-                comando14ct.Dispose()
+                Dim comandoupdate As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comandoupdate.Parameters.AddWithValue("@cta", cboCtaMV.SelectedValue)
+                comandoupdate.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoupdate.ExecuteNonQuery()
+                comandoupdate.Dispose()
 
             Else
                 comando2.Dispose()
@@ -885,11 +885,11 @@ Public Class FrmAbonosClientesEnTesor
                 reader2.Close()
 
                 Dim queryupdate As String = "UPDATE tblvinculactasfac set infinmora=@cta where idempresa=@idempresa"
-                Dim comando14ct As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
-                comando14ct.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
-                comando14ct.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
-                comando14ct.ExecuteNonQuery()
-                comando14ct.Dispose()
+                Dim comandoupdate As MySqlCommand = New MySqlCommand(queryupdate, conectarh)
+                comandoupdate.Parameters.AddWithValue("@cta", cboCtaIntMora.SelectedValue)
+                comandoupdate.Parameters.AddWithValue("@idempresa", frmselesucur.ListBox1.SelectedValue)
+                comandoupdate.ExecuteNonQuery()
+                comandoupdate.Dispose()
             Else
                 comando2.Dispose()
                 reader2.Close()
@@ -1073,8 +1073,7 @@ Public Class FrmAbonosClientesEnTesor
             ' once per form instance and reused by every later reservation, so DataGridView2 lists
             ' every line reserved since then. TotalMilliseconds is a Double and can put a
             ' fractional part into the text.
-            Dim t As TimeSpan = DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0)
-            txtidrefertemp.Text = t.TotalMilliseconds
+            txtidrefertemp.Text = (DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0)).TotalMilliseconds
         End If
         reservo()
 
@@ -1162,8 +1161,7 @@ Public Class FrmAbonosClientesEnTesor
             MsgBox("El campo intereses no puede quedar vacío")
         Else
             If txtidrefertemp.Text.Length = 0 Then
-                Dim t As TimeSpan = DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0)
-                txtidrefertemp.Text = t.TotalMilliseconds
+                txtidrefertemp.Text = (DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0)).TotalMilliseconds
             End If
             reservo()
         End If
