@@ -357,12 +357,10 @@ Public Class FrmAbonosClientesEnTesor
             If reader2.HasRows Then
                 reader2.Read()
 
-                ' Each GetString result is converted to Integer. The Leave handlers insert a row with
-                ' only one of these columns set, so a NULL column is taken as 0.
-                Dim regint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
-                Dim regmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
-                Dim regmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
-                Dim regookfin As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
+                Dim regint As Integer = CuentaVinculada(reader2, "infinan")
+                Dim regmv As Integer = CuentaVinculada(reader2, "ingresoxdevaluacion")
+                Dim regmora As Integer = CuentaVinculada(reader2, "infinmora")
+                Dim regookfin As Integer = CuentaVinculada(reader2, "ointfin")
                 ' Selecting by value picks the item whose idobjgast equals the stored account.
                 cboCtaInteres.SelectedValue = regint
                 cboCtaMV.SelectedValue = regmv
@@ -772,7 +770,7 @@ Public Class FrmAbonosClientesEnTesor
             If reader2.HasRows Then
                 reader2.Read()
 
-                idinteres = If(reader2.IsDBNull(reader2.GetOrdinal("infinan")), 0, CInt(reader2.GetString("infinan")))
+                idinteres = CuentaVinculada(reader2, "infinan")
                 comando2.Dispose()
                 reader2.Close()
 
@@ -827,7 +825,7 @@ Public Class FrmAbonosClientesEnTesor
             If reader2.HasRows Then
                 reader2.Read()
 
-                Dim idmv As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ingresoxdevaluacion")), 0, CInt(reader2.GetString("ingresoxdevaluacion")))
+                Dim idmv As Integer = CuentaVinculada(reader2, "ingresoxdevaluacion")
                 comando2.Dispose()
                 reader2.Close()
 
@@ -880,7 +878,7 @@ Public Class FrmAbonosClientesEnTesor
             If reader2.HasRows Then
                 reader2.Read()
 
-                Dim idmora As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("infinmora")), 0, CInt(reader2.GetString("infinmora")))
+                Dim idmora As Integer = CuentaVinculada(reader2, "infinmora")
                 comando2.Dispose()
                 reader2.Close()
 
@@ -931,7 +929,7 @@ Public Class FrmAbonosClientesEnTesor
         If reader2.HasRows Then
             reader2.Read()
 
-            Dim oint As Integer = If(reader2.IsDBNull(reader2.GetOrdinal("ointfin")), 0, CInt(reader2.GetString("ointfin")))
+            Dim oint As Integer = CuentaVinculada(reader2, "ointfin")
             comando2.Dispose()
             reader2.Close()
 
@@ -1304,4 +1302,12 @@ Public Class FrmAbonosClientesEnTesor
     Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click
 
     End Sub
+
+    ''' <summary>
+    ''' The account stored in a column of tblvinculactasfac, as an Integer. The Leave handlers insert
+    ''' a row with only one of these columns set, so a NULL column is taken as 0.
+    ''' </summary>
+    Private Function CuentaVinculada(reader As MySqlDataReader, columna As String) As Integer
+        Return If(reader.IsDBNull(reader.GetOrdinal(columna)), 0, CInt(reader.GetString(columna)))
+    End Function
 End Class
