@@ -378,12 +378,10 @@ Partial Public Class FrmcuentasxcCredito
             End If
 
         Else
-            ' The remaining indexes step a fixed dias days per installment, and fv is numcuotas *
-            ' dias days after the start. For example, 10 weekly installments end 70 days out. After
-            ' the loop fv is set to the last due date, which is later when weekends were skipped.
+            ' The remaining indexes step a fixed dias days per installment. After the loop fv is
+            ' the last due date: 10 weekly installments end 70 days out, later when weekends were
+            ' skipped.
             Dim fpa As Date = fechainicio
-            fv = DateAdd(DateInterval.Day, numcuotas * dias, DateTimePicker1.Value)
-            nodias = DateDiff(DateInterval.Day, DateTimePicker1.Value, fv)
             DataGridView2.Rows.Clear()
             ' The annuity period rate is the annual rate pro-rated over dias days on a 360-day
             ' basis. For weekly steps at 12 that is 0.12 / 360 * 7, about 0.00233.
