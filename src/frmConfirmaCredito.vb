@@ -281,8 +281,9 @@ Public Class frmConfirmaCredito
 
             ' Receivable debit for the full total, carrying the credit terms. fpago is the frequency
             ' index, mantval is 0 for No and 1 for Sí, vence is the due date, and plazo is the day
-            ' count.
-            Dim insertdt As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, fpago, tasa, mora, benefi,docrelac, ahcta,mantval,vence,plazo,frecuencia,fechaop,promotor,tipocartera,periori,moneda)values(@idcd,@idcta,@debe,'0',@debed,'0',@fpago,@tasa,@mora,@benefi,@docrelac,@ahcta,@mantval,@vence,@plazo,@frecuencia,@fechaop,@promotor,'1',@periori,'0')"
+            ' count. The linked interest, value-upkeep and late-interest accounts go with it for
+            ' the repayment at the till.
+            Dim insertdt As String = "INSERT INTO tblmovimientos(idcd, idcta, Debe,Haber,DebeD,HaberD, fpago, tasa, mora, benefi,docrelac, ahcta,mantval,vence,plazo,frecuencia,fechaop,promotor,tipocartera,periori,moneda,idcctaintereses,idcctamv,idcctaimora)values(@idcd,@idcta,@debe,'0',@debed,'0',@fpago,@tasa,@mora,@benefi,@docrelac,@ahcta,@mantval,@vence,@plazo,@frecuencia,@fechaop,@promotor,'1',@periori,'0',@idcctaintereses,@idcctamv,@idcctaimora)"
 
             Dim comanda1 As New MySqlCommand(insertdt, conectarh)
             comanda1.Parameters.AddWithValue("@idcd", TextBox6.Text)
@@ -302,6 +303,9 @@ Public Class frmConfirmaCredito
             comanda1.Parameters.AddWithValue("@fechaop", frmTurno.DateTimePicker1.Value.ToString("yyyy-MM-dd"))
             comanda1.Parameters.AddWithValue("@promotor", Frmacceso.Iduser.Text)
             comanda1.Parameters.AddWithValue("@periori", CStr(m))
+            comanda1.Parameters.AddWithValue("@idcctaintereses", CStr(infinan))
+            comanda1.Parameters.AddWithValue("@idcctamv", CStr(ingresoxdevluac))
+            comanda1.Parameters.AddWithValue("@idcctaimora", CStr(infinmora))
             comanda1.ExecuteNonQuery()
             comanda1.Dispose()
             ''Hay que contratar el costos

@@ -146,6 +146,8 @@ Public Class frmTurno
         ComboBox1.DisplayMember = "razonsocial"
         da5.Dispose()
         conectarh.Close()
+        ' A shift already open never leaves the picker, so the rate of its date is read here too.
+        DateTimePicker1_Validated(sender, e)
         ' Preselects the logged-in user as cashier. If that id is not among the branch employees,
         ' the combo shows no selection.
         ComboBox1.SelectedValue = CInt(Frmacceso.Iduser.Text)

@@ -149,6 +149,56 @@ Public Class TreasuryTests
         Assert.Equal("30|30|30|5|" & CStr(cliente) & "|FC0000000001", Db.Scalar("SELECT concat_ws('|', DATEDIFF(vence, CURDATE()), plazo, frecuencia, fpago, benefi, ahcta) FROM tblmovimientos WHERE idcd=@p0 AND debe=460", cd))
     End Sub
 
+    ''' <summary>Tesorería, Ingresos, Abonos: the till's search for a customer's credits.</summary>
+    Private Function SearchAtTheTill(text As String) As FrmAbonosClientesEnTesor
+        Click(F.frmTesoreria.btnIngresos)
+        Click(F.frmIngresosTesoreria.btnAbonos)
+        Dim a = F.FrmAbonosClientesEnTesor
+        a.TextBox1.Text = text
+        Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(a.TextBox1, "OnLeave")
+        Return a
+    End Function
+
+    Private Sub CreditSaleOverTwoMonths(factura As Long)
+        SelectInvoice(factura)
+        Click(F.frmTesoreria.btnCredito)
+        F.frmConfirmaCredito.ComboBox2.SelectedIndex = 3
+        F.frmConfirmaCredito.TextBox1.Text = "2"
+        Click(F.frmConfirmaCredito.Button1)
+    End Sub
+
+    <Fact>
+    Public Sub CreditSalesOfACustomerAreReservedAtTheTillWithTheLinkedAccounts()
+        Dim facC = Factura(cliente, 200, 30, 0)
+        Ui.Run(Sub()
+                   OpenShift()
+                   CreditSaleOverTwoMonths(facA)
+                   CreditSaleOverTwoMonths(facC)
+                   Dim a = SearchAtTheTill("Ana")
+                   For Each fila In {0, 1}
+                       a.DataGridView1.CurrentCell = a.DataGridView1.Rows(fila).Cells(0)
+                       Click(a.Button3)
+                   Next
+               End Sub)
+        Assert.Equal(2L, Db.Scalar("SELECT count(*) FROM tbltemprecup WHERE ctaingrcol=@p0 AND ctamvcol=@p0 AND ctamoracol=@p0", ctaInt))
+    End Sub
+
+    <Fact>
+    Public Sub ShiftAlreadyOpenTakesTheRateOfItsDay()
+        Ui.Run(Sub()
+                   OpenShift()
+                   F.frmTesoreria.Close()
+                   F.frmTurno.Close()
+                   Click(F.Frmmain.btnTesoreria)
+                   CreditSaleOverTwoMonths(facA)
+                   CreditSaleOverTwoMonths(facB)
+                   Dim a = SearchAtTheTill("FC")
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(1).Cells(0)
+                   Assert.Equal("0", a.txtMval.Text)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CreditSaleThatFailsLeavesNothingHalfPostedAndCanBeSavedAgain()
         Ui.Run(Sub()
