@@ -131,9 +131,11 @@ Public Class frmCompras
     End Sub
     ''' <summary>
     ''' The hidden id column follows whichever row the user moves to, by mouse or keyboard. Whatever
-    ''' row was entered last is the supplier that Button9 saves.
+    ''' row was entered last is the supplier that Button9 saves. The move that the grid makes on the
+    ''' Enter that chose a row comes once the grid is hidden, so it is skipped.
     ''' </summary>
     Private Sub DataGridView2_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellEnter
+        If Not DataGridView2.Visible Then Exit Sub
         txtIdProve.Text = DataGridView2.Rows(e.RowIndex).Cells(0).Value
     End Sub
 
@@ -142,6 +144,7 @@ Public Class frmCompras
     ''' stored with the next detail line.
     ''' </summary>
     Private Sub DataGridView3_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView3.CellEnter
+        If Not DataGridView3.Visible Then Exit Sub
         txtIdProd.Text = DataGridView3.Rows(e.RowIndex).Cells(0).Value
     End Sub
 
@@ -698,10 +701,10 @@ Public Class frmCompras
 
     ''' <summary>
     ''' Enter in the supplier grid takes the selected supplier text, returns to the supplier box and
-    ''' hides the grid.
+    ''' hides the grid, before the grid's own move to the next row.
     ''' </summary>
-    Private Sub DataGridView2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DataGridView2.KeyPress
-        If Asc(e.KeyChar) = Keys.Enter Then
+    Private Sub DataGridView2_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView2.KeyDown
+        If e.KeyCode = Keys.Enter Then
             e.Handled = True
             TextBox7.Text = DataGridView2.SelectedCells(0).Value
             TextBox7.Focus()

@@ -128,6 +128,38 @@ Public Class InventoryTests
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura WHERE bodega=@p0", bodega))
     End Sub
 
+    ''' <summary>Searches, goes Down one row in the picker and takes that row with Enter, from the keyboard.</summary>
+    Private Sub PickSecondRow(box As TextBox, grid As DataGridView, text As String)
+        box.Text = text
+        Raise(box, "OnKeyPress", New KeyPressEventArgs("4"c))
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Down))
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Raise(grid, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+    End Sub
+
+    <Fact>
+    Public Sub EnterInTheProductAndSupplierPickersTakesTheHighlightedRow()
+        Dim dos = Db.Exec("INSERT INTO tblbeneficiarios (codigo, razonsocial) VALUES ('0000000003', 'Proveedor Dos')")
+        Db.Exec("INSERT INTO tblbeneficiarios (codigo, razonsocial) VALUES ('0000000004', 'Proveedor Tres')")
+        Db.Exec("INSERT INTO tblproductos (codigo, producto, idempresa) VALUES ('P101', 'Arandela 1/4', 1)")
+        Dim tornillo = Db.Exec("INSERT INTO tblproductos (codigo, producto, idempresa) VALUES ('P102', 'Tornillo hexagonal 1/4', 1)")
+        Db.Exec("INSERT INTO tblproductos (codigo, producto, idempresa) VALUES ('P103', 'Tuerca 1/4', 1)")
+        Ui.Run(Sub()
+                   Click(OpenInventarios().Button1)
+                   Dim form = F.frmCompras
+                   form.TextBox1.Text = "F-300"
+                   PickSecondRow(form.TextBox7, form.DataGridView2, "Proveedor")
+                   Assert.Equal("0000000003 Proveedor Dos", form.TextBox7.Text)
+                   PickSecondRow(form.TextBox8, form.DataGridView3, " 1/4")
+                   Assert.Equal("P102 Tornillo hexagonal 1/4", form.TextBox8.Text)
+                   form.TextBox2.Text = "1"
+                   form.TextBox3.Text = "2"
+                   Raise(form.TextBox3, "OnValidated")
+                   Click(form.Button9)
+               End Sub)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbldetfactura JOIN tblfactura ON tblfactura.id=idfactura WHERE cliente=@p0 AND idproducto=@p1", dos, tornillo))
+    End Sub
+
     <Fact>
     Public Sub WarehouseAddedToTheBranch()
         Ui.Run(Sub()
