@@ -241,11 +241,7 @@ Public Class TreasuryTests
     Public Sub MonthlyCreditIsDueTermMonthsLater()
         Ui.Run(Sub()
                    OpenShift()
-                   SelectInvoice(facB)
-                   Click(F.frmTesoreria.btnCredito)
-                   F.frmConfirmaCredito.ComboBox2.SelectedIndex = 3
-                   F.frmConfirmaCredito.TextBox1.Text = "2"
-                   Click(F.frmConfirmaCredito.Button1)
+                   CreditSaleOverTwoMonths(facB)
                End Sub)
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tblmovimientos WHERE idcta=@p0 AND vence=DATE_ADD(CURDATE(), INTERVAL 2 MONTH) AND plazo=DATEDIFF(vence, CURDATE()) AND periori=2", ctaClientes))
     End Sub
@@ -263,12 +259,7 @@ Public Class TreasuryTests
         Prestamo("PR0002", otro)
         Ui.Run(Sub()
                    OpenShift()
-                   Click(F.frmTesoreria.btnIngresos)
-                   Click(F.frmIngresosTesoreria.btnAbonos)
-                   Dim a = F.FrmAbonosClientesEnTesor
-                   a.TextBox1.Text = "PR"
-                   Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-                   Raise(a.TextBox1, "OnLeave")
+                   Dim a = SearchAtTheTill("PR")
                    Assert.Equal(2, a.DataGridView1.Rows.Count)
                    a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
                    ' cuota 12000/12; 30 days of 12% on 12000; 12000 at 36 revalued at 36.5; a day of 36% on the cuota
@@ -298,12 +289,7 @@ Public Class TreasuryTests
         Prestamo("PR0001", cliente)
         Ui.Run(Sub()
                    OpenShift()
-                   Click(F.frmTesoreria.btnIngresos)
-                   Click(F.frmIngresosTesoreria.btnAbonos)
-                   Dim a = F.FrmAbonosClientesEnTesor
-                   a.TextBox1.Text = "PR"
-                   Raise(a.TextBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-                   Raise(a.TextBox1, "OnLeave")
+                   Dim a = SearchAtTheTill("PR")
                    a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
                    a.txtMval.Text = "0"
                    Click(a.Button3)
