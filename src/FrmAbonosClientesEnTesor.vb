@@ -272,11 +272,11 @@ Public Class FrmAbonosClientesEnTesor
                     ' The result is negative when the last payment date is after the turn date.
                     row.cells(28).value = (princi * (intere / 100 / 360) * DateDiff(DateInterval.Day, fechultp, fechaf)) + (sintxcob - interesxpagar)
 
-                    ' Converts importe at the exchange rate of fechaop, revalues it at the
+                    ' Converts the saldo at the exchange rate of fechaop, revalues it at the
                     ' official rate in frmTurno and subtracts the saldo. With 7000 at 35 and 36.5
                     ' now, 200·36.5 - 7000 = 300. If tblcambio has no row for fechaop, column 18
                     ' is NULL and this division fails.
-                    row.cells(29).value = ((princi / row.cells(18).value) * frmTurno.txtTCOfi.Text) - saldo
+                    row.cells(29).value = ((saldo / row.cells(18).value) * frmTurno.txtTCOfi.Text) - saldo
                     ' Kept in the hidden Cuota Nivelada column.
                     row.cells(30).value = intcorrido
                     ' One day of late interest on the instalment amount (column 8) at the mora

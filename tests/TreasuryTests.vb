@@ -200,6 +200,24 @@ Public Class TreasuryTests
     End Sub
 
     <Fact>
+    Public Sub PartlyRepaidCreditHasNoValueUpkeepAtTheRateOfItsDay()
+        Ui.Run(Sub()
+                   OpenShift()
+                   CreditSaleOverTwoMonths(facA)
+                   Dim a = SearchAtTheTill("Ana")
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   Click(a.Button3)
+                   Click(a.Button1)
+                   F.frmpaga.txtMN.Text = a.Label13.Text
+                   Raise(F.frmpaga.txtMN, "OnValidated")
+                   Click(F.frmpaga.Button1)
+                   a = SearchAtTheTill("Ana")
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   Assert.Equal("0", a.txtMval.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CreditSaleThatFailsLeavesNothingHalfPostedAndCanBeSavedAgain()
         Ui.Run(Sub()
                    ' a shift dated yesterday, a day with no rate: the credit dialog's rate stays empty
