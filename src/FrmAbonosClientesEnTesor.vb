@@ -387,10 +387,12 @@ Public Class FrmAbonosClientesEnTesor
   
     ''' <summary>
     ''' Recomputes the total after any of the four edit boxes is validated. The text converts to
-    ''' Double by current-culture rules, so an empty or non-numeric box throws. For example, 1000 +
-    ''' 120 + 300 + 1 shows as 1421.
+    ''' Double by current-culture rules, so other text that isn't a number throws. An empty principal
+    ''' or interest leaves the total as it is, for Button3_Click to refuse. For example, 1000 + 120 +
+    ''' 300 + 1 shows as 1421.
     ''' </summary>
     Private Sub sumacambios()
+        If txtPrincipal.Text.Length = 0 OrElse txtInt.Text.Length = 0 Then Exit Sub
 
         Dim sumprinci As Double = 0.0
         Dim sumintere As Double = 0.0

@@ -218,6 +218,28 @@ Public Class TreasuryTests
     End Sub
 
     <Fact>
+    Public Sub EmptiedPrincipalOrInterestIsRefusedAtTheTillAndTheLineIsReservedOnceRetyped()
+        Ui.Run(Sub()
+                   OpenShift()
+                   CreditSaleOverTwoMonths(facA)
+                   Dim a = SearchAtTheTill("Ana")
+                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   For Each box In {a.txtPrincipal, a.txtInt}
+                       Dim amount = box.Text
+                       box.Text = ""
+                       Raise(box, "OnValidated")
+                       Click(a.Button3)
+                       box.Text = amount
+                   Next
+                   Assert.Equal(0L, Db.Scalar("SELECT count(*) FROM tbltemprecup"))
+                   Raise(a.txtInt, "OnValidated")
+                   Click(a.Button3)
+               End Sub)
+        Assert.Equal({"El campo principal no puede quedar vacío", "El campo intereses no puede quedar vacío"}, Messages)
+        Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM tbltemprecup"))
+    End Sub
+
+    <Fact>
     Public Sub CreditSaleThatFailsLeavesNothingHalfPostedAndCanBeSavedAgain()
         Ui.Run(Sub()
                    ' a shift dated yesterday, a day with no rate: the credit dialog's rate stays empty
