@@ -168,6 +168,15 @@ Public Class TreasuryTests
         Click(F.frmConfirmaCredito.Button1)
     End Sub
 
+    ''' <summary>A shift, a two-month credit sale of facA, and its row chosen at the till.</summary>
+    Private Function CreditChosenAtTheTill() As FrmAbonosClientesEnTesor
+        OpenShift()
+        CreditSaleOverTwoMonths(facA)
+        Dim a = SearchAtTheTill("Ana")
+        a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+        Return a
+    End Function
+
     <Fact>
     Public Sub CreditSalesOfACustomerAreReservedAtTheTillWithTheLinkedAccounts()
         Dim facC = Factura(cliente, 200, 30, 0)
@@ -202,10 +211,7 @@ Public Class TreasuryTests
     <Fact>
     Public Sub PartlyRepaidCreditHasNoValueUpkeepAtTheRateOfItsDay()
         Ui.Run(Sub()
-                   OpenShift()
-                   CreditSaleOverTwoMonths(facA)
-                   Dim a = SearchAtTheTill("Ana")
-                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   Dim a = CreditChosenAtTheTill()
                    Click(a.Button3)
                    Click(a.Button1)
                    F.frmpaga.txtMN.Text = a.Label13.Text
@@ -220,10 +226,7 @@ Public Class TreasuryTests
     <Fact>
     Public Sub EmptiedPrincipalOrInterestIsRefusedAtTheTillAndTheLineIsReservedOnceRetyped()
         Ui.Run(Sub()
-                   OpenShift()
-                   CreditSaleOverTwoMonths(facA)
-                   Dim a = SearchAtTheTill("Ana")
-                   a.DataGridView1.CurrentCell = a.DataGridView1.Rows(0).Cells(0)
+                   Dim a = CreditChosenAtTheTill()
                    For Each box In {a.txtPrincipal, a.txtInt}
                        Dim amount = box.Text
                        box.Text = ""
